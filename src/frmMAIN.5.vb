@@ -1,0 +1,217 @@
+Option Explicit On
+
+Imports System.Data.SQLite
+Imports zebra_net.comFnc
+
+Partial Public Class frmMAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton5 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton6 As System.Windows.Forms.RadioButton
+    Friend WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButton15 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton16 As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckBox14 As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+
+    Private Sub MaskedTextBox_LostFocus(sender As Object, e As EventArgs)
+        ' The handler assumes sender is a MaskedTextBox; any other control fails the conversion.
+        Dim CC As MaskedTextBox = sender
+        CC.BackColor = Color.White
+    End Sub
+
+    Private Sub ComboBox_GotFocus(sender As Object, e As EventArgs)
+        Dim CC As ComboBox = sender
+        CC.BackColor = Color.PaleTurquoise
+    End Sub
+
+    Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs)
+        Dim CC As ComboBox = sender
+        CC.BackColor = Color.White
+    End Sub
+
+    Private Sub NumericUpDown_GotFocus(sender As Object, e As EventArgs)
+        Dim CC As NumericUpDown = sender
+        CC.BackColor = Color.PaleTurquoise
+    End Sub
+
+    Private Sub NumericUpDown1_LostFocus(sender As Object, e As EventArgs)
+        Dim CC As NumericUpDown = sender
+        CC.BackColor = Color.White
+    End Sub
+
+    ''' <summary>
+    ''' The date and masked field can be edited only while the box is checked.
+    ''' </summary>
+    Private Sub CheckBox14_CheckedChanged(sender As Object, e As EventArgs)
+        If CheckBox14.Checked = True Then
+            DateTimePicker3.Enabled = True
+            TextBox13.Enabled = True
+        Else
+            DateTimePicker3.Enabled = False
+            TextBox13.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Entering either button of this pair clears both, so neither remains selected.
+    ''' </summary>
+    Private Sub RadioButton3_Enter(sender As Object, e As EventArgs)
+        RadioButton3.Checked = False
+        RadioButton4.Checked = False
+    End Sub
+
+    Private Sub RadioButton4_Enter(sender As Object, e As EventArgs)
+        RadioButton3.Checked = False
+        RadioButton4.Checked = False
+    End Sub
+
+    Private Sub RadioButton5_Enter(sender As Object, e As EventArgs)
+        RadioButton5.Checked = False
+        RadioButton6.Checked = False
+    End Sub
+
+    Private Sub RadioButton6_Enter(sender As Object, e As EventArgs)
+        RadioButton5.Checked = False
+        RadioButton6.Checked = False
+    End Sub
+
+    Private Sub RadioButton15_Enter(sender As Object, e As EventArgs)
+        RadioButton15.Checked = False
+        RadioButton16.Checked = False
+    End Sub
+
+    Private Sub RadioButton16_Enter(sender As Object, e As EventArgs)
+        RadioButton15.Checked = False
+        RadioButton16.Checked = False
+    End Sub
+
+    Private Sub Button19_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub Button19_Click_1(sender As Object, e As EventArgs)
+
+        Dim RS As SQLiteDataReader
+        Dim errMessage As String = ""
+        Dim errNumber As Long = 0
+        Dim SQL As String = ""
+
+        RS = Nothing
+
+        SQL = " SELECT"
+        SQL = SQL & "  tblUKETUKE.遺族名,"
+        SQL = SQL & "  tblUKETUKE.命日時"
+        SQL = SQL & " FROM"
+        SQL = SQL & "  tblUKETUKE"
+        SQL = SQL & " WHERE"
+        ' Doubling single quotes keeps a name that contains one inside the SQL string literal,
+        ' e.g. O'Neil becomes O''Neil.
+        SQL = SQL & "  tblUKETUKE.遺族名='" & Replace(TextBox4.Text, "'", "''") & "'"
+        ' .Date drops the time of day, and the match is exact text equality, so only rows whose
+        ' stored value reads exactly yyyy-MM-dd are found.
+        SQL = SQL & "  AND tblUKETUKE.命日時='" & Format(DateTimePicker2.Value.Date, "yyyy-MM-dd") & "';"
+
+        If ZDLL.getDataReaderSQLite(CURRENTDB, SQL, RS, errMessage, errNumber) = False Then
+            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' The reader may exist even when the call fails, so it is closed before leaving.
+            If RS IsNot Nothing Then RS.Close()
+            Exit Sub
+        End If
+
+        ' Only whether any row exists matters; the number of matching registrations is not read.
+        If RS.HasRows Then
+            MessageBox.Show("既に同一遺族名と同一命日で登録があります。", "重複チェック", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Else
+            MessageBox.Show("新規登録です。", "重複チェック", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+        RS.Close()
+
+
+    End Sub
+
+    Private Sub TextBox_KeyDown(sender As Object, e As KeyEventArgs)
+        If e.KeyData = Keys.Enter Then
+            Dim CC As TextBox = sender
+            ' Commas are removed first because Val stops reading at the first comma ("1,234" would
+            ' give 1). Empty text becomes "0", and "1234567" becomes "1,234,567"; decimals are
+            ' rounded away.
+            CC.Text = Format(Val(Replace(CC.Text, ",", "")), "#,##0")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The payment grid is shown only while the button is held down; the MouseUp handler hides it
+    ''' again.
+    ''' </summary>
+    Private Sub Button20_MouseDown(sender As Object, e As MouseEventArgs)
+
+        Dim RS As SQLiteDataReader = Nothing
+        Dim DT As New DataTable
+        Dim errMessage As String = ""
+        Dim errNumber As Long = 0
+        Dim SQL As String = ""
+
+        ' Without a case ID there is nothing to look up, so the grid and total stay unchanged.
+        If TextBox2.Text = "" Then Exit Sub
+
+        SQL = " SELECT"
+        SQL = SQL & "  入金日時,"
+        SQL = SQL & "  入金額,"
+        SQL = SQL & "  支払い方法,"
+        SQL = SQL & "  入金担当"
+        SQL = SQL & " FROM"
+        SQL = SQL & "  tblNYUKIN"
+        SQL = SQL & " WHERE"
+        SQL = SQL & "  受付ID = '" & Replace(TextBox2.Text, "'", "''") & "'"
+        ' Newest payments come first.
+        SQL = SQL & "  ORDER BY 入金日時 DESC;"
+
+        If ZDLL.getDataReaderSQLite(CURRENTDB, SQL, RS, errMessage, errNumber) = False Then
+            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If RS IsNot Nothing Then RS.Close()
+            Exit Sub
+        End If
+
+        ' The reader stays open until the total below has been fetched, and is closed only after
+        ' that.
+        DT.Load(RS, LoadOption.OverwriteChanges)
+
+        DataGridView2.DataSource = DT
+        With DataGridView2
+            .Visible = True
+            .ColumnHeadersVisible = False
+            .RowHeadersVisible = False
+            .ScrollBars = ScrollBars.Vertical
+            .ReadOnly = True
+
+            ' Column indexes follow the order of the SELECT list.
+            .Columns(0).Width = 100
+            .Columns(1).Width = 70
+            .Columns(2).Width = 70
+            .Columns(3).Width = 80
+
+            .Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.AntiqueWhite
+
+        End With
+
+        TextBox25.Text = getNYUKIN_HISTORY(TextBox2.Text)
+
+        RS.Close()
+
+    End Sub
+
+    Private Sub Button20_MouseUp(sender As Object, e As MouseEventArgs)
+        DataGridView2.Visible = False
+    End Sub
+
+    Private Sub Panel6_Paint(sender As Object, e As PaintEventArgs)
+
+    End Sub
+End Class
