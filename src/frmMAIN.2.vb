@@ -119,6 +119,7 @@ Partial Public Class frmMAIN
 
             'ふりがな処理
             clsTextBox4Furi = New IMEComp.Furigana(TextBox4)
+            AddHandler clsTextBox4Furi.Converted, AddressOf clsFurigana_Converted
             ST = True
         Finally
             Cursor.Current = Cursors.Default
@@ -188,7 +189,7 @@ Partial Public Class frmMAIN
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If TextBox8.Text = "" Then
             MessageBox.Show("住所を入力して下さい。")
             Exit Sub
@@ -199,7 +200,7 @@ Partial Public Class frmMAIN
         frmMAP.ShowDialog()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         '終了
         CLSFRM()
         ' When the menu is not open, the form is cleared but not disposed.
@@ -248,17 +249,27 @@ Partial Public Class frmMAIN
     '//追加
     '//////////////////////////////////////////////////////////////////////////////
     '//////////////////////////////////////////////////////////////////////////////
-    Private Sub TextBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.GotFocus, TextBox3.GotFocus, TextBox4.GotFocus, TextBox5.GotFocus, TextBox8.GotFocus, TextBox9.GotFocus,
+            TextBox11.GotFocus, TextBox12.GotFocus, TextBox14.GotFocus, TextBox15.GotFocus, TextBox16.GotFocus, TextBox17.GotFocus,
+            TextBox18.GotFocus, TextBox19.GotFocus, TextBox20.GotFocus, TextBox21.GotFocus, TextBox22.GotFocus, TextBox23.GotFocus,
+            TextBox24.GotFocus, TextBox25.GotFocus, TextBox26.GotFocus, TextBox27.GotFocus, TextBox28.GotFocus, TextBox29.GotFocus,
+            TextBox30.GotFocus, TextBox31.GotFocus, TextBox32.GotFocus, TextBox34.GotFocus, TextBox35.GotFocus, TextBox36.GotFocus,
+            TextBox37.GotFocus, TextBox38.GotFocus, TextBox39.GotFocus, TextBox40.GotFocus
         Dim txt As TextBox = DirectCast(sender, TextBox)
         txt.BackColor = Color.PaleTurquoise
     End Sub
 
-    Private Sub TextBox_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.LostFocus, TextBox3.LostFocus, TextBox4.LostFocus, TextBox5.LostFocus, TextBox8.LostFocus, TextBox9.LostFocus,
+            TextBox11.LostFocus, TextBox12.LostFocus, TextBox14.LostFocus, TextBox15.LostFocus, TextBox16.LostFocus, TextBox17.LostFocus,
+            TextBox18.LostFocus, TextBox19.LostFocus, TextBox20.LostFocus, TextBox21.LostFocus, TextBox22.LostFocus, TextBox23.LostFocus,
+            TextBox24.LostFocus, TextBox25.LostFocus, TextBox26.LostFocus, TextBox27.LostFocus, TextBox28.LostFocus, TextBox29.LostFocus,
+            TextBox30.LostFocus, TextBox31.LostFocus, TextBox32.LostFocus, TextBox34.LostFocus, TextBox35.LostFocus, TextBox36.LostFocus,
+            TextBox37.LostFocus, TextBox38.LostFocus, TextBox39.LostFocus, TextBox40.LostFocus
         Dim txt As TextBox = DirectCast(sender, TextBox)
         txt.BackColor = Color.White
     End Sub
 
-    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
         If sender.Equals(TextBox4) Then
             ' Readings are only ever appended, so emptying the name is the point where the reading
             ' is reset.
@@ -268,7 +279,7 @@ Partial Public Class frmMAIN
         End If
     End Sub
 
-    Private Sub PictureBox1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub PictureBox1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox1.DragDrop
         Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
 
         ' The save file name is built from the receipt number, so one is fetched first when the
@@ -299,7 +310,7 @@ Partial Public Class frmMAIN
 
     End Sub
 
-    Private Sub PictureBox1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub PictureBox1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox1.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
             ' Copy is allowed only when every dropped path is an existing file; a folder fails
@@ -313,7 +324,7 @@ Partial Public Class frmMAIN
         End If
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim fbd As New FolderBrowserDialog
 
         '開始フォルダを指定する
@@ -331,7 +342,7 @@ Partial Public Class frmMAIN
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
         Dim ofd As OpenFileDialog = New OpenFileDialog
         With ofd                           ' コードの簡易化のため with文 にする
@@ -351,7 +362,7 @@ Partial Public Class frmMAIN
         End With
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Try
             Process.Start(ZDLL.getIniVal("FOLDER", "PICT"))
         Catch ex As Exception
@@ -360,7 +371,7 @@ Partial Public Class frmMAIN
 
     End Sub
 
-    Private Sub ComboBox8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox8.SelectedIndexChanged
         ST = True
         TextBox15.Text = getOPTION("ご遺体", ComboBox8.Text, "金額")
         ST = False

@@ -270,7 +270,7 @@ Partial Public Class frmMAIN
 
 
     End Sub
-    Private Sub NumericUpDown10_Click(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown10_Click(sender As Object, e As EventArgs) Handles NumericUpDown10.Click
 
         ' The picture number may not exceed TextBox34 + 1.
         If NumericUpDown10.Value > Val(TextBox34.Text) + 1 Then
@@ -284,7 +284,7 @@ Partial Public Class frmMAIN
         PictureBox1.Image = Image.FromFile(filename)
     End Sub
 
-    Private Sub NumericUpDown10_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown10_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown10.ValueChanged
         ' Setting Value here raises ValueChanged again, and that nested call loads the picture.
         ' Exit Sub stops a second load.
         If NumericUpDown10.Value > Val(TextBox34.Text) + 1 Then
@@ -299,14 +299,14 @@ Partial Public Class frmMAIN
     End Sub
 
 
-    Private Sub ComboBox18_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox18_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox18.SelectedIndexChanged
         ST = True
         ' Line price is unit price × quantity, e.g. 3000 × 2 = 6000. An unknown product gives 0.
         TextBox29.Text = Val(getOPTION("商品", ComboBox18.Text, "金額")) * NumericUpDown9.Value
         ST = False
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' A receipt number is taken first so the item has a number to belong to.
         If ComboBox18.Text = "" Then Exit Sub
         If TextBox2.Text = "" Then
@@ -318,13 +318,13 @@ Partial Public Class frmMAIN
         ALLSUM()
     End Sub
 
-    Private Sub NumericUpDown9_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown9_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown9.ValueChanged
         ST = True
         TextBox29.Text = Val(getOPTION("商品", ComboBox18.Text, "金額")) * NumericUpDown9.Value
         ST = False
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         KEN = True
         frmSERCHE.ShowDialog()
         ' UNUM holds the number chosen in the search dialog; empty means nothing was chosen. It is
@@ -336,7 +336,7 @@ Partial Public Class frmMAIN
     End Sub
 
 
-    Private Sub DateTimePicker2_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub DateTimePicker2_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker2.ValueChanged
         Call hoyocalc()
     End Sub
 
@@ -352,51 +352,51 @@ Partial Public Class frmMAIN
         TextBox38.Text = Format(DateAdd("d", 99 + DCN, DateTimePicker2.Value), "yyyy-MM-dd(dddd)")
     End Sub
 
-    Private Sub Panel1_MouseHover(sender As Object, e As EventArgs)
+    Private Sub Panel1_MouseHover(sender As Object, e As EventArgs) Handles Panel1.MouseHover
         Panel8.Location = New System.Drawing.Point(422, 147)
         Panel8.Visible = True
     End Sub
-    Private Sub Panel1_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Panel1_MouseLeave(sender As Object, e As EventArgs) Handles Panel1.MouseLeave
         Panel8.Visible = False
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
 
         DateTimePicker4.Enabled = CheckBox2.Checked
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
 
         DateTimePicker5.Enabled = CheckBox3.Checked
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox4.CheckedChanged
 
         DateTimePicker6.Enabled = CheckBox4.Checked
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox5.CheckedChanged
 
         DateTimePicker7.Enabled = CheckBox5.Checked
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox6.CheckedChanged
 
         DateTimePicker8.Enabled = CheckBox6.Checked
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox7_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox7_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox7.CheckedChanged
 
         DateTimePicker9.Enabled = CheckBox7.Checked
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox8_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox8_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox8.CheckedChanged
 
         ' Disabling the shelf controls does not clear them; SetTYPE still saves their text.
         If CheckBox8.Checked = True Then
@@ -416,18 +416,19 @@ Partial Public Class frmMAIN
         ALLSUM()
     End Sub
 
-    Private Sub CheckBox9_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox9_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox9.CheckedChanged
 
         DateTimePicker14.Enabled = CheckBox9.Checked
         ALLSUM()
     End Sub
 
-    Private Sub TextBox_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox_TextChanged(sender As Object, e As EventArgs) Handles TextBox14.TextChanged, TextBox15.TextChanged, TextBox17.TextChanged, TextBox16.TextChanged, TextBox19.TextChanged, TextBox18.TextChanged,
+            TextBox21.TextChanged, TextBox20.TextChanged, TextBox31.TextChanged, TextBox25.TextChanged
 
         ALLSUM()
     End Sub
 
-    Private Sub ComboBox19_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox19_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox19.SelectedIndexChanged
 
         Dim Z As String
         Z = ComboBox19.Text
@@ -462,7 +463,7 @@ Partial Public Class frmMAIN
         End Select
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
 
         Dim Z As String
         Z = ComboBox2.Text
@@ -482,7 +483,7 @@ Partial Public Class frmMAIN
         End Select
     End Sub
 
-    Private Sub ComboBox5_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox5.SelectedIndexChanged
         Dim Z As String
         Z = ComboBox5.Text
 
@@ -498,7 +499,7 @@ Partial Public Class frmMAIN
         End Select
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
         Dim Z As String
 
         Z = ComboBox3.Text
@@ -517,7 +518,7 @@ Partial Public Class frmMAIN
         End Select
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Call CLSFRM()
         TextBox4.Focus()
     End Sub

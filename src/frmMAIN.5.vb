@@ -16,28 +16,36 @@ Partial Public Class frmMAIN
     Friend WithEvents CheckBox14 As System.Windows.Forms.CheckBox
     Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
 
-    Private Sub MaskedTextBox_LostFocus(sender As Object, e As EventArgs)
+    Private Sub MaskedTextBox_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus, TextBox6.LostFocus, TextBox7.LostFocus, TextBox10.LostFocus, TextBox13.LostFocus, TextBox33.LostFocus
         ' The handler assumes sender is a MaskedTextBox; any other control fails the conversion.
         Dim CC As MaskedTextBox = sender
         CC.BackColor = Color.White
     End Sub
 
-    Private Sub ComboBox_GotFocus(sender As Object, e As EventArgs)
+    Private Sub ComboBox_GotFocus(sender As Object, e As EventArgs) Handles ComboBox1.GotFocus, ComboBox2.GotFocus, ComboBox3.GotFocus, ComboBox4.GotFocus, ComboBox5.GotFocus, ComboBox6.GotFocus,
+            ComboBox7.GotFocus, ComboBox8.GotFocus, ComboBox9.GotFocus, ComboBox10.GotFocus, ComboBox11.GotFocus, ComboBox12.GotFocus,
+            ComboBox13.GotFocus, ComboBox14.GotFocus, ComboBox15.GotFocus, ComboBox16.GotFocus, ComboBox17.GotFocus, ComboBox18.GotFocus,
+            ComboBox19.GotFocus, ComboBox20.GotFocus, ComboBox21.GotFocus, ComboBox22.GotFocus, ComboBox23.GotFocus
         Dim CC As ComboBox = sender
         CC.BackColor = Color.PaleTurquoise
     End Sub
 
-    Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs) Handles ComboBox1.LostFocus, ComboBox2.LostFocus, ComboBox3.LostFocus, ComboBox4.LostFocus, ComboBox5.LostFocus, ComboBox6.LostFocus,
+            ComboBox7.LostFocus, ComboBox8.LostFocus, ComboBox9.LostFocus, ComboBox10.LostFocus, ComboBox11.LostFocus, ComboBox12.LostFocus,
+            ComboBox13.LostFocus, ComboBox14.LostFocus, ComboBox15.LostFocus, ComboBox16.LostFocus, ComboBox17.LostFocus, ComboBox18.LostFocus,
+            ComboBox19.LostFocus, ComboBox20.LostFocus, ComboBox21.LostFocus, ComboBox22.LostFocus, ComboBox23.LostFocus
         Dim CC As ComboBox = sender
         CC.BackColor = Color.White
     End Sub
 
-    Private Sub NumericUpDown_GotFocus(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown_GotFocus(sender As Object, e As EventArgs) Handles NumericUpDown1.GotFocus, NumericUpDown2.GotFocus, NumericUpDown3.GotFocus, NumericUpDown4.GotFocus, NumericUpDown5.GotFocus, NumericUpDown6.GotFocus,
+            NumericUpDown7.GotFocus, NumericUpDown8.GotFocus, NumericUpDown9.GotFocus, NumericUpDown10.GotFocus
         Dim CC As NumericUpDown = sender
         CC.BackColor = Color.PaleTurquoise
     End Sub
 
-    Private Sub NumericUpDown1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown1_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown1.LostFocus, NumericUpDown2.LostFocus, NumericUpDown3.LostFocus, NumericUpDown4.LostFocus, NumericUpDown5.LostFocus, NumericUpDown6.LostFocus,
+            NumericUpDown7.LostFocus, NumericUpDown8.LostFocus, NumericUpDown9.LostFocus, NumericUpDown10.LostFocus
         Dim CC As NumericUpDown = sender
         CC.BackColor = Color.White
     End Sub
@@ -45,7 +53,7 @@ Partial Public Class frmMAIN
     ''' <summary>
     ''' The date and masked field can be edited only while the box is checked.
     ''' </summary>
-    Private Sub CheckBox14_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox14_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox14.CheckedChanged
         If CheckBox14.Checked = True Then
             DateTimePicker3.Enabled = True
             TextBox13.Enabled = True
@@ -58,32 +66,32 @@ Partial Public Class frmMAIN
     ''' <summary>
     ''' Entering either button of this pair clears both, so neither remains selected.
     ''' </summary>
-    Private Sub RadioButton3_Enter(sender As Object, e As EventArgs)
+    Private Sub RadioButton3_Enter(sender As Object, e As EventArgs) Handles RadioButton3.Enter
         RadioButton3.Checked = False
         RadioButton4.Checked = False
     End Sub
 
-    Private Sub RadioButton4_Enter(sender As Object, e As EventArgs)
+    Private Sub RadioButton4_Enter(sender As Object, e As EventArgs) Handles RadioButton4.Enter
         RadioButton3.Checked = False
         RadioButton4.Checked = False
     End Sub
 
-    Private Sub RadioButton5_Enter(sender As Object, e As EventArgs)
+    Private Sub RadioButton5_Enter(sender As Object, e As EventArgs) Handles RadioButton5.Enter
         RadioButton5.Checked = False
         RadioButton6.Checked = False
     End Sub
 
-    Private Sub RadioButton6_Enter(sender As Object, e As EventArgs)
+    Private Sub RadioButton6_Enter(sender As Object, e As EventArgs) Handles RadioButton6.Enter
         RadioButton5.Checked = False
         RadioButton6.Checked = False
     End Sub
 
-    Private Sub RadioButton15_Enter(sender As Object, e As EventArgs)
+    Private Sub RadioButton15_Enter(sender As Object, e As EventArgs) Handles RadioButton15.Enter
         RadioButton15.Checked = False
         RadioButton16.Checked = False
     End Sub
 
-    Private Sub RadioButton16_Enter(sender As Object, e As EventArgs)
+    Private Sub RadioButton16_Enter(sender As Object, e As EventArgs) Handles RadioButton16.Enter
         RadioButton15.Checked = False
         RadioButton16.Checked = False
     End Sub
@@ -92,7 +100,7 @@ Partial Public Class frmMAIN
 
     End Sub
 
-    Private Sub Button19_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button19_Click_1(sender As Object, e As EventArgs) Handles Button19.Click
 
         Dim RS As SQLiteDataReader
         Dim errMessage As String = ""
@@ -132,7 +140,8 @@ Partial Public Class frmMAIN
 
     End Sub
 
-    Private Sub TextBox_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox14.KeyDown, TextBox15.KeyDown, TextBox17.KeyDown, TextBox16.KeyDown, TextBox19.KeyDown, TextBox18.KeyDown,
+            TextBox21.KeyDown, TextBox20.KeyDown, TextBox31.KeyDown, TextBox25.KeyDown
         If e.KeyData = Keys.Enter Then
             Dim CC As TextBox = sender
             ' Commas are removed first because Val stops reading at the first comma ("1,234" would
@@ -146,7 +155,7 @@ Partial Public Class frmMAIN
     ''' The payment grid is shown only while the button is held down; the MouseUp handler hides it
     ''' again.
     ''' </summary>
-    Private Sub Button20_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Button20_MouseDown(sender As Object, e As MouseEventArgs) Handles Button20.MouseDown
 
         Dim RS As SQLiteDataReader = Nothing
         Dim DT As New DataTable
@@ -207,11 +216,11 @@ Partial Public Class frmMAIN
 
     End Sub
 
-    Private Sub Button20_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub Button20_MouseUp(sender As Object, e As MouseEventArgs) Handles Button20.MouseUp
         DataGridView2.Visible = False
     End Sub
 
-    Private Sub Panel6_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub Panel6_Paint(sender As Object, e As PaintEventArgs) Handles Panel6.Paint
 
     End Sub
 End Class
