@@ -32,7 +32,7 @@ Partial Public Class frmMASTER
     ''' <summary>
     ''' 入金ボタン
     ''' </summary>
-    Private Sub Button19_Click(sender As Object, e As EventArgs)
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
 
         Dim eMsg As String = ""
         Dim lRes As Long = 0
@@ -294,7 +294,7 @@ Partial Public Class frmMASTER
     ''' Columns follow the history query order: 0 date, 1 amount, 2 method, 3 staff. Filling the
     ''' editor from them keys the next save onto this payment.
     ''' </summary>
-    Private Sub DataGridView2_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         With DataGridView2
             If IsDate(.Item(0, .CurrentCell.RowIndex).Value) Then
                 DateTimePicker3.Value = .Item(0, .CurrentCell.RowIndex).Value
@@ -309,7 +309,7 @@ Partial Public Class frmMASTER
     ''' <summary>
     ''' 印刷1
     ''' </summary>
-    Private Sub Button20_Click(sender As Object, e As EventArgs)
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         Dim dlg As New PrintDialog
         Dim pri As System.Drawing.Printing.PaperSize
         Dim prsR As System.Drawing.Printing.PaperKind

@@ -1,12 +1,31 @@
 Partial Public Class frmMASTER
     Inherits Form
 
+    ' 帳票の総合計：PrintPage の呼び出しをまたいで足していく
+    Dim kingaku001 As Double = 0
+    Dim kingaku002 As Double = 0
+    Dim kingaku003 As Double = 0
+    Dim kingaku004 As Double = 0
+    Dim kingaku005 As Double = 0
+    Dim kingaku006 As Double = 0
+    Dim kingaku007 As Double = 0
+    Dim kingaku008 As Double = 0
+    Dim kingaku009 As Double = 0
+    Dim kingaku0010 As Double = 0
+    Dim kingaku0011 As Double = 0
+    Dim kingaku_kei00 As Double = 0
+    Dim kingaku_tax00 As Double = 0
+    Dim kingaku_calc00 As Double = 0
+    Dim genkin00 As Double = 0
+    Dim card00 As Double = 0
+    Dim bank00 As Double = 0
+
     '****************************************************
     ' 印刷文書作成ルーチン（印刷設定はPagesetupDialogから取得）
     '****************************************************
     Private Sub PrintDocument1_PrintPage(ByVal sender As _
                 System.Object, ByVal e As _
-                System.Drawing.Printing.PrintPageEventArgs)
+                System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
         '文字の大きさ
         Dim fnt01 As New Font("ＭＳ　ゴジック", 15)

@@ -37,7 +37,7 @@ Partial Public Class frmMASTER
     ''' the middle, filter settings and daily average on the right. HasMorePages is always False, so
     ''' nothing spills onto a second page.
     ''' </summary>
-    Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
         Dim DakutenFont As System.Drawing.Font = _
                 New System.Drawing.Font("ＭＳ　ゴジック", 15)
         Dim TitleFont As System.Drawing.Font = _
@@ -189,7 +189,7 @@ Partial Public Class frmMASTER
     End Sub
 
 
-    Private Sub Button21_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button21.Click
 
         ' CopyFromScreen copies whatever is on screen at the chart's position. The chart must be
         ' visible and not covered, or the snapshot will not show it.
@@ -236,7 +236,7 @@ Partial Public Class frmMASTER
 
     End Sub
 
-    Private Sub Button22_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button22.Click
 
         If Chart1.Visible = True Then
             Chart1.Visible = False
@@ -244,7 +244,7 @@ Partial Public Class frmMASTER
             Chart1.Visible = True
         End If
     End Sub
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         ' sum_URIAGE runs only once OpenLoad is True. CheckedChanged raised before that does not
         ' recalculate.
         If OpenLoad = True Then
@@ -252,7 +252,7 @@ Partial Public Class frmMASTER
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If OpenLoad = True Then
             Call sum_URIAGE()
         End If
@@ -264,7 +264,7 @@ Partial Public Class frmMASTER
     ''' The referral-fee list is shown while the button is held down and hidden again in
     ''' Button23_MouseUp.
     ''' </summary>
-    Private Sub Button23_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button23_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button23.MouseDown
         Dim ZLCM As String = ""
         Dim ZRCD As Long = Nothing
 
@@ -319,16 +319,16 @@ Partial Public Class frmMASTER
     End Sub
 
 
-    Private Sub Button23_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button23_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button23.MouseUp
         ' A checked CheckBox1 keeps the list open after the button is released.
         If CheckBox1.Checked = True Then Exit Sub
         Me.DataGridView3.Visible = False
     End Sub
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         ' Unchecking hides the list at once. Checking leaves it as it is.
         If CheckBox1.Checked = True Then Exit Sub
         Me.DataGridView3.Visible = False
     End Sub
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
     End Sub
 End Class

@@ -137,12 +137,12 @@ Partial Public Class frmMASTER
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Disposing the form closes it.
         Me.Dispose()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim SScmd As String = ""
         Dim EMSG As String = ""
         Dim Ecode As Long = 0
@@ -243,7 +243,7 @@ Partial Public Class frmMASTER
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         ZDLL.setIniVal("PRT", "HAGAKI", TextBox3.Text)
         ZDLL.setIniVal("COMP", "COMPNAME", TextBox4.Text)
@@ -290,7 +290,7 @@ Partial Public Class frmMASTER
 
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim fDialog As New FontDialog()
 
         fDialog.Font = Me.TextBox3.Font
@@ -314,7 +314,7 @@ Partial Public Class frmMASTER
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         '[OpenFileDialog]オブジェクトの作成
         Dim openFileDialog As New OpenFileDialog()
@@ -341,7 +341,7 @@ Partial Public Class frmMASTER
 
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim fsd As New FolderBrowserDialog
 
         fsd.SelectedPath = ZDLL.getIniVal("FOLDER", "PICT")
@@ -359,7 +359,7 @@ Partial Public Class frmMASTER
         End If
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
         ' Row removal is refused while saving is disabled, so grid edits are only made when they
         ' can be saved.
@@ -374,7 +374,7 @@ Partial Public Class frmMASTER
         DataGridView1.Rows.RemoveAt(Me.DataGridView1.CurrentCell.RowIndex)
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
         ' Each click flips the flag, and the message tells the user which state is now on.
         If USER_ADD = False Then
@@ -385,6 +385,82 @@ Partial Public Class frmMASTER
             MessageBox.Show("新規ユーザ追加モードを解除しました。")
         End If
 
+    End Sub
+
+    Private Sub frmMASTER_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim REC As SQLite.SQLiteDataReader = Nothing
+        Dim EMSG As String = ""
+        Dim Ecode As Long = 0
+
+        ' 設定は Button1 が書き戻すのと同じ ini の値を入れる
+        TextBox4.Text = ZDLL.getIniVal("COMP", "COMPNAME")
+        TextBox7.Text = ZDLL.getIniVal("COMP", "ZIP")
+        TextBox8.Text = ZDLL.getIniVal("COMP", "ADD")
+        TextBox1.Text = ZDLL.getIniVal("COMP", "TEL")
+        TextBox2.Text = ZDLL.getIniVal("COMP", "FAX")
+        TextBox3.Text = ZDLL.getIniVal("PRT", "HAGAKI")
+        TextBox5.Text = ZDLL.getIniVal("COMP", "BANK")
+        TextBox6.Text = ZDLL.getIniVal("COMP", "NUM")
+        TextBox9.Text = ZDLL.getIniVal("RENBAN", "NUM")
+        TextBox10.Text = ZDLL.getIniVal("RENBAN", "HOYO")
+        TextBox11.Text = ZDLL.getIniVal("RENBAN", "TAX")
+        ComboBox2.Text = ZDLL.getIniVal("RENBAN", "K")
+        Label31.Text = ZDLL.getIniVal("FOLDER", "DATA")
+
+        ' マスタの項目を "NN 項目" で並べる（Button3 が番号と名前に分ける）
+        ComboBox1.Items.Clear()
+        If ZDLL.getDataReaderSQLite(CURRENTDB, "SELECT No, 項目 FROM tblINF GROUP BY No, 項目 ORDER BY No;", REC, EMSG, Ecode) Then
+            While REC.Read()
+                ComboBox1.Items.Add(Format(REC(0), "00") & " " & REC(1))
+            End While
+            REC.Close()
+        End If
+
+        Call cmbSET(ComboBox4, "フィールド", "0")
+        Call cmbSET(ComboBox5, "支払", "0")
+        Call cmbSET(ComboBox6, "担当", "0")
+
+        ' 今月の一日から月末まで
+        DateTimePicker1.Value = Format(Now, "yyyy/MM/01")
+        DateTimePicker2.Value = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Month, 1, DateTimePicker1.Value))
+        DateTimePicker3.Value = Now
+
+        ' 認証キー欄は、保存された PW が認証キーと一致する時だけ隠す
+        TextBox12.Visible = (ZDLL.getIniVal("LICENCE", "PW") <> lKey)
+        Button10.Visible = TextBox12.Visible
+
+        ' 売上画面で開いた時は、今月で集計し直す
+        If Panel4.Visible Then Call sum_URIAGE()
+        OpenLoad = True
+    End Sub
+
+    ''' <summary>
+    ''' マスタの一項目（No）を順番どおりに DataGridView1 に出して編集できるようにする。
+    ''' </summary>
+    Public Sub loadDATA(ByVal No As Integer)
+        Dim REC As SQLite.SQLiteDataReader = Nothing
+        Dim EMSG As String = ""
+        Dim Ecode As Long = 0
+        Dim DT As New DataTable
+
+        If Not ZDLL.getDataReaderSQLite(CURRENTDB, "SELECT No, 項目, 内容, 金額, 備考 FROM tblINF WHERE No = @No ORDER BY 順番;", REC, EMSG, Ecode, New SQLite.SQLiteParameter("@No", No)) Then
+            MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        DT.Load(REC, LoadOption.OverwriteChanges)
+        REC.Close()
+
+        ' マスタを出している間は、グリッドのクリックで入金を引かない
+        master_G = True
+        DataGridView1.AllowUserToAddRows = True
+        DataGridView1.DataSource = DT
+        Call gridINI(0)
+        Button3.Enabled = True
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        If ComboBox1.SelectedIndex < 0 Then Exit Sub
+        Call loadDATA(clsZEBRA.Left(ComboBox1.SelectedItem.ToString, 2))
     End Sub
 
 End Class

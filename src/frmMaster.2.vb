@@ -288,7 +288,7 @@ Partial Public Class frmMASTER
         Return "'" & Replace(s, "'", "''") & "'"
     End Function
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Me.SuspendLayout()
         Call URIAGE_VIEW()
         Me.ResumeLayout()
@@ -308,7 +308,7 @@ Partial Public Class frmMASTER
     End Sub
 
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs)
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         ' The key is saved to the INI only on an exact match; otherwise nothing is stored.
         If lKey = TextBox12.Text Then
             MessageBox.Show("お買い上げありがとう御座います。" & vbNewLine & "どうぞご利用下さいませ。m(_ _)m", "認証完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -320,37 +320,37 @@ Partial Public Class frmMASTER
         End If
     End Sub
 
-    Private Sub TextBox12_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub TextBox12_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox12.MouseDoubleClick
         Process.Start("http://www.vendor-downloads.example/modules/wfdownloads/viewcat.php?cid=1")
     End Sub
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         DateTimePicker1.Value = Format(Now, "yyyy-MM-dd")
         DateTimePicker2.Value = Format(Now, "yyyy-MM-dd")
         Call sum_URIAGE()
         Button3.Enabled = False
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Call sum_URIAGE()
         Button3.Enabled = False
     End Sub
 
-    Private Sub ComboBox4_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox4_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedValueChanged
         Call cmbSET(ComboBox3, "フィールド内容", ComboBox4.Text)
     End Sub
 
-    Private Sub ComboBox4_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox4_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectionChangeCommitted
     End Sub
 
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         ComboBox3.Text = ""
         ComboBox4.Text = ""
         CheckBox2.Checked = False
 
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         Dim d1 As Date = Format(Now, "yyyy/MM/01")
         Dim d2 As Date = Format(Now, "yyyy/MM/01")
         ' Adding one month to day 1 and then subtracting one day gives this month's last day,
@@ -363,7 +363,7 @@ Partial Public Class frmMASTER
         Button3.Enabled = False
     End Sub
 
-    Private Sub Button15_Click(sender As Object, e As EventArgs)
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Dim d1 As Date = Format(DateTimePicker1.Value, "yyyy/MM/01")
         Dim d2 As Date = Format(DateTimePicker2.Value, "yyyy/MM/01")
         d1 = DateAdd(DateInterval.Month, -1, d1)
@@ -375,7 +375,7 @@ Partial Public Class frmMASTER
         Button3.Enabled = False
     End Sub
 
-    Private Sub Button16_Click(sender As Object, e As EventArgs)
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         Dim d1 As Date = Format(DateTimePicker1.Value, "yyyy/MM/01")
         Dim d2 As Date = Format(DateTimePicker2.Value, "yyyy/MM/01")
         d1 = DateAdd(DateInterval.Month, 1, d1)
@@ -389,7 +389,7 @@ Partial Public Class frmMASTER
         Button3.Enabled = False
     End Sub
 
-    Private Sub Button17_Click(sender As Object, e As EventArgs)
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         Dim d1 As Date = DateTimePicker1.Value
         Dim d2 As Date = DateTimePicker2.Value
         ' DateAdd moves to the month's last day when the same day does not exist in the target
@@ -402,7 +402,7 @@ Partial Public Class frmMASTER
         Button3.Enabled = False
     End Sub
 
-    Private Sub Button18_Click(sender As Object, e As EventArgs)
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         Dim d1 As Date = DateTimePicker1.Value
         Dim d2 As Date = DateTimePicker2.Value
         d1 = DateAdd(DateInterval.Year, 1, d1)
@@ -414,7 +414,7 @@ Partial Public Class frmMASTER
     End Sub
 
 
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Dim L_STR As String = ""
         Dim L_DB As Long = 0
         Dim RS As SQLiteDataReader = Nothing
