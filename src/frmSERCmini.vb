@@ -97,10 +97,10 @@ Public Class frmSERCmini
             ' an empty string.
             frmHAKA.TextBox3.Text = .Item(1, .CurrentCell.RowIndex).Value & "" '* 遺族名カナ
             frmHAKA.TextBox4.Text = .Item(2, .CurrentCell.RowIndex).Value & "" '* 遺族名
-            frmHAKA.TextBox5.Text = .Item(9, .CurrentCell.RowIndex).Value & "" '* 住所
+            frmHAKA.TextBox5.Text = .Item(8, .CurrentCell.RowIndex).Value & "" '* 住所
             frmHAKA.TextBox6.Text = .Item(10, .CurrentCell.RowIndex).Value & "" '* 携帯
             frmHAKA.TextBox7.Text = .Item(7, .CurrentCell.RowIndex).Value & "" '* 郵便番号
-            frmHAKA.TextBox8.Text = .Item(8, .CurrentCell.RowIndex).Value & "" '* 自宅
+            frmHAKA.TextBox8.Text = .Item(9, .CurrentCell.RowIndex).Value & "" '* 自宅
             ' A null 性別 leaves both radio buttons as they were, while any other unknown value
             ' clears both.
             If Not IsDBNull(.Item(3, .CurrentCell.RowIndex).Value) Then
