@@ -19,6 +19,7 @@ Public Module TestEnv
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>このテストのデータフォルダ</summary>
     Public Folder As String = ""
+    Private actionError As Exception
 
     ''' <summary>テストの本体を UI スレッドで、新しいデータで動かす</summary>
     Public Sub UI(ByVal body As Action)
@@ -40,8 +41,9 @@ Public Module TestEnv
                      Try
                          Fresh()
                          body()
+                         If actionError IsNot Nothing Then err = actionError
                      Catch ex As Exception
-                         err = ex
+                         err = If(actionError, ex)
                      Finally
                          Try
                              CloseAll()
@@ -95,7 +97,15 @@ Public Module TestEnv
                 Dim act As Action(Of Form) = pending(0).Value
                 pending.RemoveAt(0)
                 If IsMessageBox(f) Then Messages.Add(MessageText(f))
-                act(f)
+                ' タイマーの処理を終えてから実行する（その中で開くダイアログにもタイマーが答える）
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 act(f)
+                                             Catch ex As Exception
+                                                 If actionError Is Nothing Then actionError = ex
+                                                 f.Close()
+                                             End Try
+                                         End Sub))
                 Exit Sub
             End If
         Next
@@ -112,6 +122,7 @@ Public Module TestEnv
     Private Sub Fresh()
         Messages.Clear()
         pending.Clear()
+        actionError = Nothing
         If ticker Is Nothing Then
             ticker = New System.Windows.Forms.Timer With {.Interval = 50}
             ticker.Start()
@@ -151,7 +162,7 @@ Public Module TestEnv
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             f.Dispose()
         Next
-        Dim forms As Object = ClientManager.My.MyProject.Forms
+        Dim forms As Object = Global.ClientManager.My.MyProject.Forms
         For Each p As PropertyInfo In forms.GetType().GetProperties()
             If p.CanWrite AndAlso GetType(Form).IsAssignableFrom(p.PropertyType) Then
                 Dim fi As FieldInfo = forms.GetType().GetField("m_" & p.Name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
@@ -161,7 +172,7 @@ Public Module TestEnv
         Application.DoEvents()
     End Sub
 
-    ''' <summary>テスト用の SQL（値は引数で渡す）。一行目一列目を返す</summary>
+XX（値は引数で渡す）。一行目一列目を返す</summary>
     Public Function SQL(ByVal text As String, ParamArray params() As SQLiteParameter) As Object
         Dim rd As SQLiteDataReader = Nothing
         Dim msg As String = ""
@@ -171,6 +182,11 @@ Public Module TestEnv
         If rd.Read() AndAlso rd.FieldCount > 0 Then v = rd(0)
         rd.Close()
         Return v
+    End Function
+
+    ''' <summary>プログラムの既定のフォーム（frmMAINMENU.Show() などが使うもの）</summary>
+    Public Function Forms() As Global.ClientManager.My.MyProject.MyForms
+        Return Global.ClientManager.My.MyProject.Forms
     End Function
 
     Public Function P(ByVal name As String, ByVal value As Object) As SQLiteParameter
