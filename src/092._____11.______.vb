@@ -15,7 +15,7 @@ Partial Public Class frmSERCHE
     Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox6 As System.Windows.Forms.CheckBox
 
-    Private Sub frmSERCHE_Load(sender As Object, e As EventArgs)
+    Private Sub frmSERCHE_Load(sender As Object, e As EventArgs) Handles Me.Load
         'クエリにより呼ばれた場合は読み込まない
         If CheckBox1.Checked = False And CALL_FRM = "" Then
             ' The default range runs from the first of the month one year back to the day before
@@ -388,6 +388,29 @@ Partial Public Class frmSERCHE
         End If
         Return "'" & Replace(v, "'", "''") & "'"
     End Function
+
+    ''' <summary>
+    ''' 一覧の列の幅と寄せ（読み込みのたびに）。出席の4列（25～28）のほかは読み取り専用
+    ''' </summary>
+    Private Sub iniGRID()
+        Dim W() As Integer = {80, 90, 100, 60, 80, 70, 200, 100, 100, 100, 100, 60, 100, 110, 90, 40, 70, 70, 50, 50, 60, 60, 50, 40, 40, 50, 50, 50, 50, 100, 60, 110, 40, 90, 50, 70}
+        With DataGridView1
+            For i As Integer = 0 To .ColumnCount - 1
+                If i < W.Length Then .Columns(i).Width = W(i)
+                .Columns(i).ReadOnly = Not (i > 24 And i < 29)
+                Select Case .Columns(i).Name
+                    Case "紹介料", "納骨金額"
+                        .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                        .Columns(i).DefaultCellStyle.Format = "#,##0"
+                    Case "享年", "残り日数", "納骨期間年数"
+                        .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                        .Columns(i).DefaultCellStyle.Format = "0"
+                    Case "四十九日出席", "百箇日出席", "一周忌出席", "三回忌出席"
+                        .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                End Select
+            Next
+        End With
+    End Sub
 
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' seliY holds the column index and seliX holds the row index.
