@@ -227,7 +227,7 @@ Partial Public Class frmSERCHE
                     wST &= " AND tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] = '" & Replace(ComboBox3.Text, "'", "''") & "'"
                 Else
                     If CheckBox2.Checked Then
-                        wST &= " AND tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] LIKE '%" & Replace(ComboBox3.Text, "'", "''") & "'"
+                        wST &= " AND tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] LIKE '%" & Replace(ComboBox3.Text, "'", "''") & "%'"
                     Else
                         wST &= " AND tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] = '" & Replace(ComboBox3.Text, "'", "''") & "'"
                     End If
@@ -243,7 +243,7 @@ Partial Public Class frmSERCHE
                     wST &= "      tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] = '" & Replace(ComboBox3.Text, "'", "''") & "'"
                 Else
                     If CheckBox2.Checked Then
-                        wST &= "  tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] LIKE '%" & Replace(ComboBox3.Text, "'", "''") & "'"
+                        wST &= "  tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] LIKE '%" & Replace(ComboBox3.Text, "'", "''") & "%'"
                     Else
                         wST &= "  tblUKETUKE.[" & Replace(ComboBox2.Text, "]", "]]") & "] = '" & Replace(ComboBox3.Text, "'", "''") & "'"
                     End If
@@ -390,14 +390,13 @@ Partial Public Class frmSERCHE
     End Function
 
     ''' <summary>
-    ''' 一覧の列の幅と寄せ（読み込みのたびに）。出席の4列（25～28）のほかは読み取り専用
+    ''' 一覧の列の幅と寄せ（読み込みのたびに）。一覧は読み取り専用で、出席の4列（25～28）は CellClick が切り替える
     ''' </summary>
     Private Sub iniGRID()
         Dim W() As Integer = {80, 90, 100, 60, 80, 70, 200, 100, 100, 100, 100, 60, 100, 110, 90, 40, 70, 70, 50, 50, 60, 60, 50, 40, 40, 50, 50, 50, 50, 100, 60, 110, 40, 90, 50, 70}
         With DataGridView1
             For i As Integer = 0 To .ColumnCount - 1
                 If i < W.Length Then .Columns(i).Width = W(i)
-                .Columns(i).ReadOnly = Not (i > 24 And i < 29)
                 Select Case .Columns(i).Name
                     Case "紹介料", "納骨金額"
                         .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -86,9 +86,10 @@ Partial Class frmSERCHE
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView1.Location = New System.Drawing.Point(12, 148)
         Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.RowTemplate.Height = 21
         Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridView1.Size = New System.Drawing.Size(1160, 601)
+        Me.DataGridView1.Size = New System.Drawing.Size(1160, 480)
         Me.DataGridView1.TabIndex = 0
         '
         'Label1
@@ -546,7 +547,7 @@ Partial Class frmSERCHE
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackgroundImage = Global.ClientManager.My.Resources.Resources.back
-        Me.ClientSize = New System.Drawing.Size(1184, 761)
+        Me.ClientSize = New System.Drawing.Size(1184, 640)
         Me.Controls.Add(Me.Button6)
         Me.Controls.Add(Me.Button12)
         Me.Controls.Add(Me.GroupBox1)
