@@ -172,7 +172,7 @@ Public Module TestEnv
         Application.DoEvents()
     End Sub
 
-XX（値は引数で渡す）。一行目一列目を返す</summary>
+    ''' <summary>SQL を実行する（値は引数で渡す）。一行目一列目を返す</summary>
     Public Function SQL(ByVal text As String, ParamArray params() As SQLiteParameter) As Object
         Dim rd As SQLiteDataReader = Nothing
         Dim msg As String = ""
