@@ -185,7 +185,7 @@ Public Module TestEnv
     End Function
 
     ''' <summary>プログラムの既定のフォーム（frmMAINMENU.Show() などが使うもの）</summary>
-    Public Function Forms() As Global.ClientManager.My.MyProject.MyForms
+    Friend Function Forms() As Global.ClientManager.My.MyProject.MyForms
         Return Global.ClientManager.My.MyProject.Forms
     End Function
 
