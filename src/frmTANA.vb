@@ -43,7 +43,7 @@ Public Class frmTANA
             If r >= 0 And c >= 0 Then
                 With DataGridView1(c, r)
                     If .Value & "" <> "" Then .Value &= vbCrLf
-                    .Value &= rd("遺族名") & " 様" & vbCrLf & rd("名前")
+                    .Value &= rd("遺族名") & " 様（" & rd("名前") & "）"
                 End With
             End If
         End While
