@@ -172,7 +172,7 @@ Public Module TestEnv
         Application.DoEvents()
     End Sub
 
-XX（値は引数で渡す）。一行目一列目を返す</summary>
+    ''' <summary>SQL を実行する（値は引数で渡す）。一行目一列目を返す</summary>
     Public Function SQL(ByVal text As String, ParamArray params() As SQLiteParameter) As Object
         Dim rd As SQLiteDataReader = Nothing
         Dim msg As String = ""
@@ -185,7 +185,7 @@ XX（値は引数で渡す）。一行目一列目を返す</summary>
     End Function
 
     ''' <summary>プログラムの既定のフォーム（frmMAINMENU.Show() などが使うもの）</summary>
-    Public Function Forms() As Global.ClientManager.My.MyProject.MyForms
+    Friend Function Forms() As Global.ClientManager.My.MyProject.MyForms
         Return Global.ClientManager.My.MyProject.Forms
     End Function
 
