@@ -97,15 +97,19 @@ Public Module TestEnv
                 Dim act As Action(Of Form) = pending(0).Value
                 pending.RemoveAt(0)
                 If IsMessageBox(f) Then Messages.Add(MessageText(f))
-                ' タイマーの処理を終えてから実行する（その中で開くダイアログにもタイマーが答える）
-                f.BeginInvoke(New Action(Sub()
-                                             Try
-                                                 act(f)
-                                             Catch ex As Exception
-                                                 If actionError Is Nothing Then actionError = ex
-                                                 f.Close()
-                                             End Try
-                                         End Sub))
+                ' 別のタイマーで実行する：このタイマーはその中で開くダイアログにも答えられる。
+                ' （BeginInvoke は実行コンテキストを戻すので、ログインした利用者が消える）
+                Dim once As New System.Windows.Forms.Timer With {.Interval = 1}
+                AddHandler once.Tick, Sub()
+                                          once.Dispose()
+                                          Try
+                                              act(f)
+                                          Catch ex As Exception
+                                              If actionError Is Nothing Then actionError = ex
+                                              f.Close()
+                                          End Try
+                                      End Sub
+                once.Start()
                 Exit Sub
             End If
         Next
