@@ -449,6 +449,9 @@ Partial Public Class frmSERCHE
                 .LoadDATA(DataGridView1(0, DataGridView1.CurrentCell.RowIndex).Value)
             End If
         End With
+        ' Shown by ShowDialog, the list must end through DialogResult: Mono enables the forms the
+        ' dialog disabled again only then, not when the dialog is only hidden.
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 
@@ -463,6 +466,7 @@ Partial Public Class frmSERCHE
             CALL_FRM = ""
             frmMAINMENU.Show()
         End If
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 End Class

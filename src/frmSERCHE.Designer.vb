@@ -132,6 +132,7 @@ Partial Class frmSERCHE
         '
         'ComboBox5
         '
+        Me.ComboBox5.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox5.FormattingEnabled = True
         Me.ComboBox5.Location = New System.Drawing.Point(398, 15)
         Me.ComboBox5.Name = "ComboBox5"
