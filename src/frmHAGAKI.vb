@@ -3,6 +3,8 @@ Public Class frmHAGAKI
     '印刷中の行
     Private PG As Integer
     Private KIND As String = ""
+    '1mm（印刷の単位は 1/100 インチ）
+    Private Const MM As Single = 100 / 25.4
 
     Private Sub frmHAGAKI_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Me.Visible = False Then Exit Sub
@@ -32,7 +34,6 @@ Public Class frmHAGAKI
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim r As DataRow = dtIO.Rows(PG)
         Dim g As Graphics = e.Graphics
-        g.PageUnit = GraphicsUnit.Millimeter
         Using f8 As New Font(PET.葉書, 8), f12 As New Font(PET.葉書, 12), f14 As New Font(PET.葉書, 14), f20 As New Font(PET.葉書, 20)
             '郵便番号（枠の位置）
             Dim zip As String = Replace(r("郵便番号") & "", "-", "")
@@ -48,13 +49,13 @@ Public Class frmHAGAKI
             TATE(g, frmSERCHE.KANSUJI(PET.住所), f8, 18, 70, 120)
             TATE(g, PET.屋号, f12, 12, 76, 140)
             TATE(g, "電話　" & frmSERCHE.KANSUJI(PET.電話), f8, 6, 76, 140)
-            g.DrawString(PET.郵便番号, f8, Brushes.Black, 6, 130)
+            g.DrawString(PET.郵便番号, f8, Brushes.Black, 6 * MM, 130 * MM)
         End Using
         PG += 1
         e.HasMorePages = PG < dtIO.Rows.Count
     End Sub
 
-    ''' <summary>縦書き：一字ずつ x を中心に下へ。yMax を越えたら左の行へ続ける</summary>
+    ''' <summary>縦書き：一字ずつ x を中心に下へ（mm）。yMax を越えたら左の行へ続ける</summary>
     Private Sub TATE(ByVal g As Graphics, ByVal s As String, ByVal f As Font, ByVal x As Single, ByVal y As Single, ByVal yMax As Single)
         Dim h As Single = f.SizeInPoints * 25.4 / 72
         Dim y0 As Single = y
@@ -66,7 +67,7 @@ Public Class frmHAGAKI
                     Case "（"c, "("c : c = "︵"c
                     Case "）"c, ")"c : c = "︶"c
                 End Select
-                g.DrawString(c, f, Brushes.Black, x, y, sf)
+                g.DrawString(c, f, Brushes.Black, x * MM, y * MM, sf)
                 y += h
             Next
         End Using
