@@ -47,9 +47,10 @@ Partial Public Class frmMAIN
     '‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾
     '読込み処理
     '‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾
-    Private Sub frmMAIN_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmMAIN_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         ' Activated runs on every activation, so START_CTL and the move to TextBox4 repeat each
-        ' time the form comes forward.
+        ' time the form comes forward. Shown also runs it once: without a window manager Mono
+        ' raises no Activated.
         START_CTL()
 
         ' 最初にレイアウト処理を終える

@@ -179,12 +179,12 @@ Partial Public Class frmMAIN
             U.永代供養OP = "法要後"
         End If
 
-        ' The arrays get RowCount + 1 slots, but only grid rows 0 to RowCount - 2 are copied, so
-        ' the last grid row is never stored. With RowCount = 4 that gives 5 slots and rows 0–2
-        ' filled; the unused trailing slots stay Nothing.
+        ' The arrays get RowCount + 1 slots and every grid row is copied (the grid has no new-row
+        ' line). With RowCount = 4 that gives 5 slots and rows 0–3 filled; the trailing slot
+        ' stays Nothing.
         ReDim U.オプション(DataGridView1.RowCount)
         ReDim U.オプション価格(DataGridView1.RowCount)
-        For I As Integer = 1 To DataGridView1.RowCount - 1
+        For I As Integer = 1 To DataGridView1.RowCount
             U.オプション(I - 1) = DataGridView1.Item(1, I - 1).Value
             ' Commas are stripped from column 3 before storing. Concatenating "" turns a Nothing
             ' result into an empty string.

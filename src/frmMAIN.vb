@@ -64,7 +64,7 @@ Partial Public Class frmMAIN
     End Function
 
     Private Function KINGAKU(ByVal C As Control) As Boolean
-        Return {TextBox14, TextBox15, TextBox16, TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox22, TextBox23, TextBox24, TextBox25, TextBox26, TextBox31, TextBox40}.Contains(C)
+        Return New Control() {TextBox14, TextBox15, TextBox16, TextBox17, TextBox18, TextBox19, TextBox20, TextBox21, TextBox22, TextBox23, TextBox24, TextBox25, TextBox26, TextBox31, TextBox40}.Contains(C)
     End Function
 
     Private Function getVAL(ByVal C As Control) As Object
