@@ -75,7 +75,7 @@ Partial Public Class frmMAIN
             If C Is DateTimePicker10 OrElse C Is DateTimePicker11 OrElse C Is DateTimePicker12 Then Return Format(D, "yyyy-MM-dd")
             Return Format(D, "yyyy-MM-dd HH:mm")
         End If
-        If KINGAKU(C) Then Return CLng(Val(Replace(C.Text, ",", "")))
+        If KINGAKU(C) Then Return If(C.Text = "", DBNull.Value, CLng(Val(Replace(C.Text, ",", ""))))
         Return C.Text
     End Function
 
@@ -163,7 +163,7 @@ Partial Public Class frmMAIN
             ElseIf TypeOf C Is DateTimePicker Then
                 DirectCast(C, DateTimePicker).Value = Now
             End If
-            CLR(C)
+            If TypeOf C Is Panel OrElse TypeOf C Is GroupBox Then CLR(C)
         Next
     End Sub
 
