@@ -199,6 +199,8 @@ Partial Public Class frmMAIN
         frmMAP.user_add = Trim(TextBox8.Text)
 
         frmMAP.ShowDialog()
+        ' frmMAP disposes itself to close; Mono then leaves this form disabled.
+        Enabled = True
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -75,6 +75,7 @@ Partial Public Class frmMAIN
             If C Is DateTimePicker10 OrElse C Is DateTimePicker11 OrElse C Is DateTimePicker12 Then Return Format(D, "yyyy-MM-dd")
             Return Format(D, "yyyy-MM-dd HH:mm")
         End If
+        If TypeOf C Is MaskedTextBox AndAlso DirectCast(C, MaskedTextBox).MaskedTextProvider.AssignedEditPositionCount = 0 Then Return ""
         If KINGAKU(C) Then Return If(C.Text = "", DBNull.Value, CLng(Val(Replace(C.Text, ",", ""))))
         Return C.Text
     End Function
@@ -231,6 +232,9 @@ Partial Public Class frmMAIN
         DataGridView1.DataSource = DT
         If DataGridView1.ColumnCount < 4 Then Exit Sub
         With DataGridView1
+            ' Mono draws no cell text in the designer's cell font under a Japanese locale; the grid's
+            ' own font is the same face on Windows.
+            .DefaultCellStyle.Font = .Font
             .Columns(0).Width = 40
             .Columns(1).Width = 170
             .Columns(2).Width = 40
@@ -327,10 +331,20 @@ Partial Public Class frmMAIN
     '‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         SetTYPE()
+        'A4 横向き
+        For Each PS As PaperSize In PrintDocument1.PrinterSettings.PaperSizes
+            If PS.Kind = PaperKind.A4 Then PrintDocument1.DefaultPageSettings.PaperSize = PS
+        Next
+        PrintDocument1.DefaultPageSettings.Landscape = True
+        PrintDocument1.DocumentName = "受付票の印刷"
         Using PPD As New PrintPreviewDialog
             PPD.Document = PrintDocument1
-            PPD.Width = 900
-            PPD.Height = 900
+            PPD.SetBounds(0, 0, 900, 700)
+            ' Mono's preview toolbar (a ToolBar; Windows has a ToolStrip) only logs its print button, and
+            ' the preview leaves its own controller on the document.
+            For Each C As Control In PPD.Controls
+                If TypeOf C Is ToolBar Then AddHandler DirectCast(C, ToolBar).ButtonClick, Sub(s, a) If a.Button.Tag IsNot Nothing AndAlso a.Button.Tag.Equals(0) Then PrintDocument1.PrintController = New StandardPrintController : PrintDocument1.Print()
+            Next
             PPD.ShowDialog()
         End Using
     End Sub
@@ -356,6 +370,8 @@ Partial Public Class frmMAIN
     'メモ・法要出席・納骨棚・画像検索
     '‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾‾
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        ' The designer parks the panel at Panel3's corner.
+        memo.Location = New System.Drawing.Point(60, 60)
         memo.Visible = Not memo.Visible
     End Sub
 

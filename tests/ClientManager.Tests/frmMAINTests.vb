@@ -305,11 +305,12 @@ Public Class frmMAINTests
                Dim seen As String = Nothing
                WhenShown("frmMAP", Sub(m)
                                        seen = DirectCast(m, frmMAP).user_add
-                                       m.Close()
+                                       DirectCast(m, frmMAP).Button1.PerformClick()
                                    End Sub)
                f.Button4.PerformClick()
                WaitPending()
                Assert.Equal("東京都新宿区", seen)
+               Assert.True(f.Enabled)
            End Sub)
     End Sub
 
