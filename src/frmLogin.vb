@@ -276,7 +276,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        If My.Application.OpenForms("splashscreen1") IsNot Nothing Then
+        If My.Application.OpenForms("SplashScreen1") IsNot Nothing Then
             End
         Else
             C_USER = False

@@ -1,0 +1,78 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>J1 と J34：プログラムそのものを起動し、利用者のように画面を押す（xwininfo と xdotool）</summary>
+Public Class StartTests
+
+    Private Shared Function Shell(ByVal cmd As String) As String
+        Dim si As New ProcessStartInfo("bash", "-c """ & cmd.Replace("""", "\""") & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8}
+        Using pr As Process = Process.Start(si)
+            Dim out As String = pr.StandardOutput.ReadToEnd()
+            pr.WaitForExit()
+            Return out
+        End Using
+    End Function
+
+    ''' <summary>画面の木で、section の行より後にある pattern の窓の中心を待って返す</summary>
+    Private Shared Function Find(ByVal section As String, ByVal pattern As String) As Point
+        Dim limit As Date = Now.AddSeconds(60)
+        Do
+            Dim inSection As Boolean = (section = "")
+            For Each line As String In Shell("LANG=C.UTF-8 xwininfo -root -tree").Split(ControlChars.Lf)
+                If Not inSection Then
+                    inSection = Regex.IsMatch(line, section)
+                    If Not inSection Then Continue For
+                End If
+                Dim m As Match = Regex.Match(line, "\(\)\s+(\d+)x(\d+)\+-?\d+\+-?\d+\s+\+(-?\d+)\+(-?\d+)")
+                If m.Success AndAlso Regex.IsMatch(line, pattern) Then
+                    Return New Point(CInt(m.Groups(3).Value) + CInt(m.Groups(1).Value) \ 2, CInt(m.Groups(4).Value) + CInt(m.Groups(2).Value) \ 2)
+                End If
+            Next
+            Threading.Thread.Sleep(300)
+        Loop While Now < limit
+        Throw New TimeoutException("window not found: " & pattern)
+    End Function
+
+    Private Shared Sub Click(ByVal p As Point, Optional ByVal typed As String = "")
+        Threading.Thread.Sleep(500)
+        Shell("xdotool mousemove " & p.X & " " & p.Y & " click 1" & If(typed = "", "", " key ctrl+a type " & typed))
+    End Sub
+
+    Private Shared Function Start() As Process
+        Return Process.Start(New ProcessStartInfo("mono", "ClientManager.exe") With {
+            .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory, .UseShellExecute = False})
+    End Function
+
+    <Fact>
+    Public Sub J1_J34_SplashThenLoginAndCancelEndsTheProgram()
+        UI(Sub()
+               Dim pr As Process = Start()
+               Try
+                   Find("", """Version 1\.00""")
+                   Dim cancel As Point = Find("^\s+0x\w+ ""ログイン"": \(\)", """キャンセル""")
+                   Click(cancel)
+                   Assert.True(pr.WaitForExit(20000))
+               Finally
+                   If Not pr.HasExited Then pr.Kill()
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J1_J34_AdminLogsInAndTheMenuCloseButtonEndsTheProgram()
+        UI(Sub()
+               Dim pr As Process = Start()
+               Try
+                   Const LOGIN As String = "^\s+0x\w+ ""ログイン"": \(\)"
+                   Click(Find(LOGIN, "\(\)\s+\d+x\d+\+105\+"), "admin")
+                   Click(Find(LOGIN, "\(\)\s+\d+x\d+\+101\+"), "admin")
+                   Click(Find(LOGIN, """ログイン"": \(\)\s+\d+x\d+\+103\+"))
+                   Find("", """管理者モードでログイン中""")
+                   Click(Find("""メインメニュー""", "\(\)\s+65x\d+\+851\+"))
+                   Assert.True(pr.WaitForExit(20000))
+               Finally
+                   If Not pr.HasExited Then pr.Kill()
+               End Try
+           End Sub)
+    End Sub
+End Class
