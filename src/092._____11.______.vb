@@ -403,7 +403,6 @@ Partial Public Class frmSERCHE
                         .Columns(i).DefaultCellStyle.Format = "#,##0"
                     Case "享年", "残り日数", "納骨期間年数"
                         .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                        .Columns(i).DefaultCellStyle.Format = "0"
                     Case "四十九日出席", "百箇日出席", "一周忌出席", "三回忌出席"
                         .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 End Select
