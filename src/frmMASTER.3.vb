@@ -59,7 +59,7 @@ Partial Public Class frmMASTER
         strSQL = strSQL & "  受付ID='" & Replace(UKEID, "'", "''") & "'"
         ' Seconds are written as 00 here and in the insert, so the delete matches the stored row
         ' to the minute.
-        strSQL = strSQL & "  and 入金日時='" & Format(DateTimePicker3.Value, "yyyy-MM-dd hh:mm:00") & "'"
+        strSQL = strSQL & "  and 入金日時='" & Format(DateTimePicker3.Value, "yyyy-MM-dd HH:mm:00") & "'"
         strSQL = strSQL & "  and 支払い方法='" & Replace(ComboBox5.Text, "'", "''") & "'"
         If Not ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, myDR, eMsg, lRes) Then
             'エラー時の処理
@@ -86,7 +86,7 @@ Partial Public Class frmMASTER
             strSQL = strSQL & "  )"
             strSQL = strSQL & " SELECT"
             strSQL = strSQL & "'" & Replace(TextBox30.Text, "'", "''") & "' AS 受付ID,"
-            strSQL = strSQL & "'" & Format(DateTimePicker3.Value, "yyyy-MM-dd hh:mm:00") & "' AS 入金日時,"
+            strSQL = strSQL & "'" & Format(DateTimePicker3.Value, "yyyy-MM-dd HH:mm:00") & "' AS 入金日時,"
             If IsNumeric(TextBox25.Text) Then
                 strSQL = strSQL & Val(Replace(TextBox33.Text, ",", "")) & " AS 入金額,"
             Else
@@ -340,7 +340,6 @@ Partial Public Class frmMASTER
         ppd.StartPosition = FormStartPosition.CenterParent
         ppd.SetBounds(0, 0, 800, 600)
         LIST_P = 0
-        All_PAGE = 0
         It_PAGE = 0
 
         ppd.Document = PrintDocument1

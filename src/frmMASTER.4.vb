@@ -389,12 +389,12 @@ Partial Public Class frmMASTER
             '合計
             kin_kei = kin_dai + kin_tai + kin_dou + kin_gen + kin_hi + kin_kot + kin_hen + kin_eit + kin_nou + kin_tsu
             '消費税
-            kin_zei = Int(kin_kei * 0.05)
+            kin_zei = Int(kin_kei * Val(PET.消費税))
             '過不足
             kin_tot = kin_kei + kin_zei - kin_uke
 
-            ' The tax above is 5% of the row total rounded down by Int, and the balance is total
-            ' plus tax minus received. A total of 12,345 gives tax 617 (617.25 floored). With
+            ' The tax above is the set rate (PET.消費税) of the row total rounded down by Int, and
+            ' the balance is total plus tax minus received. At 0.05, 12,345 gives tax 617 (617.25 floored). With
             ' 10,000 received, the balance is 2,962: positive means still owed, negative means
             ' overpaid. NO is the row's 1-based position in the whole grid, not within the page,
             ' so row index 41 prints as No:0042.
@@ -561,8 +561,8 @@ Partial Public Class frmMASTER
 
             kin_uke_tmp = kin_uke_tmp + kin_uke
             kin_kei_tmp = kin_kei_tmp + kin_kei
-            ' The tax subtotal is the sum of each row's floored tax, not 5% of the summed total.
-            ' Two rows of 10 give tax 0 each and a subtotal of 0, while 5% of 20 would be 1.
+            ' The tax subtotal is the sum of each row's floored tax, not the rate of the summed total.
+            ' Two rows of 10 at 0.05 give tax 0 each and a subtotal of 0, while 5% of 20 would be 1.
             kin_zei_tmp = kin_zei_tmp + kin_zei
             kin_tot_tmp = kin_tot_tmp + kin_tot
 

@@ -242,20 +242,20 @@ Partial Class frmMASTER
         Me.DataGridView1.Location = New System.Drawing.Point(12, 44)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.RowTemplate.Height = 21
-        Me.DataGridView1.Size = New System.Drawing.Size(1236, 360)
+        Me.DataGridView1.Size = New System.Drawing.Size(1236, 250)
         Me.DataGridView1.TabIndex = 7
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(12, 420)
+        Me.Label2.Location = New System.Drawing.Point(12, 308)
         Me.Label2.Name = "Label2"
         Me.Label2.TabIndex = 8
         Me.Label2.Text = "屋号"
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(100, 416)
+        Me.TextBox4.Location = New System.Drawing.Point(100, 304)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(260, 19)
         Me.TextBox4.TabIndex = 9
@@ -263,14 +263,14 @@ Partial Class frmMASTER
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(12, 446)
+        Me.Label3.Location = New System.Drawing.Point(12, 334)
         Me.Label3.Name = "Label3"
         Me.Label3.TabIndex = 10
         Me.Label3.Text = "郵便番号"
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(100, 442)
+        Me.TextBox7.Location = New System.Drawing.Point(100, 330)
         Me.TextBox7.Mask = "000-0000"
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.Size = New System.Drawing.Size(80, 19)
@@ -279,14 +279,14 @@ Partial Class frmMASTER
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(12, 472)
+        Me.Label4.Location = New System.Drawing.Point(12, 360)
         Me.Label4.Name = "Label4"
         Me.Label4.TabIndex = 12
         Me.Label4.Text = "住所"
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(100, 468)
+        Me.TextBox8.Location = New System.Drawing.Point(100, 356)
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.Size = New System.Drawing.Size(400, 19)
         Me.TextBox8.TabIndex = 13
@@ -294,14 +294,14 @@ Partial Class frmMASTER
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(12, 498)
+        Me.Label5.Location = New System.Drawing.Point(12, 386)
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 14
         Me.Label5.Text = "電話"
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(100, 494)
+        Me.TextBox1.Location = New System.Drawing.Point(100, 382)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(150, 19)
         Me.TextBox1.TabIndex = 15
@@ -309,14 +309,14 @@ Partial Class frmMASTER
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(12, 524)
+        Me.Label6.Location = New System.Drawing.Point(12, 412)
         Me.Label6.Name = "Label6"
         Me.Label6.TabIndex = 16
         Me.Label6.Text = "FAX"
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(100, 520)
+        Me.TextBox2.Location = New System.Drawing.Point(100, 408)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(150, 19)
         Me.TextBox2.TabIndex = 17
@@ -324,14 +324,14 @@ Partial Class frmMASTER
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(12, 550)
+        Me.Label7.Location = New System.Drawing.Point(12, 438)
         Me.Label7.Name = "Label7"
         Me.Label7.TabIndex = 18
         Me.Label7.Text = "銀行"
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(100, 546)
+        Me.TextBox5.Location = New System.Drawing.Point(100, 434)
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.Size = New System.Drawing.Size(260, 19)
         Me.TextBox5.TabIndex = 19
@@ -339,14 +339,14 @@ Partial Class frmMASTER
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(12, 576)
+        Me.Label8.Location = New System.Drawing.Point(12, 464)
         Me.Label8.Name = "Label8"
         Me.Label8.TabIndex = 20
         Me.Label8.Text = "口座"
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(100, 572)
+        Me.TextBox6.Location = New System.Drawing.Point(100, 460)
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.Size = New System.Drawing.Size(260, 19)
         Me.TextBox6.TabIndex = 21
@@ -354,14 +354,14 @@ Partial Class frmMASTER
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(560, 420)
+        Me.Label9.Location = New System.Drawing.Point(560, 308)
         Me.Label9.Name = "Label9"
         Me.Label9.TabIndex = 22
         Me.Label9.Text = "受付ID識別"
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(660, 416)
+        Me.TextBox9.Location = New System.Drawing.Point(660, 304)
         Me.TextBox9.Name = "TextBox9"
         Me.TextBox9.Size = New System.Drawing.Size(80, 19)
         Me.TextBox9.TabIndex = 23
@@ -369,14 +369,14 @@ Partial Class frmMASTER
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(560, 446)
+        Me.Label10.Location = New System.Drawing.Point(560, 334)
         Me.Label10.Name = "Label10"
         Me.Label10.TabIndex = 24
         Me.Label10.Text = "法要日数調整"
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(660, 442)
+        Me.TextBox10.Location = New System.Drawing.Point(660, 330)
         Me.TextBox10.Name = "TextBox10"
         Me.TextBox10.Size = New System.Drawing.Size(80, 19)
         Me.TextBox10.TabIndex = 25
@@ -384,14 +384,14 @@ Partial Class frmMASTER
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(560, 472)
+        Me.Label11.Location = New System.Drawing.Point(560, 360)
         Me.Label11.Name = "Label11"
         Me.Label11.TabIndex = 26
         Me.Label11.Text = "消費税率"
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(660, 468)
+        Me.TextBox11.Location = New System.Drawing.Point(660, 356)
         Me.TextBox11.Name = "TextBox11"
         Me.TextBox11.Size = New System.Drawing.Size(80, 19)
         Me.TextBox11.TabIndex = 27
@@ -399,7 +399,7 @@ Partial Class frmMASTER
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(560, 498)
+        Me.Label12.Location = New System.Drawing.Point(560, 386)
         Me.Label12.Name = "Label12"
         Me.Label12.TabIndex = 28
         Me.Label12.Text = "税計算"
@@ -408,7 +408,7 @@ Partial Class frmMASTER
         '
         Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox2.FormattingEnabled = True
-        Me.ComboBox2.Location = New System.Drawing.Point(660, 494)
+        Me.ComboBox2.Location = New System.Drawing.Point(660, 382)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.Size = New System.Drawing.Size(120, 20)
         Me.ComboBox2.TabIndex = 29
@@ -417,21 +417,21 @@ Partial Class frmMASTER
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(560, 524)
+        Me.Label13.Location = New System.Drawing.Point(560, 412)
         Me.Label13.Name = "Label13"
         Me.Label13.TabIndex = 30
         Me.Label13.Text = "葉書フォント"
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(660, 520)
+        Me.TextBox3.Location = New System.Drawing.Point(660, 408)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.Size = New System.Drawing.Size(200, 19)
         Me.TextBox3.TabIndex = 31
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(866, 517)
+        Me.Button4.Location = New System.Drawing.Point(866, 405)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(100, 26)
         Me.Button4.TabIndex = 32
@@ -440,7 +440,7 @@ Partial Class frmMASTER
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(660, 548)
+        Me.Button5.Location = New System.Drawing.Point(660, 436)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(150, 26)
         Me.Button5.TabIndex = 33
@@ -449,7 +449,7 @@ Partial Class frmMASTER
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(816, 548)
+        Me.Button6.Location = New System.Drawing.Point(816, 436)
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(150, 26)
         Me.Button6.TabIndex = 34
@@ -459,7 +459,7 @@ Partial Class frmMASTER
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(560, 582)
+        Me.Label14.Location = New System.Drawing.Point(560, 470)
         Me.Label14.Name = "Label14"
         Me.Label14.TabIndex = 35
         Me.Label14.Text = "データファイル"
@@ -467,14 +467,14 @@ Partial Class frmMASTER
         'Label31
         '
         Me.Label31.AutoSize = True
-        Me.Label31.Location = New System.Drawing.Point(660, 582)
+        Me.Label31.Location = New System.Drawing.Point(660, 470)
         Me.Label31.Name = "Label31"
         Me.Label31.TabIndex = 36
         Me.Label31.Text = ""
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(660, 606)
+        Me.Button1.Location = New System.Drawing.Point(660, 494)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(150, 26)
         Me.Button1.TabIndex = 37
@@ -484,21 +484,21 @@ Partial Class frmMASTER
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(1000, 420)
+        Me.Label15.Location = New System.Drawing.Point(1000, 308)
         Me.Label15.Name = "Label15"
         Me.Label15.TabIndex = 38
         Me.Label15.Text = "認証キー"
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(1000, 442)
+        Me.TextBox12.Location = New System.Drawing.Point(1000, 330)
         Me.TextBox12.Name = "TextBox12"
         Me.TextBox12.Size = New System.Drawing.Size(240, 19)
         Me.TextBox12.TabIndex = 39
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(1000, 468)
+        Me.Button10.Location = New System.Drawing.Point(1000, 356)
         Me.Button10.Name = "Button10"
         Me.Button10.Size = New System.Drawing.Size(100, 26)
         Me.Button10.TabIndex = 40
@@ -609,9 +609,9 @@ Partial Class frmMASTER
         Me.Panel4.Controls.Add(Me.Label16)
         Me.Panel4.BackColor = System.Drawing.Color.Honeydew
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Location = New System.Drawing.Point(12, 412)
+        Me.Panel4.Location = New System.Drawing.Point(12, 300)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(1236, 446)
+        Me.Panel4.Size = New System.Drawing.Size(1236, 380)
         Me.Panel4.TabIndex = 41
         Me.Panel4.Visible = False
         '
@@ -838,14 +838,14 @@ Partial Class frmMASTER
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(8, 80)
+        Me.Label20.Location = New System.Drawing.Point(8, 74)
         Me.Label20.Name = "Label20"
         Me.Label20.TabIndex = 25
         Me.Label20.Text = "件数"
         '
         'TextBox26
         '
-        Me.TextBox26.Location = New System.Drawing.Point(80, 76)
+        Me.TextBox26.Location = New System.Drawing.Point(80, 70)
         Me.TextBox26.Name = "TextBox26"
         Me.TextBox26.ReadOnly = True
         Me.TextBox26.Size = New System.Drawing.Size(100, 19)
@@ -855,14 +855,14 @@ Partial Class frmMASTER
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(8, 106)
+        Me.Label21.Location = New System.Drawing.Point(8, 98)
         Me.Label21.Name = "Label21"
         Me.Label21.TabIndex = 27
         Me.Label21.Text = "物販"
         '
         'TextBox13
         '
-        Me.TextBox13.Location = New System.Drawing.Point(80, 102)
+        Me.TextBox13.Location = New System.Drawing.Point(80, 94)
         Me.TextBox13.Name = "TextBox13"
         Me.TextBox13.ReadOnly = True
         Me.TextBox13.Size = New System.Drawing.Size(100, 19)
@@ -872,14 +872,14 @@ Partial Class frmMASTER
         'Label22
         '
         Me.Label22.AutoSize = True
-        Me.Label22.Location = New System.Drawing.Point(8, 132)
+        Me.Label22.Location = New System.Drawing.Point(8, 122)
         Me.Label22.Name = "Label22"
         Me.Label22.TabIndex = 29
         Me.Label22.Text = "遺体"
         '
         'TextBox14
         '
-        Me.TextBox14.Location = New System.Drawing.Point(80, 128)
+        Me.TextBox14.Location = New System.Drawing.Point(80, 118)
         Me.TextBox14.Name = "TextBox14"
         Me.TextBox14.ReadOnly = True
         Me.TextBox14.Size = New System.Drawing.Size(100, 19)
@@ -889,14 +889,14 @@ Partial Class frmMASTER
         'Label23
         '
         Me.Label23.AutoSize = True
-        Me.Label23.Location = New System.Drawing.Point(8, 158)
+        Me.Label23.Location = New System.Drawing.Point(8, 146)
         Me.Label23.Name = "Label23"
         Me.Label23.TabIndex = 31
         Me.Label23.Text = "葬儀"
         '
         'TextBox15
         '
-        Me.TextBox15.Location = New System.Drawing.Point(80, 154)
+        Me.TextBox15.Location = New System.Drawing.Point(80, 142)
         Me.TextBox15.Name = "TextBox15"
         Me.TextBox15.ReadOnly = True
         Me.TextBox15.Size = New System.Drawing.Size(100, 19)
@@ -906,14 +906,14 @@ Partial Class frmMASTER
         'Label24
         '
         Me.Label24.AutoSize = True
-        Me.Label24.Location = New System.Drawing.Point(8, 184)
+        Me.Label24.Location = New System.Drawing.Point(8, 170)
         Me.Label24.Name = "Label24"
         Me.Label24.TabIndex = 33
         Me.Label24.Text = "火葬"
         '
         'TextBox16
         '
-        Me.TextBox16.Location = New System.Drawing.Point(80, 180)
+        Me.TextBox16.Location = New System.Drawing.Point(80, 166)
         Me.TextBox16.Name = "TextBox16"
         Me.TextBox16.ReadOnly = True
         Me.TextBox16.Size = New System.Drawing.Size(100, 19)
@@ -923,14 +923,14 @@ Partial Class frmMASTER
         'Label25
         '
         Me.Label25.AutoSize = True
-        Me.Label25.Location = New System.Drawing.Point(8, 210)
+        Me.Label25.Location = New System.Drawing.Point(8, 194)
         Me.Label25.Name = "Label25"
         Me.Label25.TabIndex = 35
         Me.Label25.Text = "棺"
         '
         'TextBox17
         '
-        Me.TextBox17.Location = New System.Drawing.Point(80, 206)
+        Me.TextBox17.Location = New System.Drawing.Point(80, 190)
         Me.TextBox17.Name = "TextBox17"
         Me.TextBox17.ReadOnly = True
         Me.TextBox17.Size = New System.Drawing.Size(100, 19)
@@ -940,14 +940,14 @@ Partial Class frmMASTER
         'Label26
         '
         Me.Label26.AutoSize = True
-        Me.Label26.Location = New System.Drawing.Point(8, 236)
+        Me.Label26.Location = New System.Drawing.Point(8, 218)
         Me.Label26.Name = "Label26"
         Me.Label26.TabIndex = 37
         Me.Label26.Text = "骨上"
         '
         'TextBox18
         '
-        Me.TextBox18.Location = New System.Drawing.Point(80, 232)
+        Me.TextBox18.Location = New System.Drawing.Point(80, 214)
         Me.TextBox18.Name = "TextBox18"
         Me.TextBox18.ReadOnly = True
         Me.TextBox18.Size = New System.Drawing.Size(100, 19)
@@ -957,14 +957,14 @@ Partial Class frmMASTER
         'Label27
         '
         Me.Label27.AutoSize = True
-        Me.Label27.Location = New System.Drawing.Point(8, 262)
+        Me.Label27.Location = New System.Drawing.Point(8, 242)
         Me.Label27.Name = "Label27"
         Me.Label27.TabIndex = 39
         Me.Label27.Text = "返骨"
         '
         'TextBox19
         '
-        Me.TextBox19.Location = New System.Drawing.Point(80, 258)
+        Me.TextBox19.Location = New System.Drawing.Point(80, 238)
         Me.TextBox19.Name = "TextBox19"
         Me.TextBox19.ReadOnly = True
         Me.TextBox19.Size = New System.Drawing.Size(100, 19)
@@ -974,14 +974,14 @@ Partial Class frmMASTER
         'Label28
         '
         Me.Label28.AutoSize = True
-        Me.Label28.Location = New System.Drawing.Point(8, 288)
+        Me.Label28.Location = New System.Drawing.Point(8, 266)
         Me.Label28.Name = "Label28"
         Me.Label28.TabIndex = 41
         Me.Label28.Text = "永代供養"
         '
         'TextBox20
         '
-        Me.TextBox20.Location = New System.Drawing.Point(80, 284)
+        Me.TextBox20.Location = New System.Drawing.Point(80, 262)
         Me.TextBox20.Name = "TextBox20"
         Me.TextBox20.ReadOnly = True
         Me.TextBox20.Size = New System.Drawing.Size(100, 19)
@@ -991,14 +991,14 @@ Partial Class frmMASTER
         'Label29
         '
         Me.Label29.AutoSize = True
-        Me.Label29.Location = New System.Drawing.Point(8, 314)
+        Me.Label29.Location = New System.Drawing.Point(8, 290)
         Me.Label29.Name = "Label29"
         Me.Label29.TabIndex = 43
         Me.Label29.Text = "納骨"
         '
         'TextBox21
         '
-        Me.TextBox21.Location = New System.Drawing.Point(80, 310)
+        Me.TextBox21.Location = New System.Drawing.Point(80, 286)
         Me.TextBox21.Name = "TextBox21"
         Me.TextBox21.ReadOnly = True
         Me.TextBox21.Size = New System.Drawing.Size(100, 19)
@@ -1008,14 +1008,14 @@ Partial Class frmMASTER
         'Label30
         '
         Me.Label30.AutoSize = True
-        Me.Label30.Location = New System.Drawing.Point(8, 340)
+        Me.Label30.Location = New System.Drawing.Point(8, 314)
         Me.Label30.Name = "Label30"
         Me.Label30.TabIndex = 45
         Me.Label30.Text = "お通夜"
         '
         'TextBox22
         '
-        Me.TextBox22.Location = New System.Drawing.Point(80, 336)
+        Me.TextBox22.Location = New System.Drawing.Point(80, 310)
         Me.TextBox22.Name = "TextBox22"
         Me.TextBox22.ReadOnly = True
         Me.TextBox22.Size = New System.Drawing.Size(100, 19)
@@ -1025,14 +1025,14 @@ Partial Class frmMASTER
         'Label32
         '
         Me.Label32.AutoSize = True
-        Me.Label32.Location = New System.Drawing.Point(190, 80)
+        Me.Label32.Location = New System.Drawing.Point(190, 74)
         Me.Label32.Name = "Label32"
         Me.Label32.TabIndex = 47
         Me.Label32.Text = "売上小計"
         '
         'TextBox23
         '
-        Me.TextBox23.Location = New System.Drawing.Point(296, 76)
+        Me.TextBox23.Location = New System.Drawing.Point(296, 70)
         Me.TextBox23.Name = "TextBox23"
         Me.TextBox23.ReadOnly = True
         Me.TextBox23.Size = New System.Drawing.Size(96, 19)
@@ -1042,14 +1042,14 @@ Partial Class frmMASTER
         'Label33
         '
         Me.Label33.AutoSize = True
-        Me.Label33.Location = New System.Drawing.Point(190, 106)
+        Me.Label33.Location = New System.Drawing.Point(190, 98)
         Me.Label33.Name = "Label33"
         Me.Label33.TabIndex = 49
         Me.Label33.Text = "消費税"
         '
         'TextBox24
         '
-        Me.TextBox24.Location = New System.Drawing.Point(296, 102)
+        Me.TextBox24.Location = New System.Drawing.Point(296, 94)
         Me.TextBox24.Name = "TextBox24"
         Me.TextBox24.ReadOnly = True
         Me.TextBox24.Size = New System.Drawing.Size(96, 19)
@@ -1059,14 +1059,14 @@ Partial Class frmMASTER
         'Label34
         '
         Me.Label34.AutoSize = True
-        Me.Label34.Location = New System.Drawing.Point(190, 132)
+        Me.Label34.Location = New System.Drawing.Point(190, 122)
         Me.Label34.Name = "Label34"
         Me.Label34.TabIndex = 51
         Me.Label34.Text = "売上総合計"
         '
         'TextBox25
         '
-        Me.TextBox25.Location = New System.Drawing.Point(296, 128)
+        Me.TextBox25.Location = New System.Drawing.Point(296, 118)
         Me.TextBox25.Name = "TextBox25"
         Me.TextBox25.ReadOnly = True
         Me.TextBox25.Size = New System.Drawing.Size(96, 19)
@@ -1076,14 +1076,14 @@ Partial Class frmMASTER
         'Label35
         '
         Me.Label35.AutoSize = True
-        Me.Label35.Location = New System.Drawing.Point(190, 158)
+        Me.Label35.Location = New System.Drawing.Point(190, 146)
         Me.Label35.Name = "Label35"
         Me.Label35.TabIndex = 53
         Me.Label35.Text = "現金入金"
         '
         'TextBox34
         '
-        Me.TextBox34.Location = New System.Drawing.Point(296, 154)
+        Me.TextBox34.Location = New System.Drawing.Point(296, 142)
         Me.TextBox34.Name = "TextBox34"
         Me.TextBox34.ReadOnly = True
         Me.TextBox34.Size = New System.Drawing.Size(96, 19)
@@ -1093,14 +1093,14 @@ Partial Class frmMASTER
         'Label36
         '
         Me.Label36.AutoSize = True
-        Me.Label36.Location = New System.Drawing.Point(190, 184)
+        Me.Label36.Location = New System.Drawing.Point(190, 170)
         Me.Label36.Name = "Label36"
         Me.Label36.TabIndex = 55
         Me.Label36.Text = "カード入金"
         '
         'TextBox35
         '
-        Me.TextBox35.Location = New System.Drawing.Point(296, 180)
+        Me.TextBox35.Location = New System.Drawing.Point(296, 166)
         Me.TextBox35.Name = "TextBox35"
         Me.TextBox35.ReadOnly = True
         Me.TextBox35.Size = New System.Drawing.Size(96, 19)
@@ -1110,14 +1110,14 @@ Partial Class frmMASTER
         'Label37
         '
         Me.Label37.AutoSize = True
-        Me.Label37.Location = New System.Drawing.Point(190, 210)
+        Me.Label37.Location = New System.Drawing.Point(190, 194)
         Me.Label37.Name = "Label37"
         Me.Label37.TabIndex = 57
         Me.Label37.Text = "振込入金"
         '
         'TextBox36
         '
-        Me.TextBox36.Location = New System.Drawing.Point(296, 206)
+        Me.TextBox36.Location = New System.Drawing.Point(296, 190)
         Me.TextBox36.Name = "TextBox36"
         Me.TextBox36.ReadOnly = True
         Me.TextBox36.Size = New System.Drawing.Size(96, 19)
@@ -1127,14 +1127,14 @@ Partial Class frmMASTER
         'Label38
         '
         Me.Label38.AutoSize = True
-        Me.Label38.Location = New System.Drawing.Point(190, 236)
+        Me.Label38.Location = New System.Drawing.Point(190, 218)
         Me.Label38.Name = "Label38"
         Me.Label38.TabIndex = 59
         Me.Label38.Text = "入金合計"
         '
         'TextBox27
         '
-        Me.TextBox27.Location = New System.Drawing.Point(296, 232)
+        Me.TextBox27.Location = New System.Drawing.Point(296, 214)
         Me.TextBox27.Name = "TextBox27"
         Me.TextBox27.ReadOnly = True
         Me.TextBox27.Size = New System.Drawing.Size(96, 19)
@@ -1144,14 +1144,14 @@ Partial Class frmMASTER
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(190, 262)
+        Me.Label39.Location = New System.Drawing.Point(190, 242)
         Me.Label39.Name = "Label39"
         Me.Label39.TabIndex = 61
         Me.Label39.Text = "紹介料"
         '
         'TextBox43
         '
-        Me.TextBox43.Location = New System.Drawing.Point(296, 258)
+        Me.TextBox43.Location = New System.Drawing.Point(296, 238)
         Me.TextBox43.Name = "TextBox43"
         Me.TextBox43.ReadOnly = True
         Me.TextBox43.Size = New System.Drawing.Size(96, 19)
@@ -1161,14 +1161,14 @@ Partial Class frmMASTER
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(190, 288)
+        Me.Label40.Location = New System.Drawing.Point(190, 266)
         Me.Label40.Name = "Label40"
         Me.Label40.TabIndex = 63
         Me.Label40.Text = "差引残高"
         '
         'TextBox28
         '
-        Me.TextBox28.Location = New System.Drawing.Point(296, 284)
+        Me.TextBox28.Location = New System.Drawing.Point(296, 262)
         Me.TextBox28.Name = "TextBox28"
         Me.TextBox28.ReadOnly = True
         Me.TextBox28.Size = New System.Drawing.Size(96, 19)
@@ -1178,14 +1178,14 @@ Partial Class frmMASTER
         'Label41
         '
         Me.Label41.AutoSize = True
-        Me.Label41.Location = New System.Drawing.Point(190, 314)
+        Me.Label41.Location = New System.Drawing.Point(190, 290)
         Me.Label41.Name = "Label41"
         Me.Label41.TabIndex = 65
         Me.Label41.Text = "差引残高(紹介引)"
         '
         'TextBox45
         '
-        Me.TextBox45.Location = New System.Drawing.Point(296, 310)
+        Me.TextBox45.Location = New System.Drawing.Point(296, 286)
         Me.TextBox45.Name = "TextBox45"
         Me.TextBox45.ReadOnly = True
         Me.TextBox45.Size = New System.Drawing.Size(96, 19)
@@ -1194,14 +1194,14 @@ Partial Class frmMASTER
         '
         'Chart1
         '
-        Me.Chart1.Location = New System.Drawing.Point(400, 76)
+        Me.Chart1.Location = New System.Drawing.Point(400, 70)
         Me.Chart1.Name = "Chart1"
-        Me.Chart1.Size = New System.Drawing.Size(420, 340)
+        Me.Chart1.Size = New System.Drawing.Size(420, 300)
         Me.Chart1.TabIndex = 67
         '
         'PictureBox1
         '
-        Me.PictureBox1.Location = New System.Drawing.Point(400, 76)
+        Me.PictureBox1.Location = New System.Drawing.Point(400, 70)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(100, 50)
         Me.PictureBox1.TabIndex = 68
@@ -1211,7 +1211,7 @@ Partial Class frmMASTER
         'DataGridView3
         '
         Me.DataGridView3.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView3.Location = New System.Drawing.Point(400, 76)
+        Me.DataGridView3.Location = New System.Drawing.Point(230, 70)
         Me.DataGridView3.Name = "DataGridView3"
         Me.DataGridView3.RowTemplate.Height = 21
         Me.DataGridView3.Size = New System.Drawing.Size(570, 200)
@@ -1221,14 +1221,14 @@ Partial Class frmMASTER
         'Label42
         '
         Me.Label42.AutoSize = True
-        Me.Label42.Location = New System.Drawing.Point(830, 80)
+        Me.Label42.Location = New System.Drawing.Point(830, 74)
         Me.Label42.Name = "Label42"
         Me.Label42.TabIndex = 70
         Me.Label42.Text = "受付ID"
         '
         'TextBox30
         '
-        Me.TextBox30.Location = New System.Drawing.Point(890, 76)
+        Me.TextBox30.Location = New System.Drawing.Point(890, 70)
         Me.TextBox30.Name = "TextBox30"
         Me.TextBox30.ReadOnly = True
         Me.TextBox30.Size = New System.Drawing.Size(110, 19)
@@ -1237,14 +1237,14 @@ Partial Class frmMASTER
         'Label43
         '
         Me.Label43.AutoSize = True
-        Me.Label43.Location = New System.Drawing.Point(1010, 80)
+        Me.Label43.Location = New System.Drawing.Point(1010, 74)
         Me.Label43.Name = "Label43"
         Me.Label43.TabIndex = 72
         Me.Label43.Text = "受付日"
         '
         'TextBox31
         '
-        Me.TextBox31.Location = New System.Drawing.Point(1060, 76)
+        Me.TextBox31.Location = New System.Drawing.Point(1060, 70)
         Me.TextBox31.Name = "TextBox31"
         Me.TextBox31.ReadOnly = True
         Me.TextBox31.Size = New System.Drawing.Size(100, 19)
@@ -1253,14 +1253,14 @@ Partial Class frmMASTER
         'Label44
         '
         Me.Label44.AutoSize = True
-        Me.Label44.Location = New System.Drawing.Point(830, 106)
+        Me.Label44.Location = New System.Drawing.Point(830, 100)
         Me.Label44.Name = "Label44"
         Me.Label44.TabIndex = 74
         Me.Label44.Text = "遺族名"
         '
         'TextBox32
         '
-        Me.TextBox32.Location = New System.Drawing.Point(890, 102)
+        Me.TextBox32.Location = New System.Drawing.Point(890, 96)
         Me.TextBox32.Name = "TextBox32"
         Me.TextBox32.ReadOnly = True
         Me.TextBox32.Size = New System.Drawing.Size(270, 19)
@@ -1269,7 +1269,7 @@ Partial Class frmMASTER
         'Label45
         '
         Me.Label45.AutoSize = True
-        Me.Label45.Location = New System.Drawing.Point(830, 132)
+        Me.Label45.Location = New System.Drawing.Point(830, 126)
         Me.Label45.Name = "Label45"
         Me.Label45.TabIndex = 76
         Me.Label45.Text = "入金日時"
@@ -1278,7 +1278,7 @@ Partial Class frmMASTER
         '
         Me.DateTimePicker3.CustomFormat = "yyyy/MM/dd HH:mm"
         Me.DateTimePicker3.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DateTimePicker3.Location = New System.Drawing.Point(890, 128)
+        Me.DateTimePicker3.Location = New System.Drawing.Point(890, 122)
         Me.DateTimePicker3.Name = "DateTimePicker3"
         Me.DateTimePicker3.Size = New System.Drawing.Size(150, 19)
         Me.DateTimePicker3.TabIndex = 77
@@ -1286,7 +1286,7 @@ Partial Class frmMASTER
         'Label46
         '
         Me.Label46.AutoSize = True
-        Me.Label46.Location = New System.Drawing.Point(1050, 132)
+        Me.Label46.Location = New System.Drawing.Point(1050, 126)
         Me.Label46.Name = "Label46"
         Me.Label46.TabIndex = 78
         Me.Label46.Text = "支払"
@@ -1294,7 +1294,7 @@ Partial Class frmMASTER
         'ComboBox5
         '
         Me.ComboBox5.FormattingEnabled = True
-        Me.ComboBox5.Location = New System.Drawing.Point(1090, 128)
+        Me.ComboBox5.Location = New System.Drawing.Point(1090, 122)
         Me.ComboBox5.Name = "ComboBox5"
         Me.ComboBox5.Size = New System.Drawing.Size(110, 20)
         Me.ComboBox5.TabIndex = 79
@@ -1302,7 +1302,7 @@ Partial Class frmMASTER
         'Label47
         '
         Me.Label47.AutoSize = True
-        Me.Label47.Location = New System.Drawing.Point(830, 158)
+        Me.Label47.Location = New System.Drawing.Point(830, 152)
         Me.Label47.Name = "Label47"
         Me.Label47.TabIndex = 80
         Me.Label47.Text = "担当"
@@ -1310,7 +1310,7 @@ Partial Class frmMASTER
         'ComboBox6
         '
         Me.ComboBox6.FormattingEnabled = True
-        Me.ComboBox6.Location = New System.Drawing.Point(890, 154)
+        Me.ComboBox6.Location = New System.Drawing.Point(890, 148)
         Me.ComboBox6.Name = "ComboBox6"
         Me.ComboBox6.Size = New System.Drawing.Size(110, 20)
         Me.ComboBox6.TabIndex = 81
@@ -1318,14 +1318,14 @@ Partial Class frmMASTER
         'Label48
         '
         Me.Label48.AutoSize = True
-        Me.Label48.Location = New System.Drawing.Point(1010, 158)
+        Me.Label48.Location = New System.Drawing.Point(1010, 152)
         Me.Label48.Name = "Label48"
         Me.Label48.TabIndex = 82
         Me.Label48.Text = "入金額"
         '
         'TextBox33
         '
-        Me.TextBox33.Location = New System.Drawing.Point(1060, 154)
+        Me.TextBox33.Location = New System.Drawing.Point(1060, 148)
         Me.TextBox33.Name = "TextBox33"
         Me.TextBox33.Size = New System.Drawing.Size(80, 19)
         Me.TextBox33.TabIndex = 83
@@ -1333,7 +1333,7 @@ Partial Class frmMASTER
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(1146, 152)
+        Me.Button19.Location = New System.Drawing.Point(1146, 146)
         Me.Button19.Name = "Button19"
         Me.Button19.Size = New System.Drawing.Size(80, 26)
         Me.Button19.TabIndex = 84
@@ -1343,23 +1343,23 @@ Partial Class frmMASTER
         'DataGridView2
         '
         Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView2.Location = New System.Drawing.Point(830, 184)
+        Me.DataGridView2.Location = New System.Drawing.Point(830, 176)
         Me.DataGridView2.Name = "DataGridView2"
-        Me.DataGridView2.RowTemplate.Height = 21
-        Me.DataGridView2.Size = New System.Drawing.Size(396, 110)
+        Me.DataGridView2.RowTemplate.Height = 24
+        Me.DataGridView2.Size = New System.Drawing.Size(396, 100)
         Me.DataGridView2.TabIndex = 85
         '
         'Label49
         '
         Me.Label49.AutoSize = True
-        Me.Label49.Location = New System.Drawing.Point(830, 304)
+        Me.Label49.Location = New System.Drawing.Point(830, 288)
         Me.Label49.Name = "Label49"
         Me.Label49.TabIndex = 86
         Me.Label49.Text = "現金"
         '
         'TextBox39
         '
-        Me.TextBox39.Location = New System.Drawing.Point(874, 300)
+        Me.TextBox39.Location = New System.Drawing.Point(874, 284)
         Me.TextBox39.Name = "TextBox39"
         Me.TextBox39.ReadOnly = True
         Me.TextBox39.Size = New System.Drawing.Size(80, 19)
@@ -1369,14 +1369,14 @@ Partial Class frmMASTER
         'Label50
         '
         Me.Label50.AutoSize = True
-        Me.Label50.Location = New System.Drawing.Point(960, 304)
+        Me.Label50.Location = New System.Drawing.Point(960, 288)
         Me.Label50.Name = "Label50"
         Me.Label50.TabIndex = 88
         Me.Label50.Text = "カード"
         '
         'TextBox38
         '
-        Me.TextBox38.Location = New System.Drawing.Point(1004, 300)
+        Me.TextBox38.Location = New System.Drawing.Point(1004, 284)
         Me.TextBox38.Name = "TextBox38"
         Me.TextBox38.ReadOnly = True
         Me.TextBox38.Size = New System.Drawing.Size(80, 19)
@@ -1386,14 +1386,14 @@ Partial Class frmMASTER
         'Label51
         '
         Me.Label51.AutoSize = True
-        Me.Label51.Location = New System.Drawing.Point(1090, 304)
+        Me.Label51.Location = New System.Drawing.Point(1090, 288)
         Me.Label51.Name = "Label51"
         Me.Label51.TabIndex = 90
         Me.Label51.Text = "振込"
         '
         'TextBox37
         '
-        Me.TextBox37.Location = New System.Drawing.Point(1134, 300)
+        Me.TextBox37.Location = New System.Drawing.Point(1134, 284)
         Me.TextBox37.Name = "TextBox37"
         Me.TextBox37.ReadOnly = True
         Me.TextBox37.Size = New System.Drawing.Size(80, 19)
@@ -1403,14 +1403,14 @@ Partial Class frmMASTER
         'Label52
         '
         Me.Label52.AutoSize = True
-        Me.Label52.Location = New System.Drawing.Point(830, 330)
+        Me.Label52.Location = New System.Drawing.Point(830, 314)
         Me.Label52.Name = "Label52"
         Me.Label52.TabIndex = 92
         Me.Label52.Text = "入金計"
         '
         'TextBox41
         '
-        Me.TextBox41.Location = New System.Drawing.Point(874, 326)
+        Me.TextBox41.Location = New System.Drawing.Point(874, 310)
         Me.TextBox41.Name = "TextBox41"
         Me.TextBox41.ReadOnly = True
         Me.TextBox41.Size = New System.Drawing.Size(80, 19)
@@ -1420,14 +1420,14 @@ Partial Class frmMASTER
         'Label53
         '
         Me.Label53.AutoSize = True
-        Me.Label53.Location = New System.Drawing.Point(960, 330)
+        Me.Label53.Location = New System.Drawing.Point(960, 314)
         Me.Label53.Name = "Label53"
         Me.Label53.TabIndex = 94
         Me.Label53.Text = "請求額"
         '
         'TextBox42
         '
-        Me.TextBox42.Location = New System.Drawing.Point(1004, 326)
+        Me.TextBox42.Location = New System.Drawing.Point(1004, 310)
         Me.TextBox42.Name = "TextBox42"
         Me.TextBox42.ReadOnly = True
         Me.TextBox42.Size = New System.Drawing.Size(80, 19)
@@ -1437,14 +1437,14 @@ Partial Class frmMASTER
         'Label54
         '
         Me.Label54.AutoSize = True
-        Me.Label54.Location = New System.Drawing.Point(1090, 330)
+        Me.Label54.Location = New System.Drawing.Point(1090, 314)
         Me.Label54.Name = "Label54"
         Me.Label54.TabIndex = 96
         Me.Label54.Text = "紹介料"
         '
         'TextBox44
         '
-        Me.TextBox44.Location = New System.Drawing.Point(1134, 326)
+        Me.TextBox44.Location = New System.Drawing.Point(1134, 310)
         Me.TextBox44.Name = "TextBox44"
         Me.TextBox44.ReadOnly = True
         Me.TextBox44.Size = New System.Drawing.Size(80, 19)
@@ -1454,14 +1454,14 @@ Partial Class frmMASTER
         'Label55
         '
         Me.Label55.AutoSize = True
-        Me.Label55.Location = New System.Drawing.Point(830, 356)
+        Me.Label55.Location = New System.Drawing.Point(830, 340)
         Me.Label55.Name = "Label55"
         Me.Label55.TabIndex = 98
         Me.Label55.Text = "残高"
         '
         'TextBox40
         '
-        Me.TextBox40.Location = New System.Drawing.Point(874, 352)
+        Me.TextBox40.Location = New System.Drawing.Point(874, 336)
         Me.TextBox40.Name = "TextBox40"
         Me.TextBox40.ReadOnly = True
         Me.TextBox40.Size = New System.Drawing.Size(80, 19)
@@ -1478,7 +1478,7 @@ Partial Class frmMASTER
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1260, 870)
+        Me.ClientSize = New System.Drawing.Size(1260, 684)
         Me.Controls.Add(Me.Panel4)
         Me.Controls.Add(Me.Button10)
         Me.Controls.Add(Me.TextBox12)

@@ -441,19 +441,29 @@ Partial Public Class frmMASTER
         Dim REC As SQLite.SQLiteDataReader = Nothing
         Dim EMSG As String = ""
         Dim Ecode As Long = 0
-        Dim DT As New DataTable
+        Dim i As Integer
 
         If Not ZDLL.getDataReaderSQLite(CURRENTDB, "SELECT No, 項目, 内容, 金額, 備考 FROM tblINF WHERE No = @No ORDER BY 順番;", REC, EMSG, Ecode, New SQLite.SQLiteParameter("@No", No)) Then
             MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        DT.Load(REC, LoadOption.OverwriteChanges)
+
+        ' 行はグリッドに直接入れる（Mono のグリッドは表に結び付けると、新しい行を打ち込めない）
+        DataGridView1.DataSource = Nothing
+        DataGridView1.Columns.Clear()
+        For i = 0 To REC.FieldCount - 1
+            DataGridView1.Columns.Add(REC.GetName(i), REC.GetName(i))
+        Next
+        While REC.Read()
+            Dim v(REC.FieldCount - 1) As Object
+            REC.GetValues(v)
+            DataGridView1.Rows.Add(v)
+        End While
         REC.Close()
 
         ' マスタを出している間は、グリッドのクリックで入金を引かない
         master_G = True
         DataGridView1.AllowUserToAddRows = True
-        DataGridView1.DataSource = DT
         Call gridINI(0)
         Button3.Enabled = True
     End Sub

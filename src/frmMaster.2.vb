@@ -124,6 +124,8 @@ Partial Public Class frmMASTER
                 Exit Sub
             End If
             DS.Load(RS, LoadOption.OverwriteChanges)
+            ' loadDATA がじかに入れたマスタの列を外してから結び付ける
+            DataGridView1.Columns.Clear()
             DataGridView1.DataSource = DS
             Call gridINI(1)
             RS.Close()
@@ -437,10 +439,10 @@ Partial Public Class frmMASTER
 
             For jj = 5 To 16
                 If IsNumeric(.Item(jj, .CurrentCell.RowIndex).Value) Then
-                    ' When column 15 (入金) holds a number, jj is moved to 16 so slot 12 takes 紹介料
-                    ' and the loop then ends; 入金 is never added to slot 0.
-                    If jj = 15 Then
-                        jj = jj + 1
+                    ' From column 15 (入金) on, jj is moved to 16 so slot 12 takes 紹介料 and the loop
+                    ' then ends; neither 入金 nor 紹介料 is added to slot 0.
+                    If jj >= 15 Then
+                        jj = 16
                         sum_URIAGE(12) = .Item(jj, .CurrentCell.RowIndex).Value
                     Else
                         sum_URIAGE(jj - 4) += .Item(jj, .CurrentCell.RowIndex).Value
