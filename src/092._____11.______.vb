@@ -403,7 +403,6 @@ Partial Public Class frmSERCHE
                         .Columns(i).DefaultCellStyle.Format = "#,##0"
                     Case "享年", "残り日数", "納骨期間年数"
                         .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                        .Columns(i).DefaultCellStyle.Format = "0"
                     Case "四十九日出席", "百箇日出席", "一周忌出席", "三回忌出席"
                         .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 End Select
@@ -449,6 +448,9 @@ Partial Public Class frmSERCHE
                 .LoadDATA(DataGridView1(0, DataGridView1.CurrentCell.RowIndex).Value)
             End If
         End With
+        ' Shown by ShowDialog, the list must end through DialogResult: Mono enables the forms the
+        ' dialog disabled again only then, not when the dialog is only hidden.
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 
@@ -463,6 +465,7 @@ Partial Public Class frmSERCHE
             CALL_FRM = ""
             frmMAINMENU.Show()
         End If
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 End Class
