@@ -73,7 +73,6 @@ Partial Class frmKENSAKU
         '
         'frmKENSAKU
         '
-        Me.AcceptButton = Me.Button1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackgroundImage = Global.ClientManager.My.Resources.Resources.back
