@@ -343,6 +343,7 @@ Partial Public Class frmMASTER
         It_PAGE = 0
 
         ppd.Document = PrintDocument1
+        Call PreviewPrint(ppd)
         ppd.ShowDialog()
     End Sub
 
