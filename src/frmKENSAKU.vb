@@ -17,6 +17,7 @@ Public Class frmKENSAKU
             .loadDATA(TextBox1.Text)
             .Show()
         End With
+        KEN = False
         frmMAINMENU.Hide()
         Me.Close()
     End Sub

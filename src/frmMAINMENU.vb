@@ -133,6 +133,8 @@ Public Class frmMAINMENU
         With frmSERCHE
             .CheckBox1.Checked = False
             .CheckBox3.Checked = True
+            .CheckBox4.Checked = False
+            .RadioButton4.Checked = True
             .ComboBox1.Text = "四十九日"
             .ComboBox6.Text = "四十九日"
             Call Me.dateSET("四十九日")
@@ -148,6 +150,8 @@ Public Class frmMAINMENU
         With frmSERCHE
             .CheckBox1.Checked = False
             .CheckBox3.Checked = True
+            .CheckBox4.Checked = False
+            .RadioButton4.Checked = True
             .ComboBox1.Text = "百箇日"
             .ComboBox6.Text = "百箇日"
             Call Me.dateSET("百箇日")
@@ -244,6 +248,7 @@ Public Class frmMAINMENU
             .loadDATA("")
             .Show()
         End With
+        KEN = False
         Me.Hide()
     End Sub
 
@@ -257,6 +262,7 @@ Public Class frmMAINMENU
         KEN = True
         frmSERCHE.Show()
         frmSERCHE.loadTANA()
+        KEN = False
         Me.Hide()
     End Sub
 
