@@ -138,8 +138,10 @@ Partial Public Class frmMASTER
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Disposing the form closes it.
-        Me.Dispose()
+        ' The form is disposed once its dialog has ended, after the close (Mono never ends the dialog
+        ' of a form disposed while shown).
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Dispose))
+        Me.Close()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
