@@ -343,7 +343,15 @@ Partial Public Class frmMAIN
             ' Mono's preview toolbar (a ToolBar; Windows has a ToolStrip) only logs its print button, and
             ' the preview leaves its own controller on the document.
             For Each C As Control In PPD.Controls
-                If TypeOf C Is ToolBar Then AddHandler DirectCast(C, ToolBar).ButtonClick, Sub(s, a) If a.Button.Tag IsNot Nothing AndAlso a.Button.Tag.Equals(0) Then PrintDocument1.PrintController = New StandardPrintController : PrintDocument1.Print()
+                If TypeOf C Is ToolBar Then
+                    AddHandler DirectCast(C, ToolBar).ButtonClick, Sub(s, a)
+                                                                       If Not Equals(a.Button.Tag, 0) Then Exit Sub
+                                                                       Dim PC As PrintController = PrintDocument1.PrintController
+                                                                       PrintDocument1.PrintController = New StandardPrintController
+                                                                       PrintDocument1.Print()
+                                                                       PrintDocument1.PrintController = PC
+                                                                   End Sub
+                End If
             Next
             PPD.ShowDialog()
         End Using
