@@ -1,5 +1,6 @@
 Imports System.Data.SQLite
 Imports System.IO
+Imports System.Drawing.Printing
 
 ''' <summary>
 ''' 共通モジュール：設定値、データファイル、マスタの読み込み
@@ -309,5 +310,39 @@ Module basZEBRA
         rd.Close()
         Return RV
     End Function
+
+    ''' <summary>
+    ''' 印刷プレビューの印刷ボタンで文書をプリンタに出す。Mono のプレビュー（ToolBar、印刷ボタンは Tag 0）は
+    ''' 印刷ボタンで印刷しないので、ここで印刷する（Windows のプレビューは ToolStrip で、そのまま印刷する）。
+    ''' </summary>
+    Public Sub PreviewPrint(ByVal dlg As PrintPreviewDialog)
+        For Each tb As ToolBar In dlg.Controls.OfType(Of ToolBar)()
+            RemoveHandler tb.ButtonClick, AddressOf PREVIEW_PRINT
+            AddHandler tb.ButtonClick, AddressOf PREVIEW_PRINT
+        Next
+    End Sub
+
+    Private Sub PREVIEW_PRINT(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+        If Not Equals(e.Button.Tag, 0) Then Exit Sub
+        Dim doc As PrintDocument = DirectCast(DirectCast(sender, ToolBar).FindForm(), PrintPreviewDialog).Document
+        Dim pc As PrintController = doc.PrintController
+        doc.PrintController = New MonoPrintController
+        doc.Print()
+        doc.PrintController = pc
+    End Sub
+
+    ''' <summary>
+    ''' Mono のプリンタは文字を 1/72 インチで置くので、ページをポイントで数え、1/100 インチの座標を 0.72 倍する
+    ''' </summary>
+    Private Class MonoPrintController
+        Inherits StandardPrintController
+
+        Public Overrides Function OnStartPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs) As Graphics
+            Dim g As Graphics = MyBase.OnStartPage(document, e)
+            g.PageUnit = GraphicsUnit.Point
+            g.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+            Return g
+        End Function
+    End Class
 
 End Module

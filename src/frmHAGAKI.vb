@@ -21,18 +21,8 @@ Public Class frmHAGAKI
         End If
         'はがき 100×148mm（1/100インチ）
         PrintDocument1.DefaultPageSettings.PaperSize = New Printing.PaperSize("はがき", 394, 583)
+        PreviewPrint(PrintPreviewDialog1)
         PrintPreviewDialog1.ShowDialog()
-    End Sub
-
-    Private Sub PrintPreviewDialog1_Load(sender As Object, e As EventArgs) Handles PrintPreviewDialog1.Load
-        'Mono の印刷プレビューは印刷ボタン（Tag 0）で印刷しないので、ここでプリンタに出す
-        For Each tb As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
-            AddHandler tb.ButtonClick, Sub(s, a)
-                                           If Equals(a.Button.Tag, 0) = False Then Exit Sub
-                                           PrintDocument1.PrintController = New Printing.StandardPrintController
-                                           PrintDocument1.Print()
-                                       End Sub
-        Next
     End Sub
 
     Private Sub PrintDocument1_BeginPrint(sender As Object, e As Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
@@ -45,8 +35,6 @@ Public Class frmHAGAKI
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim r As DataRow = dtIO.Rows(PG)
         Dim g As Graphics = e.Graphics
-        'Mono のプリンタは文字を 1/72 インチで数える（プレビューと Windows は 1/100 インチ）
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso PrintDocument1.PrintController.IsPreview = False Then g.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         Using f8 As New Font(PET.葉書, 8), f12 As New Font(PET.葉書, 12), f14 As New Font(PET.葉書, 14), f20 As New Font(PET.葉書, 20)
             '郵便番号（枠の位置）
             Dim zip As String = Replace(r("郵便番号") & "", "-", "")

@@ -29,12 +29,6 @@ Partial Public Class frmMAIN
         Dim iMSgFont10Oje As New Font("ＭＳ　ゴジック", 8)
         Dim iMSgFont12Oje As New Font("ＭＳ　ゴジック", 10)
         Dim iMSgFont14Oje As New Font("ＭＳ　ゴジック", 12)
-        ' Mono のプリンタは文字を 1/72 インチで数えるので、プリンタに出す時はページ全体をポイントで数え、
-        ' 1/100 インチの座標を 0.72 倍する（プレビューと Windows はそのまま）
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso PrintDocument1.PrintController.IsPreview = False Then
-            e.Graphics.PageUnit = GraphicsUnit.Point
-            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
-        End If
         Dim STR As New System.Drawing.StringFormat()
         STR.FormatFlags = System.Drawing.StringFormatFlags.DirectionVertical
         STR.LineAlignment = System.Drawing.StringAlignment.Center

@@ -340,19 +340,7 @@ Partial Public Class frmMAIN
         Using PPD As New PrintPreviewDialog
             PPD.Document = PrintDocument1
             PPD.SetBounds(0, 0, 900, 700)
-            ' Mono's preview toolbar (a ToolBar; Windows has a ToolStrip) only logs its print button, and
-            ' the preview leaves its own controller on the document.
-            For Each C As Control In PPD.Controls
-                If TypeOf C Is ToolBar Then
-                    AddHandler DirectCast(C, ToolBar).ButtonClick, Sub(s, a)
-                                                                       If Not Equals(a.Button.Tag, 0) Then Exit Sub
-                                                                       Dim PC As PrintController = PrintDocument1.PrintController
-                                                                       PrintDocument1.PrintController = New StandardPrintController
-                                                                       PrintDocument1.Print()
-                                                                       PrintDocument1.PrintController = PC
-                                                                   End Sub
-                End If
-            Next
+            PreviewPrint(PPD)
             PPD.ShowDialog()
         End Using
     End Sub

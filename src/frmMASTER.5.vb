@@ -48,12 +48,6 @@ Partial Public Class frmMASTER
                 New System.Drawing.Font("ＭＳ　ゴジック", 10)
         Dim DateFont As System.Drawing.Font = _
                 New System.Drawing.Font("ＭＳ　ゴジック", 12)
-        ' Mono のプリンタは文字を 1/72 インチで数えるので、プリンタに出す時はページ全体をポイントで数え、
-        ' 1/100 インチの座標を 0.72 倍する（プレビューと Windows はそのまま）
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso PrintDocument2.PrintController.IsPreview = False Then
-            e.Graphics.PageUnit = GraphicsUnit.Point
-            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
-        End If
 
         Dim TateFormat As New System.Drawing.StringFormat
         With TateFormat

@@ -475,21 +475,4 @@ Partial Public Class frmMASTER
         Call loadDATA(clsZEBRA.Left(ComboBox1.SelectedItem.ToString, 2))
     End Sub
 
-    ''' <summary>
-    ''' Mono の印刷プレビューは印刷ボタン（Tag 0）で印刷しないので、押された時に文書をプリンタに出す。
-    ''' </summary>
-    Private Sub PreviewPrint(ByVal dlg As PrintPreviewDialog)
-        AddHandler dlg.Load, Sub(s, a)
-                                 For Each tb As ToolBar In dlg.Controls.OfType(Of ToolBar)()
-                                     AddHandler tb.ButtonClick, Sub(s2, a2)
-                                                                    If Not Equals(a2.Button.Tag, 0) Then Exit Sub
-                                                                    Dim pc As Printing.PrintController = dlg.Document.PrintController
-                                                                    dlg.Document.PrintController = New Printing.StandardPrintController
-                                                                    dlg.Document.Print()
-                                                                    dlg.Document.PrintController = pc
-                                                                End Sub
-                                 Next
-                             End Sub
-    End Sub
-
 End Class

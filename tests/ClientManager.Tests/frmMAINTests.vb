@@ -167,17 +167,23 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J9: 印刷ボタンはプレビューを開き、そのページは U（受付票とオプション）から描かれる</summary>
+    ''' <summary>J9: 印刷ボタンはプレビューを開き、その印刷ボタンで U（受付票とオプション）から描いたページをプリンタに出す</summary>
     <Fact>
-    Public Sub J9_PreviewDrawsAPageFromU()
+    Public Sub J9_PreviewThenPrinterDrawAPageFromU()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
                f.ComboBox18.Text = "花束"
                f.Button1.PerformClick()
+               Dim printed As Integer = 0
                Dim pages As PreviewPageInfo() = Nothing
                WhenShown("", Sub(d)
                                  Dim doc As PrintDocument = DirectCast(d, PrintPreviewDialog).Document
+                                 AddHandler doc.PrintPage, Sub(s, a) If Not doc.PrintController.IsPreview Then printed += 1
+                                 ' プレビューの印刷ボタン（Mono では ToolBar の Tag 0）
+                                 Dim tb As ToolBar = d.Controls.OfType(Of ToolBar)().First()
+                                 Dim btn As ToolBarButton = tb.Buttons.Cast(Of ToolBarButton)().First(Function(b) Equals(b.Tag, 0))
+                                 GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tb, {New ToolBarButtonClickEventArgs(btn)})
                                  Dim pc As New PreviewPrintController
                                  doc.PrintController = pc
                                  doc.Print()
@@ -187,6 +193,7 @@ Public Class frmMAINTests
                f.Button5.PerformClick()
                WaitPending()
                Assert.Equal({"やまだ", "花束", "5000"}, {U.遺族名, U.オプション(0), U.オプション価格(0)})
+               Assert.Equal(1, printed)
                Assert.Equal(1, pages.Length)
                Dim img As New Bitmap(pages(0).Image)
                Assert.True(Enumerable.Range(0, img.Width).Any(Function(x) img.GetPixel(x, img.Height \ 4).GetBrightness() < 0.5))
