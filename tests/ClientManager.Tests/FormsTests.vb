@@ -5,19 +5,6 @@ Imports System.Drawing.Printing
 ''' <summary>メニューから開く 施主検索・棚管理・画像検索・葉書編集・墓管理</summary>
 Public Class FormsTests
 
-    Private Shared Function Start() As frmMAINMENU
-        WhenShown("frmLogin", Sub(f)
-                                  Dim l As frmLogin = DirectCast(f, frmLogin)
-                                  l.UsernameTextBox.Text = "admin"
-                                  l.PasswordTextBox.Text = "admin"
-                                  l.OK.PerformClick()
-                              End Sub)
-        Dim menu As frmMAINMENU = Forms().frmMAINMENU
-        menu.Show()
-        WaitPending()
-        Return menu
-    End Function
-
     Private Shared Function Col0(ByVal g As DataGridView) As String()
         Return g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
     End Function
@@ -34,7 +21,7 @@ Public Class FormsTests
     Public Sub J29_OwnerSearchOpensTheListAndComesBack()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 遺族名, 命日時, 受付日時, 検索用) VALUES ('A000001', '山田太郎', '2019-05-01', '2019-05-02 10:00', '山田太郎 ポチ'), ('A000002', '佐藤花子', '2019-05-01', '2019-05-02 11:00', '佐藤花子 タマ')")
-               Dim menu As frmMAINMENU = Start()
+               Dim menu As frmMAINMENU = LoggedInMenu()
                WhenShown("frmKENSAKU", Sub(f)
                                            DirectCast(f, frmKENSAKU).TextBox1.Text = "山田"
                                            DirectCast(f, frmKENSAKU).Button1.PerformClick()
@@ -56,7 +43,7 @@ Public Class FormsTests
     Public Sub J30_ShelfShowsWhoIsInEachNiche()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 遺族名, 名前, 棚Z, 棚Y, 棚X) VALUES ('A000001', '山田太郎', 'ポチ', 'Ａ棚', '3', '5'), ('A000002', '佐藤花子', 'タマ', 'Ｂ棚', '1', '2')")
-               Dim menu As frmMAINMENU = Start()
+               Dim menu As frmMAINMENU = LoggedInMenu()
                WhenShown("frmTANA", Sub(f)
                                         Dim t As frmTANA = DirectCast(f, frmTANA)
                                         Assert.Equal("Ａ棚", t.ComboBox1.Text)
@@ -85,7 +72,7 @@ Public Class FormsTests
                    End Using
                Next
                File.WriteAllText(Path.Combine(pict, "A000001-03.txt"), "memo")
-               Dim menu As frmMAINMENU = Start()
+               Dim menu As frmMAINMENU = LoggedInMenu()
                menu.Button11.PerformClick()
                Dim g As frmGETFILE = Forms().frmGETFILE
                Assert.True(g.Visible)
@@ -108,7 +95,7 @@ Public Class FormsTests
                    SQL("INSERT INTO tblUKETUKE (受付ID, 受付日時, 遺族名, 種類, 名前, 郵便番号, 住所, 命日時, 理由) VALUES (@id, @d, '山田太郎', '犬', 'ポチ', '060-0001', @a, @d, '')",
                        P("@id", a(0)), P("@a", a(1)), P("@d", d))
                Next
-               Dim menu As frmMAINMENU = Start()
+               Dim menu As frmMAINMENU = LoggedInMenu()
                menu.Button12.PerformClick()
                Dim list As frmSERCHE = Forms().frmSERCHE
                Assert.Equal(3, dtIO.Rows.Count)
@@ -138,7 +125,7 @@ Public Class FormsTests
     Public Sub J32_MiniSearchFillsTheGraveRegister()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 受付日時, フリガナ, 遺族名, 性別, 郵便番号, 住所, 自宅電話, 携帯, 検索用) VALUES ('A000001', '2024-01-01 10:00', 'ｻﾄｳﾊﾅｺ', '佐藤花子', '女', '064-0805', '札幌市中央区南5条', '011-333-4444', '080-3333-4444', '佐藤花子')")
-               Dim menu As frmMAINMENU = Start()
+               Dim menu As frmMAINMENU = LoggedInMenu()
                WhenShown("frmHAKA", Sub(f)
                                         Dim h As frmHAKA = DirectCast(f, frmHAKA)
                                         h.Button1.PerformClick()

@@ -79,6 +79,19 @@ Public Module TestEnv
         If pending.Count > 0 Then Throw New TimeoutException("not shown: " & pending(0).Key)
     End Sub
 
+    ''' <summary>プログラムの始まりと同じ既定のメニューを開き、admin でログインする</summary>
+    Public Function LoggedInMenu() As frmMAINMENU
+        WhenShown("frmLogin", Sub(f)
+                                  Dim l As frmLogin = DirectCast(f, frmLogin)
+                                  l.UsernameTextBox.Text = "admin"
+                                  l.PasswordTextBox.Text = "admin"
+                                  l.OK.PerformClick()
+                              End Sub)
+        Forms().frmMAINMENU.Show()
+        WaitPending()
+        Return Forms().frmMAINMENU
+    End Function
+
     Private Function IsMessageBox(ByVal f As Form) As Boolean
         Return f.GetType().Name = "MessageBoxForm"
     End Function

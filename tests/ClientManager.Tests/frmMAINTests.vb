@@ -7,14 +7,7 @@ Public Class frmMAINTests
 
     ''' <summary>admin でログインし、メニューの Button1 で開いた受付票</summary>
     Private Shared Function OpenSlip() As frmMAIN
-        WhenShown("frmLogin", Sub(f)
-                                  Dim l As frmLogin = DirectCast(f, frmLogin)
-                                  l.UsernameTextBox.Text = "admin"
-                                  l.PasswordTextBox.Text = "admin"
-                                  l.OK.PerformClick()
-                              End Sub)
-        Forms().frmMAINMENU.Show()
-        WaitPending()
+        LoggedInMenu()
         Forms().frmMAINMENU.Button1.PerformClick()
         Return Shown(Forms().frmMAIN)
     End Function

@@ -21,23 +21,9 @@ Public Class frmSERCHETests
         Assert.Equal(ids.Length.ToString(), f.TextBox2.Text)
     End Sub
 
-    ''' <summary>admin でログインしたメニュー</summary>
-    Private Shared Function Menu() As frmMAINMENU
-        WhenShown("frmLogin", Sub(f)
-                                  Dim l As frmLogin = DirectCast(f, frmLogin)
-                                  l.UsernameTextBox.Text = "admin"
-                                  l.PasswordTextBox.Text = "admin"
-                                  l.OK.PerformClick()
-                              End Sub)
-        Dim m As frmMAINMENU = Forms().frmMAINMENU
-        m.Show()
-        WaitPending()
-        Return m
-    End Function
-
     ''' <summary>メニューのリスト画面ボタン（Button12）で開いた一覧</summary>
     Private Shared Function OpenList() As frmSERCHE
-        Menu().Button12.PerformClick()
+        LoggedInMenu().Button12.PerformClick()
         Return Forms().frmSERCHE
     End Function
 
@@ -119,7 +105,7 @@ Public Class frmSERCHETests
                Slip("A000002", Today.AddDays(-100), Today.AddDays(-99), "佐藤花子", "札幌市")
                Slip("A000003", Now, Today.AddDays(-1), "山田太郎", "札幌市")
                Slip("A000004", Today.AddDays(-49), Today.AddDays(-48), "鈴木一郎", "旭川市", 法要案内:="不要")
-               Dim m As frmMAINMENU = Menu()
+               Dim m As frmMAINMENU = LoggedInMenu()
                Dim lists As New List(Of String)
                For Each b As Button In {m.Button4, m.Button5, m.Button6, m.Button7}
                    WhenShown("frmSERCHE", Sub(f)
@@ -141,7 +127,7 @@ Public Class frmSERCHETests
                Slip("A000001", Today, Today, "山田太郎", "札幌市", 開始:=Today.AddDays(-340), 年数:=1)
                Slip("A000002", Today, Today, "佐藤花子", "札幌市", 開始:=Today.AddDays(-300), 年数:=1)
                Slip("A000003", Today, Today, "鈴木一郎", "旭川市", 開始:=Today.AddDays(-700), 年数:=2)
-               Menu().Button15.PerformClick()
+               LoggedInMenu().Button15.PerformClick()
                Dim f As frmSERCHE = Forms().frmSERCHE
                Assert.True(f.Visible)
                Listed(f, "A000001")
