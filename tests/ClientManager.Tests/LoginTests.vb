@@ -90,4 +90,34 @@ Public Class LoginTests
                Assert.NotNull(SQL("SELECT 権限 FROM tblUSER WHERE ログインID = 'admin'"))
            End Sub)
     End Sub
+
+    ''' <summary>J4: 登録済みのユーザの更新は、登録していたパスワードを聞き、違えば取りやめる</summary>
+    <Fact>
+    Public Sub J4_UpdatingAUserAsksForTheOldPassword()
+        UI(Sub()
+               Dim l As frmLogin = Forms().frmLogin
+               USER_ADD = True
+               WhenShown("frmLogin", Sub(f)
+                                         l.UsernameTextBox.Text = "山田"
+                                         l.PasswordTextBox.Text = "pw1"
+                                         l.Button1.PerformClick()
+                                         For Each old As String In {"wrong", "pw1"}
+                                             Dim typed As String = old
+                                             AnswerMessage(DialogResult.Yes)
+                                             WhenShown("", Sub(box)
+                                                               box.Controls.OfType(Of TextBox)().First().Text = typed
+                                                               box.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                                           End Sub)
+                                             l.PasswordTextBox.Text = "pw2"
+                                             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(l.Button1, {EventArgs.Empty})
+                                             Assert.Equal(old = "pw1", New SampleIPrincipal("山田", "pw2").Identity.IsAuthenticated)
+                                         Next
+                                         f.Close()
+                                     End Sub)
+               l.ShowDialog()
+               WaitPending()
+               Assert.Contains("パスワードが間違っていいるので操作をキャンセルします。", Messages)
+               Assert.False(New SampleIPrincipal("山田", "pw1").Identity.IsAuthenticated)
+           End Sub)
+    End Sub
 End Class
