@@ -85,12 +85,14 @@ Public Class frmLogin
         '*******************************
         If rd.HasRows Then
             If MessageBox.Show("既に登録があります。" & vbCrLf & "更新しますか？", "ユーザ更新確認", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                rd.Close()
                 Exit Sub
             End If
             TopMost = False
             Dim id As SampleIPrincipal = New SampleIPrincipal(UsernameTextBox.Text, InputBox("パスワードの確認", "登録していたパスワードを入力してください。", "", -1, -1))
             If id.Identity.IsAuthenticated = False Then
                 MsgBox("パスワードが間違っていいるので操作をキャンセルします。")
+                rd.Close()
                 Exit Sub
             End If
 

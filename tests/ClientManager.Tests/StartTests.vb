@@ -14,8 +14,8 @@ Public Class StartTests
     End Function
 
     ''' <summary>画面の木で、section の行より後にある pattern の窓の中心を待って返す</summary>
-    Private Shared Function Find(ByVal section As String, ByVal pattern As String) As Point
-        Dim limit As Date = Now.AddSeconds(60)
+    Private Shared Function Find(ByVal section As String, ByVal pattern As String, Optional ByVal seconds As Integer = 60) As Point
+        Dim limit As Date = Now.AddSeconds(seconds)
         Do
             Dim inSection As Boolean = (section = "")
             For Each line As String In Shell("LANG=C.UTF-8 xwininfo -root -tree").Split(ControlChars.Lf)
@@ -50,6 +50,7 @@ Public Class StartTests
                Try
                    Find("", """Version 1\.00""")
                    Dim cancel As Point = Find("^\s+0x\w+ ""ログイン"": \(\)", """キャンセル""")
+                   Threading.Thread.Sleep(2000)
                    Click(cancel)
                    Assert.True(pr.WaitForExit(20000))
                Finally
@@ -64,10 +65,19 @@ Public Class StartTests
                Dim pr As Process = Start()
                Try
                    Const LOGIN As String = "^\s+0x\w+ ""ログイン"": \(\)"
-                   Click(Find(LOGIN, "\(\)\s+\d+x\d+\+105\+"), "admin")
-                   Click(Find(LOGIN, "\(\)\s+\d+x\d+\+101\+"), "admin")
-                   Click(Find(LOGIN, """ログイン"": \(\)\s+\d+x\d+\+103\+"))
-                   Find("", """管理者モードでログイン中""")
+                   ' 画面がまだ出ていない時の入力は届かないので、メニューが出るまでやり直す
+                   For attempt As Integer = 1 To 3
+                       Threading.Thread.Sleep(2000)
+                       Shell("xdotool key Return")
+                       Click(Find(LOGIN, "\(\)\s+\d+x\d+\+105\+"), "admin")
+                       Click(Find(LOGIN, "\(\)\s+\d+x\d+\+101\+"), "admin")
+                       Click(Find(LOGIN, """ログイン"": \(\)\s+\d+x\d+\+103\+"))
+                       Try
+                           Find("", """管理者モードでログイン中""", 15)
+                           Exit For
+                       Catch ex As TimeoutException When attempt < 3
+                       End Try
+                   Next
                    Click(Find("""メインメニュー""", "\(\)\s+65x\d+\+851\+"))
                    Assert.True(pr.WaitForExit(20000))
                Finally
