@@ -50,9 +50,13 @@ Public Class StartTests
                Try
                    Find("", """Version 1\.00""")
                    Dim cancel As Point = Find("^\s+0x\w+ ""ログイン"": \(\)", """キャンセル""")
-                   Threading.Thread.Sleep(2000)
-                   Click(cancel)
-                   Assert.True(pr.WaitForExit(20000))
+                   ' 画面がまだ出ていない時の押下は届かないので、終わるまで押し直す
+                   For attempt As Integer = 1 To 3
+                       Threading.Thread.Sleep(2000)
+                       Click(cancel)
+                       If pr.WaitForExit(10000) Then Exit For
+                   Next
+                   Assert.True(pr.HasExited)
                Finally
                    If Not pr.HasExited Then pr.Kill()
                End Try
