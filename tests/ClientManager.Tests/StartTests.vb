@@ -49,11 +49,10 @@ Public Class StartTests
                Dim pr As Process = Start()
                Try
                    Find("", """Version 1\.00""")
-                   Dim cancel As Point = Find("^\s+0x\w+ ""ログイン"": \(\)", """キャンセル""")
-                   ' 画面がまだ出ていない時の押下は届かないので、終わるまで押し直す
+                   ' 画面がまだ出ていない時や動いている時の押下は届かないので、ボタンを探し直して終わるまで押し直す
                    For attempt As Integer = 1 To 3
                        Threading.Thread.Sleep(2000)
-                       Click(cancel)
+                       Click(Find("^\s+0x\w+ ""ログイン"": \(\)", """キャンセル"""))
                        If pr.WaitForExit(10000) Then Exit For
                    Next
                    Assert.True(pr.HasExited)
