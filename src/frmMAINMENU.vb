@@ -127,6 +127,8 @@ Public Class frmMAINMENU
 
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        ' 先にモードレスで開いた一覧を ShowDialog し直すと、Mono では使えないままで Load も来ない。毎回新しい一覧で開く
+        frmSERCHE.Dispose()
         KEN = True
         CALL_FRM = Me.Name
         Me.Hide()
@@ -144,6 +146,7 @@ Public Class frmMAINMENU
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        frmSERCHE.Dispose()
         KEN = True
         CALL_FRM = Me.Name
         Me.Hide()
@@ -163,6 +166,7 @@ Public Class frmMAINMENU
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        frmSERCHE.Dispose()
         KEN = True
         CALL_FRM = Me.Name
         Me.Hide()
@@ -177,6 +181,7 @@ Public Class frmMAINMENU
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        frmSERCHE.Dispose()
         KEN = True
         CALL_FRM = Me.Name
         Me.Hide()

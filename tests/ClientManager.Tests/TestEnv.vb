@@ -119,6 +119,7 @@ Public Module TestEnv
                                               act(f)
                                           Catch ex As Exception
                                               If actionError Is Nothing Then actionError = ex
+                                              f.DialogResult = DialogResult.Cancel
                                               f.Close()
                                           End Try
                                       End Sub

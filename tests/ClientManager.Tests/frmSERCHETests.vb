@@ -120,6 +120,28 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
+    ''' <summary>J17: 先に一覧を開いて閉じていても、メニューの四十九日は その行を 使える一覧に出す</summary>
+    <Fact>
+    Public Sub J17_MenuListAfterAnEarlierListIsFreshAndUsable()
+        UI(Sub()
+               Slip("A000001", Today.AddDays(-50), Today.AddDays(-48), "山田太郎", "札幌市")
+               Slip("A000002", Today, Today, "佐藤花子", "札幌市", 開始:=Today.AddDays(-340), 年数:=1)
+               Dim m As frmMAINMENU = LoggedInMenu()
+               m.Button15.PerformClick()
+               Forms().frmSERCHE.Button1.PerformClick()
+               Dim seen As String = ""
+               WhenShown("frmSERCHE", Sub(f)
+                                          Assert.True(f.Enabled)
+                                          seen = String.Join(" ", dtIO.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("受付ID"))))
+                                          DirectCast(f, frmSERCHE).Button1.PerformClick()
+                                      End Sub)
+               m.Button4.PerformClick()
+               WaitPending()
+               Assert.Equal("A000001", seen)
+               Assert.True(m.Enabled AndAlso m.Visible)
+           End Sub)
+    End Sub
+
     ''' <summary>J18: 一年の納骨で残り日数が選んだ日数より少ないものだけ</summary>
     <Fact>
     Public Sub J18_ExpiryListKeepsOneYearNichesBelowTheDays()
