@@ -199,8 +199,10 @@ Partial Public Class frmMAIN
         frmMAP.user_add = Trim(TextBox8.Text)
 
         frmMAP.ShowDialog()
-        ' frmMAP disposes itself to close; Mono then leaves this form disabled.
-        Enabled = True
+        ' frmMAP disposes itself to close; Mono then leaves the forms its dialog disabled (this one, the hidden menu) disabled.
+        For Each F As Form In My.Application.OpenForms
+            F.Enabled = True
+        Next
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -277,6 +277,26 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
+    ''' <summary>J14: メモの欄はボタンで出し入れし、受付票と一緒に保存され読み戻すと出る。出欠のボックスは押すとすぐ保存される</summary>
+    <Fact>
+    Public Sub J14_MemoSavedWithTheSlipAndAttendanceOnClick()
+        UI(Sub()
+               Dim f As frmMAIN = OpenSlip()
+               Fill(f)
+               f.Button14.PerformClick()
+               Assert.True(f.memo.Visible)
+               f.TextBox39.Text = "花を供える"
+               f.Button3.PerformClick()
+               f.Button12.PerformClick()
+               f.LoadDATA("A000001")
+               Assert.Equal("花を供える", f.TextBox39.Text)
+               Raise(f.CheckBox12, "OnClick", EventArgs.Empty)
+               Assert.Equal("1|0|1|0", SQL("SELECT 四十九日出席 || '|' || 百箇日出席 || '|' || 一周忌出席 || '|' || 三回忌出席 FROM tblUKETUKE"))
+               f.Button14.PerformClick()
+               Assert.False(f.memo.Visible)
+           End Sub)
+    End Sub
+
     ''' <summary>J15: 閉じるボタンでも ウィンドウを閉じても メニューに戻る</summary>
     <Fact>
     Public Sub J15_CloseBackToTheMenu()
@@ -310,7 +330,7 @@ Public Class frmMAINTests
                f.Button4.PerformClick()
                WaitPending()
                Assert.Equal("東京都新宿区", seen)
-               Assert.True(f.Enabled)
+               Assert.True(f.Enabled AndAlso Forms().frmMAINMENU.Enabled)
            End Sub)
     End Sub
 
