@@ -450,7 +450,9 @@ Partial Public Class frmMASTER
             Exit Sub
         End If
 
-        ' 行はグリッドに直接入れる（Mono のグリッドは表に結び付けると、新しい行を打ち込めない）
+        ' 行はグリッドに直接入れる（Mono のグリッドは表に結び付けると、新しい行を打ち込めない）。
+        ' 入力の行にいるままだと Mono は入力の行を作り直さず、最後の行を入力の行にするので、先に離れる
+        DataGridView1.CurrentCell = Nothing
         DataGridView1.DataSource = Nothing
         DataGridView1.Columns.Clear()
         For i = 0 To REC.FieldCount - 1

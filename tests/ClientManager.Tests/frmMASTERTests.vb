@@ -55,6 +55,30 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
+    ''' <summary>J23: 一覧を選び直し、入力の行に打ち込んで続けて二度保存しても、行はすべて表とグリッドに残り、その後に入力の行が一つ</summary>
+    <Fact>
+    Public Sub J23_MasterListKeepsEveryRowOverReloadsAndSaves()
+        UI(Sub()
+               Dim m As frmMASTER = Forms().frmMASTER
+               m.Show()
+               Dim stored As Func(Of Object) = Function() SQL("SELECT group_concat(内容) FROM (SELECT 内容 FROM tblINF WHERE No = 1 ORDER BY 順番)")
+               Dim before As Object = stored()
+               m.ComboBox1.SelectedItem = "01 種類"
+               m.ComboBox1.SelectedIndex = 1
+               m.ComboBox1.SelectedItem = "01 種類"
+               Dim g As DataGridView = m.DataGridView1
+               g.CurrentCell = g(2, g.RowCount - 1)
+               g.BeginEdit(True)
+               g.EditingControl.Text = "カメ"
+               g.EndEdit()
+               m.Button3.PerformClick()
+               m.Button3.PerformClick()
+               Assert.Equal(before & ",カメ", stored())
+               Assert.Equal(before & ",カメ", String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Take(g.RowCount - 1).Select(Function(r) r.Cells(2).Value)))
+               Assert.True(g.Rows(g.RowCount - 1).IsNewRow)
+           End Sub)
+    End Sub
+
     ''' <summary>J24: 会社の設定が ini と PET に入り、次に開くと箱に戻る</summary>
     <Fact>
     Public Sub J24_SettingsReachIniAndPET()
