@@ -326,6 +326,11 @@ Partial Public Class frmMAIN
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         KEN = True
+        ' 一覧画面から開いた受付票では、その一覧がモードレスのまま開いている。Mono ではそれを ShowDialog すると使えないので、新しい一覧を既定の期間で開く
+        If My.Application.OpenForms.Item("frmSERCHE") IsNot Nothing Then
+            frmSERCHE.Dispose()
+            CALL_FRM = ""
+        End If
         frmSERCHE.ShowDialog()
         ' UNUM holds the number chosen in the search dialog; empty means nothing was chosen. It is
         ' cleared afterwards so a later cancelled search does not reload the same record.

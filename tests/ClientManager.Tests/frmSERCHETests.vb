@@ -224,4 +224,22 @@ Public Class frmSERCHETests
                Assert.Equal(1, Application.OpenForms.OfType(Of frmMAIN)().Count())
            End Sub)
     End Sub
+
+    ''' <summary>J21: 一覧から開いた受付票の検索（Button11）も使える一覧を出し、選んだ行を読み込む</summary>
+    <Fact>
+    Public Sub J21_SlipSearchAfterTheListOpenedItIsUsable()
+        UI(Sub()
+               Slip("A000001", Today, Today, "山田太郎", "札幌市")
+               Slip("A000002", Today.AddDays(-1), Today.AddDays(-30), "佐藤花子", "札幌市")
+               GridEvent(OpenList().DataGridView1, "OnCellDoubleClick", 2, 0)
+               Dim main As frmMAIN = Application.OpenForms.OfType(Of frmMAIN)().Single()
+               WhenShown("frmSERCHE", Sub(l)
+                                          Assert.True(l.Enabled)
+                                          GridEvent(DirectCast(l, frmSERCHE).DataGridView1, "OnCellDoubleClick", 2, 1)
+                                      End Sub)
+               main.Button11.PerformClick()
+               WaitPending()
+               Assert.Equal("A000002", main.TextBox2.Text)
+           End Sub)
+    End Sub
 End Class
