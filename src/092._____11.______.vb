@@ -260,16 +260,16 @@ Partial Public Class frmSERCHE
             '法要案内"対象者のみ検索
             If CheckBox3.Checked = True And wST = "" Then
                 ' The Null and empty checks are needed because <> against a null value is never
-                ' true. A record is also excluded when 理由 contains 不要.
+                ' true. A record is also excluded when 理由 contains 不要; a null 理由 counts as empty.
                 wST &= "    (tblUKETUKE.法要案内 <> '不要'"
                 wST &= "  or tblUKETUKE.法要案内 = ''"
                 wST &= "  or tblUKETUKE.法要案内 Is Null)"
-                wST &= "  AND (tblUKETUKE.理由 Not LIKE '%不要%') "
+                wST &= "  AND (IFNULL(tblUKETUKE.理由, '') Not LIKE '%不要%') "
             ElseIf CheckBox3.Checked = True And wST <> "" Then
                 wST &= " AND (tblUKETUKE.法要案内 <> '不要'"
                 wST &= "  or tblUKETUKE.法要案内 = ''"
                 wST &= "  or tblUKETUKE.法要案内 Is Null)"
-                wST &= "  AND (tblUKETUKE.理由 Not LIKE '%不要%') "
+                wST &= "  AND (IFNULL(tblUKETUKE.理由, '') Not LIKE '%不要%') "
             End If
 
             '期間検索

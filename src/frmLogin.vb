@@ -122,7 +122,7 @@ Public Class frmLogin
         sql = sql + "  ソルト"
         sql = sql + "  )"
         sql = sql + " SELECT"
-        sql = sql + "'" & Format(Now, "yyyyMMddhhmmss") & "' AS ユーザID,"
+        sql = sql + "'" & Format(Now, "yyyyMMddHHmmss") & "' AS ユーザID,"
         sql = sql + "'" & sqlName & "' AS ログインID,"
         sql = sql + "'" & R_PW_HASH & "' AS PWハッシュ,"
         sql = sql + "'" & R_SLT & "' AS ソルト;"
@@ -188,6 +188,16 @@ Public Class frmLogin
                 Dim name As String = Trim(UsernameTextBox.Text)
                 Dim sqlName As String = name.Replace("'", "''")
                 R_SLT = CreateSalt()
+                '登録済みのユーザは、クリックの時と同じく登録していたパスワードを確かめてから置き換える
+                If ZDLL.getDataReaderSQLite(CURRENTDB, "SELECT ログインID FROM tblUSER WHERE ログインID = @name;", rd, msg, RetSts, New SQLiteParameter("@name", name)) AndAlso rd.Read() Then
+                    rd.Close()
+                    TopMost = False
+                    If New SampleIPrincipal(name, InputBox("パスワードの確認", "登録していたパスワードを入力してください。", "", -1, -1)).Identity.IsAuthenticated = False Then
+                        MsgBox("パスワードが間違っていいるので操作をキャンセルします。")
+                        Exit Sub
+                    End If
+                End If
+                If rd IsNot Nothing Then rd.Close()
                 '***********************************
                 sql = " DELETE  "
                 sql = sql + " FROM"
@@ -213,7 +223,7 @@ Public Class frmLogin
                 sql = sql + "  権限"
                 sql = sql + "  )"
                 sql = sql + " SELECT"
-                sql = sql + "'" & Format(Now, "yyyyMMddhhmmss") & "' AS ユーザID,"
+                sql = sql + "'" & Format(Now, "yyyyMMddHHmmss") & "' AS ユーザID,"
                 sql = sql + "'" & sqlName & "' AS ログインID,"
                 sql = sql + "'" & R_PW_HASH & "' AS PWハッシュ,"
                 sql = sql + "'" & R_SLT & "' AS ソルト,"

@@ -302,12 +302,11 @@ Partial Public Class frmMAIN
         savePIC(TextBox2.Text, NumericUpDown10.Value, stSavePath)
         ' The photo count goes up by one only when this photo number is above it, so dropping onto
         ' an existing number leaves the count alone.
-        If NumericUpDown10.Value > TextBox34.Text Then
-            TextBox34.Text += 1
+        If NumericUpDown10.Value > Val(TextBox34.Text) Then
+            TextBox34.Text = Val(TextBox34.Text) + 1
         End If
 
         If System.IO.File.Exists(stSavePath) = True Then
-            System.IO.File.Decrypt(stSavePath)
             System.IO.File.Copy(stPath, stSavePath, True)        '第2引数：既にファイルが存在する場合に上書きするか
         Else
             System.IO.File.Copy(stPath, stSavePath, True)        '第2引数：既にファイルが存在する場合に上書きするか

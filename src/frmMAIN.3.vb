@@ -24,11 +24,11 @@ Partial Public Class frmMAIN
         Dim 年月 As Integer
         ' Point sizes are the second argument: 15 for titles and amounts, and 6, 8, 10 and 12 for
         ' labels and fields.
-        Dim iMSgFontOje As New Font("ＭＳ　ゴジック", 15)
-        Dim iMSgFont8Oje As New Font("ＭＳ　ゴジック", 6)
-        Dim iMSgFont10Oje As New Font("ＭＳ　ゴジック", 8)
-        Dim iMSgFont12Oje As New Font("ＭＳ　ゴジック", 10)
-        Dim iMSgFont14Oje As New Font("ＭＳ　ゴジック", 12)
+        Dim iMSgFontOje As New Font("ＭＳ ゴシック", 15)
+        Dim iMSgFont8Oje As New Font("ＭＳ ゴシック", 6)
+        Dim iMSgFont10Oje As New Font("ＭＳ ゴシック", 8)
+        Dim iMSgFont12Oje As New Font("ＭＳ ゴシック", 10)
+        Dim iMSgFont14Oje As New Font("ＭＳ ゴシック", 12)
         Dim STR As New System.Drawing.StringFormat()
         STR.FormatFlags = System.Drawing.StringFormatFlags.DirectionVertical
         STR.LineAlignment = System.Drawing.StringAlignment.Center
@@ -131,12 +131,12 @@ Partial Public Class frmMAIN
         e.Graphics.DrawString(U.郵便番号, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx + iBer, 14 * iCel + iOffsy + 2)
 
         ' Half-width and full-width spaces both become commas before the split, as do any commas
-        ' already in the address. With two or more pieces, only A(0) and A(1) are drawn, the
-        ' second indented and lower. For example, "A県 B市 C町" prints "A県" and "B市". With no
-        ' separator, or an empty address, the whole value prints on one line.
+        ' already in the address. With two or more pieces, A(0) is drawn and the rest of the
+        ' address after it, indented and lower. For example, "A県 B市 C町" prints "A県" and
+        ' "B市 C町". With no separator, or an empty address, the whole value prints on one line.
         If UBound(A) > 0 Then
             e.Graphics.DrawString(A(0), iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx, 16 * iCel + iOffsy)
-            e.Graphics.DrawString(A(1), iMSgFont10Oje, Brushes.Black, 10 * iCel + iOffsx, 17 * iCel + iOffsy + iBer)
+            e.Graphics.DrawString(clsZEBRA.Mid(U.住所, Len(A(0)) + 2), iMSgFont10Oje, Brushes.Black, 10 * iCel + iOffsx, 17 * iCel + iOffsy + iBer)
         Else
             e.Graphics.DrawString(U.住所, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx, 16 * iCel + iOffsy)
         End If

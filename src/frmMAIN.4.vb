@@ -236,11 +236,11 @@ Partial Public Class frmMAIN
             Sum += Val(Replace(TextBox31.Text, ",", ""))
         End If
         ' All amount fields and grid prices are summed whether or not their checkboxes are ticked.
-        ' DBNull prices are skipped, and Val gives 0 for text it cannot read.
+        ' DBNull prices are skipped, commas are stripped as above, and Val gives 0 for text it cannot read.
         With DataGridView1
             For I = 0 To .RowCount - 1
                 If Not IsDBNull(.Item(3, I).Value) Then
-                    Sum += Val(.Item(3, I).Value)
+                    Sum += Val(Replace(.Item(3, I).Value, ",", ""))
                 End If
             Next
         End With

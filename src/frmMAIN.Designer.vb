@@ -667,7 +667,7 @@ Partial Class frmMAIN
         Me.DateTimePicker4.CustomFormat = "MM/dd HH:mm"
         Me.DateTimePicker4.Enabled = False
         Me.DateTimePicker4.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.DateTimePicker4.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker4.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePicker4.Location = New System.Drawing.Point(386, 4)
         Me.DateTimePicker4.Name = "DateTimePicker4"
         Me.DateTimePicker4.Size = New System.Drawing.Size(139, 23)

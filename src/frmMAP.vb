@@ -16,7 +16,7 @@ Public Class frmMAP
         brwWebBrowser.Navigate("about:blank")
         TextBox8.Text = user_add
         '住所を調べるURL
-        StartingAddress = "http://www.geocoding.jp/api/?v=1.1&q=" & user_add
+        StartingAddress = "http://www.geocoding.jp/api/?v=1.1&q=" & Uri.EscapeDataString(user_add)
         '住所を調べるwebブラウザー
         WebBrowser1.Navigate(StartingAddress)
     End Sub
@@ -29,14 +29,15 @@ Public Class frmMAP
         Dim lat, lng As String
         ' Each completed lookup in WebBrowser1 lands here, including re-lookups from Button4. The
         ' reply text is split on CRLF, and the code expects the latitude on the sixth line and the
-        ' longitude on the seventh. A shorter reply throws an index error.
+        ' longitude on the seventh. A shorter reply (an address not found, an error) is left.
         Dim tata As Object = Split(WebBrowser1.Document.Body.InnerText, vbCrLf)
+        If UBound(tata) < 6 Then Exit Sub
 
         lat = Trim(Replace(Replace(tata(5), "<lat>", ""), "</lat>", ""))
         lng = Trim(Replace(Replace(tata(6), "<lng>", ""), "</lng>", ""))
-        ' Only the first lookup sets the pan centre (AA, BB) and the marker (XX, YY). Later
-        ' lookups draw their own point, but the arrow and zoom buttons keep using the stored
-        ' values while the flag stays True.
+        ' The first lookup, and the first after Button4, sets the pan centre (AA, BB) and the
+        ' marker (XX, YY). The arrow and zoom buttons use the stored values while the flag
+        ' stays True.
         If mbDontNavigateNew = False Then
             AA = lat
             BB = lng
@@ -79,7 +80,9 @@ Public Class frmMAP
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ZZOOM = MZOOM
-        StartingAddress = "http://www.geocoding.jp/api/?v=1.1&q=" & TextBox8.Text
+        StartingAddress = "http://www.geocoding.jp/api/?v=1.1&q=" & Uri.EscapeDataString(TextBox8.Text)
+        ' 新しい住所の結果を地図の中心と目印にする
+        mbDontNavigateNew = False
         WebBrowser1.Navigate(StartingAddress)
     End Sub
 

@@ -87,7 +87,7 @@ Partial Public Class frmMASTER
             strSQL = strSQL & " SELECT"
             strSQL = strSQL & "'" & Replace(TextBox30.Text, "'", "''") & "' AS 受付ID,"
             strSQL = strSQL & "'" & Format(DateTimePicker3.Value, "yyyy-MM-dd HH:mm:00") & "' AS 入金日時,"
-            If IsNumeric(TextBox25.Text) Then
+            If IsNumeric(TextBox33.Text) Then
                 strSQL = strSQL & Val(Replace(TextBox33.Text, ",", "")) & " AS 入金額,"
             Else
                 strSQL = strSQL & "0" & " AS 入金合計,"
@@ -125,7 +125,7 @@ Partial Public Class frmMASTER
             If Not myDR Is Nothing Then
                 myDR.Close()
             End If
-
+            Exit Sub
         End If
 
         MyDT.Load(myDR, LoadOption.OverwriteChanges)
@@ -156,13 +156,13 @@ Partial Public Class frmMASTER
 
         KEIHI = PET.税計算
         ' Tax is applied to the sum and added to it. With rate 0.1 and 12,345, truncation gives
-        ' 1,234 tax and 13,579 due. Rounding (+0.5) and rounding up (+0.9) both give 1,235 and
+        ' 1,234 tax and 13,579 due. Rounding (+0.5) and rounding up (Ceiling) both give 1,235 and
         ' 13,580. Any other setting leaves the amount due at 0.
         Select Case KEIHI
             Case "切り捨て"
                 NYU = Int(CDbl(ZEI) * MEI) + MEI
             Case "切り上げ"
-                NYU = Int(CDbl(ZEI) * MEI + 0.9) + MEI
+                NYU = Math.Ceiling(ZEI * CDec(MEI)) + MEI
             Case "四捨五入"
                 NYU = Int(CDbl(ZEI) * MEI + 0.5) + MEI
             Case Else
@@ -237,7 +237,7 @@ Partial Public Class frmMASTER
                     If Me.CheckBox2.Checked Then
                         ' Column names are wrapped in double quotes with embedded quotes doubled,
                         ' and values have single quotes doubled.
-                        strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ LIKE " & If(IsNumeric(Sel1), Sel1, "'" & Replace(Sel1, "'", "''") & "'") & ""
+                        strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ LIKE '%" & Replace(Sel1, "'", "''") & "%'"
                     Else
                         strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ = " & If(IsNumeric(Sel1), Sel1, "'" & Replace(Sel1, "'", "''") & "'") & ""
                     End If
@@ -266,6 +266,7 @@ Partial Public Class frmMASTER
                 If Not myDR Is Nothing Then
                     myDR.Close()
                 End If
+                Exit Function
             End If
 
             If myDR.HasRows Then
@@ -345,6 +346,7 @@ Partial Public Class frmMASTER
         ppd.Document = PrintDocument1
         Call PreviewPrint(ppd)
         ppd.ShowDialog()
+        ppd.Dispose()
     End Sub
 
 End Class

@@ -28,11 +28,11 @@ Partial Public Class frmMASTER
                 System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
         '文字の大きさ
-        Dim fnt01 As New Font("ＭＳ　ゴジック", 15)
-        Dim fnt02 As New Font("ＭＳ　ゴジック", 6)
-        Dim fnt03 As New Font("ＭＳ　ゴジック", 8)
-        Dim fnt04 As New Font("ＭＳ　ゴジック", 10)
-        Dim fnt05 As New Font("ＭＳ　ゴジック", 12)
+        Dim fnt01 As New Font("ＭＳ ゴシック", 15)
+        Dim fnt02 As New Font("ＭＳ ゴシック", 6)
+        Dim fnt03 As New Font("ＭＳ ゴシック", 8)
+        Dim fnt04 As New Font("ＭＳ ゴシック", 10)
+        Dim fnt05 As New Font("ＭＳ ゴシック", 12)
 
         '印刷時に用いる設定
         '縦書き

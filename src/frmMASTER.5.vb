@@ -39,15 +39,15 @@ Partial Public Class frmMASTER
     ''' </summary>
     Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
         Dim DakutenFont As System.Drawing.Font = _
-                New System.Drawing.Font("ＭＳ　ゴジック", 15)
+                New System.Drawing.Font("ＭＳ ゴシック", 15)
         Dim TitleFont As System.Drawing.Font = _
-                New System.Drawing.Font("ＭＳ　ゴジック", 6)
+                New System.Drawing.Font("ＭＳ ゴシック", 6)
         Dim hedFont As System.Drawing.Font = _
-                New System.Drawing.Font("ＭＳ　ゴジック", 8)
+                New System.Drawing.Font("ＭＳ ゴシック", 8)
         Dim HoleFont As System.Drawing.Font = _
-                New System.Drawing.Font("ＭＳ　ゴジック", 10)
+                New System.Drawing.Font("ＭＳ ゴシック", 10)
         Dim DateFont As System.Drawing.Font = _
-                New System.Drawing.Font("ＭＳ　ゴジック", 12)
+                New System.Drawing.Font("ＭＳ ゴシック", 12)
 
         Dim TateFormat As New System.Drawing.StringFormat
         With TateFormat
@@ -234,6 +234,7 @@ Partial Public Class frmMASTER
         ' The preview raises PrintDocument2_PrintPage, so the snapshot must already be assigned.
         Call PreviewPrint(dlg)
         dlg.ShowDialog()
+        dlg.Dispose()
 
     End Sub
 

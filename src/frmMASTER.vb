@@ -204,19 +204,21 @@ Partial Public Class frmMASTER
                 ' Reordering the grid reorders the stored list.
                 SScmd = SScmd & (i + 1) & ",'"
                 SScmd = SScmd & Replace(Convert.ToString(DataGridView1.Item(2, i).Value), "'", "''") & "',"
-                ' A blank or non-numeric amount is stored as 0. For example, "abc" gives 0 and
-                ' "12.5" gives 12.5.
+                ' A blank or non-numeric amount is stored as 0. For example, "abc" gives 0,
+                ' "12.5" gives 12.5 and "1,500" gives 1500.
                 If IsNumeric(DataGridView1.Item(3, i).Value) Then
-                    SScmd = SScmd & Val(DataGridView1.Item(3, i).Value) & ",'"
+                    SScmd = SScmd & Val(Replace(DataGridView1.Item(3, i).Value, ",", "")) & ",'"
                 Else
                     SScmd = SScmd & "0,'"
                 End If
                 SScmd = SScmd & Replace(Convert.ToString(DataGridView1.Item(4, i).Value), "'", "''") & "'"
 
-                ' Each insert runs on its own. A failing row shows its code and message, and the
-                ' loop goes on with the next row.
+                ' Each insert runs on its own and its reader is closed. A failing row shows its code
+                ' and message, and the loop goes on with the next row.
                 If Not ZDLL.getDataReaderSQLite(basZEBRA.CURRENTDB, SScmd, REC, EMSG, Ecode) Then
                     MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    REC.Close()
                 End If
             Next
             REC.Close()
@@ -369,7 +371,8 @@ Partial Public Class frmMASTER
             Exit Sub
         End If
 
-        If Me.DataGridView1.CurrentCell.RowIndex < 0 Then
+        ' With no current cell, or on the blank entry row, there is no row to remove.
+        If Me.DataGridView1.CurrentCell Is Nothing OrElse Me.DataGridView1.CurrentRow.IsNewRow Then
             Exit Sub
         End If
         ' Removes the row from the grid only; the database changes when the list is saved.

@@ -83,10 +83,11 @@ Partial Public Class frmMASTER
 
             If ss1 <> "" And ss2 <> "" Then
                 ' And binds tighter than Or, so any field ending in 出席 takes this branch even when
-                ' ss2 is not numeric; sqlNumLiteral then quotes the value.
+                ' ss2 is not numeric; sqlNumLiteral then quotes the value. A partial match (CheckBox2)
+                ' matches the typed text anywhere in the field.
                 If IsNumeric(ss2) And ss1 <> "郵便番号" And ss1 <> "棚Z" And ss1 <> "命日月" Or clsZEBRA.Right(ss1, 2) = "出席" Then
                     If CheckBox2.Checked Then
-                        sql1 = sql1 & " AND tblUKETUKE." & sqlIdent(ss1) & " LIKE " & sqlNumLiteral(ss2) & ""
+                        sql1 = sql1 & " AND tblUKETUKE." & sqlIdent(ss1) & " LIKE '%" & Replace(ss2, "'", "''") & "%'"
                     Else
                         sql1 = sql1 & " AND tblUKETUKE." & sqlIdent(ss1) & " = " & sqlNumLiteral(ss2) & ""
                     End If
@@ -179,10 +180,10 @@ Partial Public Class frmMASTER
                     TextBox24.Text = Format(Int(kk1 * uu1), "#,##0")
                     uu2 = Int(kk1 * uu1)
                 Case "切り上げ"
-                    ' Adding 0.9 before Int rounds a fraction of 0.1 or more up: 10005 at 0.08 is
-                    ' 800.4, giving 801.
-                    TextBox24.Text = Format(Int((kk1 * uu1) + 0.9), "#,##0")
-                    uu2 = Int((kk1 * uu1) + 0.9)
+                    ' Ceiling rounds any fraction up: 10005 at 0.08 is 800.4, and 10001 is 800.08;
+                    ' both give 801.
+                    TextBox24.Text = Format(Math.Ceiling(kk1 * uu1), "#,##0")
+                    uu2 = Math.Ceiling(kk1 * uu1)
                 Case "四捨五入"
                     ' For example, 800.5 plus 0.5 gives 801, while 800.4 gives 800.
                     TextBox24.Text = Format(Int((kk1 * uu1) + 0.5), "#,##0")
@@ -488,7 +489,7 @@ Partial Public Class frmMASTER
             Case "切り捨て"
                 sum2 = Int(sum_URIAGE2 * sum_URIAGE(0)) + sum_URIAGE(0)
             Case "切り上げ"
-                sum2 = Int((sum_URIAGE2 * sum_URIAGE(0)) + 0.9) + sum_URIAGE(0)
+                sum2 = Math.Ceiling(sum_URIAGE2 * sum_URIAGE(0)) + sum_URIAGE(0)
             Case "四捨五入"
                 sum2 = Int((sum_URIAGE2 * sum_URIAGE(0)) + 0.5) + sum_URIAGE(0)
         End Select

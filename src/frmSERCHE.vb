@@ -244,7 +244,8 @@ Partial Public Class frmSERCHE
     End Sub
     Private Sub DataGridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         ' KeyDown reads the row before the move and KeyUp reads it after, so TextBox3 ends on the
-        ' new row. The number shown is 1-based.
+        ' new row. The number shown is 1-based. An empty list has no current cell.
+        If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         Dim Rec As Integer = DataGridView1.CurrentCell.RowIndex + 1
         Select Case e.KeyCode
             Case Keys.Up
@@ -255,6 +256,7 @@ Partial Public Class frmSERCHE
         End Select
     End Sub
     Private Sub DataGridView1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
+        If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         Dim Rec As Integer = DataGridView1.CurrentCell.RowIndex + 1
         Select Case e.KeyCode
             Case Keys.Up

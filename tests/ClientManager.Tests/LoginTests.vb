@@ -91,7 +91,7 @@ Public Class LoginTests
            End Sub)
     End Sub
 
-    ''' <summary>J4: 登録済みのユーザの更新は、登録していたパスワードを聞き、違えば取りやめる</summary>
+    ''' <summary>J4: 登録済みのユーザの更新は（キー a でも）、登録していたパスワードを聞き、違えば取りやめる</summary>
     <Fact>
     Public Sub J4_UpdatingAUserAsksForTheOldPassword()
         UI(Sub()
@@ -112,6 +112,16 @@ Public Class LoginTests
                                              GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(l.Button1, {EventArgs.Empty})
                                              Assert.Equal(old = "pw1", New SampleIPrincipal("山田", "pw2").Identity.IsAuthenticated)
                                          Next
+                                         ' キー a（管理者として登録）も、登録済みのユーザは古いパスワードを聞く
+                                         WhenShown("", Sub(box)
+                                                           box.Controls.OfType(Of TextBox)().First().Text = "wrong"
+                                                           box.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                                       End Sub)
+                                         l.PasswordTextBox.Text = "pw9"
+                                         KeyPress(l.Button1, "a"c)
+                                         WaitPending()
+                                         Assert.True(New SampleIPrincipal("山田", "pw2").Identity.IsAuthenticated)
+                                         Assert.Equal(0L, SQL("SELECT 権限 FROM tblUSER WHERE ログインID = @n", P("@n", "山田")))
                                          f.Close()
                                      End Sub)
                l.ShowDialog()

@@ -193,6 +193,34 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
+    ''' <summary>J9: 区切りが二つ以上ある住所は、一つ目の後ろがすべて二行目に出る</summary>
+    <Fact>
+    Public Sub J9_AddressOfThreePartsIsPrintedWhole()
+        UI(Sub()
+               Dim f As frmMAIN = OpenSlip()
+               Fill(f)
+               Dim page As Func(Of String, String) = Function(address)
+                                                         f.TextBox8.Text = address
+                                                         Dim png As String = Nothing
+                                                         WhenShown("", Sub(d)
+                                                                           Dim doc As PrintDocument = DirectCast(d, PrintPreviewDialog).Document
+                                                                           Dim pc As New PreviewPrintController
+                                                                           doc.PrintController = pc
+                                                                           doc.Print()
+                                                                           Using img As New Bitmap(pc.GetPreviewPageInfo()(0).Image), ms As New MemoryStream
+                                                                               img.Save(ms, Imaging.ImageFormat.Png)
+                                                                               png = Convert.ToBase64String(ms.ToArray())
+                                                                           End Using
+                                                                           d.Close()
+                                                                       End Sub)
+                                                         f.Button5.PerformClick()
+                                                         WaitPending()
+                                                         Return png
+                                                     End Function
+               Assert.NotEqual(page("東京都 新宿区"), page("東京都 新宿区 西新宿"))
+           End Sub)
+    End Sub
+
     ''' <summary>J10: 確かめてから、その伝票と オプション・写真・入金を消し、空の伝票にする</summary>
     <Fact>
     Public Sub J10_DeleteAfterConfirmation()
@@ -250,7 +278,7 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J13: 落とした写真は 受付ID-NN で写真フォルダに入り、番号で切り替え、メッセージを保存し、消せる</summary>
+    ''' <summary>J13: 落とした写真は 受付ID-NN で写真フォルダに入り、番号で切り替え、メッセージを保存し、消せる。同じ番号に落とすと置き換える</summary>
     <Fact>
     Public Sub J13_PhotosDropStepMessageDelete()
         UI(Sub()
@@ -274,6 +302,13 @@ Public Class frmMAINTests
                Assert.Equal("1", f.TextBox34.Text)
                f.NumericUpDown10.Value = 5
                Assert.Equal(2D, f.NumericUpDown10.Value)
+               ' 写真のある番号に落とすと、その写真を置き換える
+               f.NumericUpDown10.Value = 1
+               Drop(f, Picture(60, 10))
+               Using b As New Bitmap(Path.Combine(pict, "A000001-01.png"))
+                   Assert.Equal(60, b.Width)
+               End Using
+               Assert.Equal("1", f.TextBox34.Text)
            End Sub)
     End Sub
 

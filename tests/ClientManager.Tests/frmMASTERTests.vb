@@ -32,7 +32,7 @@ Public Class frmMASTERTests
         Return m
     End Function
 
-    ''' <summary>J23: 一覧を直して保存、行を消す。直した一覧が受付票のコンボに入る</summary>
+    ''' <summary>J23: 一覧を直して保存（桁区切りの金額も）、行を消す。直した一覧が受付票のコンボに入る</summary>
     <Fact>
     Public Sub J23_MasterListSavedWithRowRemovedAndFillsTheSlipCombo()
         UI(Sub()
@@ -42,9 +42,16 @@ Public Class frmMASTERTests
                m.ComboBox1.SelectedItem = "01 種類"
                Assert.True(master_G AndAlso m.Button3.Enabled)
                Assert.Equal("犬", m.DataGridView1(2, 0).Value)
-               m.DataGridView1.Rows.Add(Nothing, Nothing, "フェレット", "1500", "小動物")
+               m.DataGridView1.Rows.Add(Nothing, Nothing, "フェレット", "1,500", "小動物")
                m.DataGridView1.CurrentCell = m.DataGridView1(2, 3)
                m.Button7.PerformClick()
+               ' 入力の行や、今のセルが無い時の削除は何もしない
+               Dim count As Integer = m.DataGridView1.RowCount
+               m.DataGridView1.CurrentCell = m.DataGridView1(2, count - 1)
+               m.Button7.PerformClick()
+               m.DataGridView1.CurrentCell = Nothing
+               m.Button7.PerformClick()
+               Assert.Equal(count, m.DataGridView1.RowCount)
                m.Button3.PerformClick()
                Assert.Contains("更新しました。", Messages)
                Assert.Equal("犬,猫,うさぎ,ハムスター,その他,フェレット", SQL("SELECT group_concat(内容) FROM (SELECT 内容 FROM tblINF WHERE No = 1 AND 項目 = '種類' ORDER BY 順番)"))
@@ -144,6 +151,20 @@ Public Class frmMASTERTests
                m.RadioButton2.Checked = True
                Assert.Equal("2", m.TextBox26.Text)
                Assert.Equal(1, m.Chart1.Series.Count)
+           End Sub)
+    End Sub
+
+    ''' <summary>J25 と J26: 切り上げは端数が 0.1 未満でも上げる（10,001 × 0.08 = 800.08 は 801）</summary>
+    <Fact>
+    Public Sub J25_J26_RoundUpTaxRaisesAnyFraction()
+        UI(Sub()
+               ZDLL.setIniVal("RENBAN", "TAX", "0.08")
+               ZDLL.setIniVal("RENBAN", "K", "切り上げ")
+               Slip("A000001", 0, "犬", 10001)
+               Dim m As frmMASTER = Sales()
+               Assert.Equal({"801", "10,802"}, {m.TextBox24.Text, m.TextBox25.Text})
+               ClickCell(m.DataGridView1, 0, 0)
+               Assert.Equal("10,802", m.TextBox42.Text)
            End Sub)
     End Sub
 

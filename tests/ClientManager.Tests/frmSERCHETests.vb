@@ -72,6 +72,13 @@ Public Class frmSERCHETests
                Listed(f, "A000002", "B000003")
                f.RadioButton4.Checked = True
                Listed(f, "B000003")
+               ' 空の一覧でのキーは何もしない
+               f.TextBox1.Text = "該当なし"
+               f.Button2.PerformClick()
+               Listed(f)
+               For Each name As String In {"OnKeyDown", "OnKeyUp"}
+                   GetType(DataGridView).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New KeyEventArgs(Keys.Down)})
+               Next
            End Sub)
     End Sub
 
@@ -105,6 +112,8 @@ Public Class frmSERCHETests
                Slip("A000002", Today.AddDays(-100), Today.AddDays(-99), "佐藤花子", "札幌市")
                Slip("A000003", Now, Today.AddDays(-1), "山田太郎", "札幌市")
                Slip("A000004", Today.AddDays(-49), Today.AddDays(-48), "鈴木一郎", "旭川市", 法要案内:="不要")
+               ' 理由の無い（NULL の）受付票も案内の対象
+               SQL("UPDATE tblUKETUKE SET 理由 = NULL WHERE 受付ID = 'A000002'")
                Dim m As frmMAINMENU = LoggedInMenu()
                Dim lists As New List(Of String)
                For Each b As Button In {m.Button4, m.Button5, m.Button6, m.Button7}
