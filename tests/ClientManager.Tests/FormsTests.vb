@@ -16,9 +16,9 @@ Public Class FormsTests
         End Using
     End Function
 
-    ''' <summary>J29: 施主名でリスト画面を開き（期間を問わず）、閉じるとメニューに戻る</summary>
+    ''' <summary>施主名でリスト画面を開き（期間を問わず）、閉じるとメニューに戻る</summary>
     <Fact>
-    Public Sub J29_OwnerSearchOpensTheListAndComesBack()
+    Public Sub OwnerSearchOpensTheListAndComesBack()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 遺族名, 命日時, 受付日時, 検索用) VALUES ('A000001', '山田太郎', '2019-05-01', '2019-05-02 10:00', '山田太郎 ポチ'), ('A000002', '佐藤花子', '2019-05-01', '2019-05-02 11:00', '佐藤花子 タマ')")
                Dim menu As frmMAINMENU = LoggedInMenu()
@@ -38,9 +38,9 @@ Public Class FormsTests
            End Sub)
     End Sub
 
-    ''' <summary>J30: 棚グループごとに 縦番×横番 の升に入っている施主とペット</summary>
+    ''' <summary>棚グループごとに 縦番×横番 の升に入っている施主とペット</summary>
     <Fact>
-    Public Sub J30_ShelfShowsWhoIsInEachNiche()
+    Public Sub ShelfShowsWhoIsInEachNiche()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 遺族名, 名前, 棚Z, 棚Y, 棚X) VALUES ('A000001', '山田太郎', 'ポチ', 'Ａ棚', '3', '5'), ('A000002', '佐藤花子', 'タマ', 'Ｂ棚', '1', '2')")
                Dim menu As frmMAINMENU = LoggedInMenu()
@@ -60,9 +60,9 @@ Public Class FormsTests
            End Sub)
     End Sub
 
-    ''' <summary>J31: 写真フォルダの画像を施主名か受付IDで探す（画像でないファイルは出さない）</summary>
+    ''' <summary>写真フォルダの画像を施主名か受付IDで探す（画像でないファイルは出さない）</summary>
     <Fact>
-    Public Sub J31_ImageSearchByOwnerOrId()
+    Public Sub ImageSearchByOwnerOrId()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 遺族名, 検索用) VALUES ('A000001', '山田太郎', '山田太郎'), ('A000002', '佐藤花子', '佐藤花子')")
                Dim pict As String = ZDLL.getIniVal("FOLDER", "PICT")
@@ -86,9 +86,9 @@ Public Class FormsTests
            End Sub)
     End Sub
 
-    ''' <summary>J22: リスト画面の一人に一枚。住所の数字は漢数字で書く（数字と漢数字の住所は同じ葉書になる）</summary>
+    ''' <summary>リスト画面の一人に一枚。住所の数字は漢数字で書く（数字と漢数字の住所は同じ葉書になる）</summary>
     <Fact>
-    Public Sub J22_APostcardForEachListedRowWithKanjiNumerals()
+    Public Sub APostcardForEachListedRowWithKanjiNumerals()
         UI(Sub()
                Dim d As String = Format(Now, "yyyy-MM-dd")
                For Each a As String() In {({"A000001", "札幌市中央区1-2-3"}), ({"A000002", "札幌市中央区一－二－三"}), ({"A000003", "札幌市中央区7-8-9"})}
@@ -120,9 +120,9 @@ Public Class FormsTests
            End Sub)
     End Sub
 
-    ''' <summary>J32: 墓管理から施主検索を開き、一覧のダブルクリックで施主が入る</summary>
+    ''' <summary>墓管理から施主検索を開き、一覧のダブルクリックで施主が入る</summary>
     <Fact>
-    Public Sub J32_MiniSearchFillsTheGraveRegister()
+    Public Sub MiniSearchFillsTheGraveRegister()
         UI(Sub()
                SQL("INSERT INTO tblUKETUKE (受付ID, 受付日時, フリガナ, 遺族名, 性別, 郵便番号, 住所, 自宅電話, 携帯, 検索用) VALUES ('A000001', '2024-01-01 10:00', 'ｻﾄｳﾊﾅｺ', '佐藤花子', '女', '064-0805', '札幌市中央区南5条', '011-333-4444', '080-3333-4444', '佐藤花子')")
                Dim menu As frmMAINMENU = LoggedInMenu()

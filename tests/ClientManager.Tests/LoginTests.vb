@@ -13,9 +13,9 @@ Public Class LoginTests
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(key)})
     End Sub
 
-    ''' <summary>J2: admin は管理者モード、違うパスワードは断られる</summary>
+    ''' <summary>admin は管理者モード、違うパスワードは断られる</summary>
     <Fact>
-    Public Sub J2_AdminLoginAndWrongPassword()
+    Public Sub AdminLoginAndWrongPassword()
         UI(Sub()
                WhenShown("frmLogin", Sub(f) Login(f, "admin", "wrong"))
                WhenShown("MessageBox", Sub(f) f.DialogResult = DialogResult.OK)
@@ -30,9 +30,9 @@ Public Class LoginTests
            End Sub)
     End Sub
 
-    ''' <summary>J3 と J4: 追加モードで登録したユーザに切り替えるとユーザモード。更新は古いパスワードを聞く。</summary>
+    ''' <summary>追加モードで登録したユーザに切り替えるとユーザモード。更新は古いパスワードを聞く。</summary>
     <Fact>
-    Public Sub J3_J4_AddedUserSwitchesToUserMode()
+    Public Sub AddedUserSwitchesToUserMode()
         UI(Sub()
                WhenShown("frmLogin", Sub(f) Login(f, "admin", "admin"))
                Dim menu As frmMAINMENU = Forms().frmMAINMENU
@@ -65,9 +65,9 @@ Public Class LoginTests
            End Sub)
     End Sub
 
-    ''' <summary>J4: キー a で管理者を登録、キー d でユーザを削除（admin は消せない）</summary>
+    ''' <summary>キー a で管理者を登録、キー d でユーザを削除（admin は消せない）</summary>
     <Fact>
-    Public Sub J4_KeyAAddsAdministratorKeyDDeletesButNeverAdmin()
+    Public Sub KeyAAddsAdministratorKeyDDeletesButNeverAdmin()
         UI(Sub()
                Dim l As frmLogin = Forms().frmLogin
                USER_ADD = True
@@ -91,9 +91,9 @@ Public Class LoginTests
            End Sub)
     End Sub
 
-    ''' <summary>J4: 登録済みのユーザの更新は（キー a でも）、登録していたパスワードを聞き、違えば取りやめる</summary>
+    ''' <summary>登録済みのユーザの更新は（キー a でも）、登録していたパスワードを聞き、違えば取りやめる</summary>
     <Fact>
-    Public Sub J4_UpdatingAUserAsksForTheOldPassword()
+    Public Sub UpdatingAUserAsksForTheOldPassword()
         UI(Sub()
                Dim l As frmLogin = Forms().frmLogin
                USER_ADD = True

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>J1 と J34：プログラムそのものを起動し、利用者のように画面を押す（xwininfo と xdotool）</summary>
+''' <summary>プログラムそのものを起動し、利用者のように画面を押す（xwininfo と xdotool）</summary>
 Public Class StartTests
 
     Private Shared Function Shell(ByVal cmd As String) As String
@@ -44,7 +44,7 @@ Public Class StartTests
     End Function
 
     <Fact>
-    Public Sub J1_J34_SplashThenLoginAndCancelEndsTheProgram()
+    Public Sub SplashThenLoginAndCancelEndsTheProgram()
         UI(Sub()
                Dim pr As Process = Start()
                Try
@@ -63,7 +63,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub J1_J34_AdminLogsInAndTheMenuCloseButtonEndsTheProgram()
+    Public Sub AdminLogsInAndTheMenuCloseButtonEndsTheProgram()
         UI(Sub()
                Dim pr As Process = Start()
                Try

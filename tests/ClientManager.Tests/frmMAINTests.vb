@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Drawing.Printing
 
-''' <summary>受付票 frmMAIN（J6-J15, J33）と その計算の規則</summary>
+''' <summary>受付票 frmMAINと その計算の規則</summary>
 Public Class frmMAINTests
 
     ''' <summary>admin でログインし、メニューの Button1 で開いた受付票</summary>
@@ -88,9 +88,9 @@ Public Class frmMAINTests
         Raise(f.PictureBox1, "OnDragDrop", e)
     End Sub
 
-    ''' <summary>J6: 新しい受付票を入れて保存すると新しい受付ID の行になり、読み戻すと同じ。もう一度の保存は同じ行</summary>
+    ''' <summary>新しい受付票を入れて保存すると新しい受付ID の行になり、読み戻すと同じ。もう一度の保存は同じ行</summary>
     <Fact>
-    Public Sub J6_NewSlipSavedAndLoadedBackEqual()
+    Public Sub NewSlipSavedAndLoadedBackEqual()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Assert.True(f.Panel3.Visible)
@@ -113,9 +113,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J7: 検索ボタン（Button11）のリストから選んだ受付票を変えて保存する</summary>
+    ''' <summary>検索ボタン（Button11）のリストから選んだ受付票を変えて保存する</summary>
     <Fact>
-    Public Sub J7_FoundThroughTheSearchButtonAndChanged()
+    Public Sub FoundThroughTheSearchButtonAndChanged()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -139,9 +139,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J8: オプションはマスタの単価×数量で一覧と表に入り、合計に加わる</summary>
+    ''' <summary>オプションはマスタの単価×数量で一覧と表に入り、合計に加わる</summary>
     <Fact>
-    Public Sub J8_OptionItemsPriceTimesQuantity()
+    Public Sub OptionItemsPriceTimesQuantity()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                f.Button1.PerformClick()
@@ -160,9 +160,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J9: 印刷ボタンはプレビューを開き、その印刷ボタンで U（受付票とオプション）から描いたページをプリンタに出す</summary>
+    ''' <summary>印刷ボタンはプレビューを開き、その印刷ボタンで U（受付票とオプション）から描いたページをプリンタに出す</summary>
     <Fact>
-    Public Sub J9_PreviewThenPrinterDrawAPageFromU()
+    Public Sub PreviewThenPrinterDrawAPageFromU()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -193,9 +193,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J9: 区切りが二つ以上ある住所は、一つ目の後ろがすべて二行目に出る</summary>
+    ''' <summary>区切りが二つ以上ある住所は、一つ目の後ろがすべて二行目に出る</summary>
     <Fact>
-    Public Sub J9_AddressOfThreePartsIsPrintedWhole()
+    Public Sub AddressOfThreePartsIsPrintedWhole()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -221,9 +221,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J10: 確かめてから、その伝票と オプション・写真・入金を消し、空の伝票にする</summary>
+    ''' <summary>確かめてから、その伝票と オプション・写真・入金を消し、空の伝票にする</summary>
     <Fact>
-    Public Sub J10_DeleteAfterConfirmation()
+    Public Sub DeleteAfterConfirmation()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -244,9 +244,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J11: 同じ遺族名と命日の登録があれば重複、無ければ新規</summary>
+    ''' <summary>同じ遺族名と命日の登録があれば重複、無ければ新規</summary>
     <Fact>
-    Public Sub J11_DuplicateCheckByOwnerAndDateOfDeath()
+    Public Sub DuplicateCheckByOwnerAndDateOfDeath()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -259,9 +259,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J12: 入金履歴はボタンを押している間だけ見え、領収金額はその合計</summary>
+    ''' <summary>入金履歴はボタンを押している間だけ見え、領収金額はその合計</summary>
     <Fact>
-    Public Sub J12_PaymentHistoryWhileHeld()
+    Public Sub PaymentHistoryWhileHeld()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -278,9 +278,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J13: 落とした写真は 受付ID-NN で写真フォルダに入り、番号で切り替え、メッセージを保存し、消せる。同じ番号に落とすと置き換える</summary>
+    ''' <summary>落とした写真は 受付ID-NN で写真フォルダに入り、番号で切り替え、メッセージを保存し、消せる。同じ番号に落とすと置き換える</summary>
     <Fact>
-    Public Sub J13_PhotosDropStepMessageDelete()
+    Public Sub PhotosDropStepMessageDelete()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Drop(f, Picture(40, 30))
@@ -312,9 +312,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J14: メモの欄はボタンで出し入れし、受付票と一緒に保存され読み戻すと出る。出欠のボックスは押すとすぐ保存される</summary>
+    ''' <summary>メモの欄はボタンで出し入れし、受付票と一緒に保存され読み戻すと出る。出欠のボックスは押すとすぐ保存される</summary>
     <Fact>
-    Public Sub J14_MemoSavedWithTheSlipAndAttendanceOnClick()
+    Public Sub MemoSavedWithTheSlipAndAttendanceOnClick()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                Fill(f)
@@ -332,9 +332,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J15: 閉じるボタンでも ウィンドウを閉じても メニューに戻る</summary>
+    ''' <summary>閉じるボタンでも ウィンドウを閉じても メニューに戻る</summary>
     <Fact>
-    Public Sub J15_CloseBackToTheMenu()
+    Public Sub CloseBackToTheMenu()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                f.Button2.PerformClick()
@@ -349,9 +349,9 @@ Public Class frmMAINTests
            End Sub)
     End Sub
 
-    ''' <summary>J33: 住所が無ければ断り、あれば地図の画面を その住所で開く</summary>
+    ''' <summary>住所が無ければ断り、あれば地図の画面を その住所で開く</summary>
     <Fact>
-    Public Sub J33_MapRefusesAnEmptyAddressAndOpensWithIt()
+    Public Sub MapRefusesAnEmptyAddressAndOpensWithIt()
         UI(Sub()
                Dim f As frmMAIN = OpenSlip()
                f.Button4.PerformClick()

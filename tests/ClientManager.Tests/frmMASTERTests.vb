@@ -32,9 +32,9 @@ Public Class frmMASTERTests
         Return m
     End Function
 
-    ''' <summary>J23: 一覧を直して保存（桁区切りの金額も）、行を消す。直した一覧が受付票のコンボに入る</summary>
+    ''' <summary>一覧を直して保存（桁区切りの金額も）、行を消す。直した一覧が受付票のコンボに入る</summary>
     <Fact>
-    Public Sub J23_MasterListSavedWithRowRemovedAndFillsTheSlipCombo()
+    Public Sub MasterListSavedWithRowRemovedAndFillsTheSlipCombo()
         UI(Sub()
                Dim m As frmMASTER = Forms().frmMASTER
                m.Show()
@@ -62,9 +62,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J23: 一覧を選び直し、入力の行に打ち込んで続けて二度保存しても、行はすべて表とグリッドに残り、その後に入力の行が一つ</summary>
+    ''' <summary>一覧を選び直し、入力の行に打ち込んで続けて二度保存しても、行はすべて表とグリッドに残り、その後に入力の行が一つ</summary>
     <Fact>
-    Public Sub J23_MasterListKeepsEveryRowOverReloadsAndSaves()
+    Public Sub MasterListKeepsEveryRowOverReloadsAndSaves()
         UI(Sub()
                Dim m As frmMASTER = Forms().frmMASTER
                m.Show()
@@ -86,9 +86,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J24: 会社の設定が ini と PET に入り、次に開くと箱に戻る</summary>
+    ''' <summary>会社の設定が ini と PET に入り、次に開くと箱に戻る</summary>
     <Fact>
-    Public Sub J24_SettingsReachIniAndPET()
+    Public Sub SettingsReachIniAndPET()
         UI(Sub()
                Dim m As frmMASTER = Forms().frmMASTER
                m.Show()
@@ -111,9 +111,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J25: 期間ボタン、丸め方ごとの税、支払い方法ごとの入金、残高、絞り込み、グラフ</summary>
+    ''' <summary>期間ボタン、丸め方ごとの税、支払い方法ごとの入金、残高、絞り込み、グラフ</summary>
     <Fact>
-    Public Sub J25_TotalsTaxPaymentsBalanceFiltersAndPeriods()
+    Public Sub TotalsTaxPaymentsBalanceFiltersAndPeriods()
         UI(Sub()
                ZDLL.setIniVal("RENBAN", "TAX", "0.08")
                Slip("A000001", 0, "犬", 10000, 100)
@@ -154,9 +154,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J25 と J26: 切り上げは端数が 0.1 未満でも上げる（10,001 × 0.08 = 800.08 は 801）</summary>
+    ''' <summary>切り上げは端数が 0.1 未満でも上げる（10,001 × 0.08 = 800.08 は 801）</summary>
     <Fact>
-    Public Sub J25_J26_RoundUpTaxRaisesAnyFraction()
+    Public Sub RoundUpTaxRaisesAnyFraction()
         UI(Sub()
                ZDLL.setIniVal("RENBAN", "TAX", "0.08")
                ZDLL.setIniVal("RENBAN", "K", "切り上げ")
@@ -168,9 +168,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J26: 一覧の行から入金を登録し、履歴の行から選んで置き換える（午後の時刻でも一件のまま）</summary>
+    ''' <summary>一覧の行から入金を登録し、履歴の行から選んで置き換える（午後の時刻でも一件のまま）</summary>
     <Fact>
-    Public Sub J26_PaymentRegisteredThenReplacedThroughHistory()
+    Public Sub PaymentRegisteredThenReplacedThroughHistory()
         UI(Sub()
                Slip("A000001", 0, "犬", 10000, 1000)
                Dim m As frmMASTER = Sales()
@@ -196,9 +196,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J27: 売上リスト（23 行で改ページ）と集計表がページを作る</summary>
+    ''' <summary>売上リスト（23 行で改ページ）と集計表がページを作る</summary>
     <Fact>
-    Public Sub J27_ListAndSummaryPrintsProducePages()
+    Public Sub ListAndSummaryPrintsProducePages()
         UI(Sub()
                For i As Integer = 1 To 25
                    Slip("A" & Format(i, "000000"), 0, "犬", 1000)
@@ -225,9 +225,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J28: 紹介料の一覧は押している間だけ。CheckBox1 で残し、外すと消える</summary>
+    ''' <summary>紹介料の一覧は押している間だけ。CheckBox1 で残し、外すと消える</summary>
     <Fact>
-    Public Sub J28_ReferralListWhileHeldOrKeptByCheckBox()
+    Public Sub ReferralListWhileHeldOrKeptByCheckBox()
         UI(Sub()
                Slip("A000001", 0, "犬", 1000, 500)
                Slip("A000002", 0, "猫", 1000)
@@ -249,9 +249,9 @@ Public Class frmMASTERTests
            End Sub)
     End Sub
 
-    ''' <summary>J5: 認証キーはどの入力も断り、LICENCE の PW を変えない</summary>
+    ''' <summary>認証キーはどの入力も断り、LICENCE の PW を変えない</summary>
     <Fact>
-    Public Sub J5_UnlockKeyRefusesAnyInput()
+    Public Sub UnlockKeyRefusesAnyInput()
         UI(Sub()
                Dim m As frmMASTER = Forms().frmMASTER
                m.Show()

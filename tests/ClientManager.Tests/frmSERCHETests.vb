@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-''' <summary>リスト画面 frmSERCHE（J16-J21）</summary>
+''' <summary>リスト画面 frmSERCHE</summary>
 Public Class frmSERCHETests
 
     ''' <summary>受付票を一枚入れる</summary>
@@ -32,9 +32,9 @@ Public Class frmSERCHETests
         GetType(DataGridView).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(col, row)})
     End Sub
 
-    ''' <summary>J16: フリーワード、項目の一致とあいまい、除外、区分、受付日と命日の期間、件数</summary>
+    ''' <summary>フリーワード、項目の一致とあいまい、除外、区分、受付日と命日の期間、件数</summary>
     <Fact>
-    Public Sub J16_ListFiltersAndCount()
+    Public Sub ListFiltersAndCount()
         UI(Sub()
                Slip("A000001", #3/10/2024 10:00:00 AM#, #3/8/2024#, "山田太郎", "札幌市中央区")
                Slip("A000002", #4/2/2024 11:00:00 AM#, #3/30/2024#, "佐藤花子", "札幌市北区", "猫")
@@ -104,9 +104,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J17: メニューの四十九日・百箇日・リピータ・今日の受付</summary>
+    ''' <summary>メニューの四十九日・百箇日・リピータ・今日の受付</summary>
     <Fact>
-    Public Sub J17_MenuListsFindTheRightSlips()
+    Public Sub MenuListsFindTheRightSlips()
         UI(Sub()
                Slip("A000001", Today.AddDays(-50), Today.AddDays(-48), "山田太郎", "札幌市")
                Slip("A000002", Today.AddDays(-100), Today.AddDays(-99), "佐藤花子", "札幌市")
@@ -129,9 +129,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J17: 先に一覧を開いて閉じていても、メニューの四十九日は その行を 使える一覧に出す</summary>
+    ''' <summary>先に一覧を開いて閉じていても、メニューの四十九日は その行を 使える一覧に出す</summary>
     <Fact>
-    Public Sub J17_MenuListAfterAnEarlierListIsFreshAndUsable()
+    Public Sub MenuListAfterAnEarlierListIsFreshAndUsable()
         UI(Sub()
                Slip("A000001", Today.AddDays(-50), Today.AddDays(-48), "山田太郎", "札幌市")
                Slip("A000002", Today, Today, "佐藤花子", "札幌市", 開始:=Today.AddDays(-340), 年数:=1)
@@ -151,9 +151,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J18: 一年の納骨で残り日数が選んだ日数より少ないものだけ</summary>
+    ''' <summary>一年の納骨で残り日数が選んだ日数より少ないものだけ</summary>
     <Fact>
-    Public Sub J18_ExpiryListKeepsOneYearNichesBelowTheDays()
+    Public Sub ExpiryListKeepsOneYearNichesBelowTheDays()
         UI(Sub()
                Slip("A000001", Today, Today, "山田太郎", "札幌市", 開始:=Today.AddDays(-340), 年数:=1)
                Slip("A000002", Today, Today, "佐藤花子", "札幌市", 開始:=Today.AddDays(-300), 年数:=1)
@@ -171,9 +171,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J19: 一覧の出席の列（25-28）を押すと切り替わって保存される</summary>
+    ''' <summary>一覧の出席の列（25-28）を押すと切り替わって保存される</summary>
     <Fact>
-    Public Sub J19_AttendanceFlagToggledInTheGridIsSaved()
+    Public Sub AttendanceFlagToggledInTheGridIsSaved()
         UI(Sub()
                Slip("A000001", Today, Today, "山田太郎", "札幌市")
                Dim g As DataGridView = OpenList().DataGridView1
@@ -189,9 +189,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J20: CSV は Shift_JIS で見出しと行、区切りや引用符のある値は囲む</summary>
+    ''' <summary>CSV は Shift_JIS で見出しと行、区切りや引用符のある値は囲む</summary>
     <Fact>
-    Public Sub J20_CsvHoldsHeaderAndRowsInShiftJis()
+    Public Sub CsvHoldsHeaderAndRowsInShiftJis()
         UI(Sub()
                Slip("A000001", Today.AddDays(-1), Today, "山田太郎", "札幌市")
                Slip("A000002", Today, Today, "鈴木""一郎""", "旭川市, 5-6")
@@ -215,9 +215,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J21: ダブルクリックでその受付票を frmMAIN に開く。frmMAIN が開いていれば番号を渡すだけ</summary>
+    ''' <summary>ダブルクリックでその受付票を frmMAIN に開く。frmMAIN が開いていれば番号を渡すだけ</summary>
     <Fact>
-    Public Sub J21_DoubleClickOpensThatSlip()
+    Public Sub DoubleClickOpensThatSlip()
         UI(Sub()
                Slip("A000001", Today, Today, "山田太郎", "札幌市")
                Slip("A000002", Today.AddDays(-1), Today, "佐藤花子", "札幌市")
@@ -234,9 +234,9 @@ Public Class frmSERCHETests
            End Sub)
     End Sub
 
-    ''' <summary>J21: 一覧から開いた受付票の検索（Button11）も使える一覧を出し、選んだ行を読み込む</summary>
+    ''' <summary>一覧から開いた受付票の検索（Button11）も使える一覧を出し、選んだ行を読み込む</summary>
     <Fact>
-    Public Sub J21_SlipSearchAfterTheListOpenedItIsUsable()
+    Public Sub SlipSearchAfterTheListOpenedItIsUsable()
         UI(Sub()
                Slip("A000001", Today, Today, "山田太郎", "札幌市")
                Slip("A000002", Today.AddDays(-1), Today.AddDays(-30), "佐藤花子", "札幌市")
