@@ -66,8 +66,7 @@ Partial Public Class frmMAIN
         ' Closing is always cancelled here, so the form only goes away through Dispose; if
         ' frmMAINMENU is not open, the form stays on screen.
         e.Cancel = True
-        If My.Application.OpenForms.Item("frmMAINMENU") Is Nothing Then
-        Else
+        If My.Application.OpenForms.Item("frmMAINMENU") IsNot Nothing Then
             Dispose()
             frmMAINMENU.Show()
         End If
@@ -81,7 +80,7 @@ Partial Public Class frmMAIN
     End Sub
 
     Private Sub frmMAIN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' Swallows the Enter character after KeyDown has already moved focus, so it never
             ' reaches the control.
             e.Handled = True
@@ -128,9 +127,9 @@ Partial Public Class frmMAIN
 
         '丸くする
         Button3.SetBounds(0, 0, 80, 80)
-        Dim myBmp As New Drawing2D.GraphicsPath
-        myBmp.AddEllipse(New Rectangle(3, 3, 74, 74))
-        Button3.Region = New Region(myBmp)
+        Dim myPath As New Drawing2D.GraphicsPath
+        myPath.AddEllipse(New Rectangle(3, 3, 74, 74))
+        Button3.Region = New Region(myPath)
 
 
         ' The form's KeyDown and KeyPress handlers only see keys before the focused control when
@@ -170,7 +169,7 @@ Partial Public Class frmMAIN
         ' Enter acts as Tab, except in a multiline TextBox that accepts Return, and on Ctrl+Enter
         ' in a multiline TextBox or RichTextBox.
         If e.KeyCode = Keys.Enter Then
-            If TypeOf (ActiveControl) Is TextBox Then
+            If TypeOf ActiveControl Is TextBox Then
                 Dim txt As TextBox = CType(ActiveControl, TextBox)
                 If txt.Multiline Then
                     If txt.AcceptsReturn Then
@@ -179,7 +178,7 @@ Partial Public Class frmMAIN
                         Exit Sub
                     End If
                 End If
-            ElseIf TypeOf (ActiveControl) Is RichTextBox Then
+            ElseIf TypeOf ActiveControl Is RichTextBox Then
                 If e.Control Then
                     Exit Sub
                 End If
@@ -306,11 +305,7 @@ Partial Public Class frmMAIN
             TextBox34.Text = Val(TextBox34.Text) + 1
         End If
 
-        If System.IO.File.Exists(stSavePath) = True Then
-            System.IO.File.Copy(stPath, stSavePath, True)        '第2引数：既にファイルが存在する場合に上書きするか
-        Else
-            System.IO.File.Copy(stPath, stSavePath, True)        '第2引数：既にファイルが存在する場合に上書きするか
-        End If
+        System.IO.File.Copy(stPath, stSavePath, True)        '第2引数：既にファイルが存在する場合に上書きするか
 
     End Sub
 
