@@ -435,10 +435,7 @@ Partial Public Class frmMAIN
 
     Private Sub ComboBox19_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox19.SelectedIndexChanged
 
-        Dim Z As String
-        Z = ComboBox19.Text
-
-        Select Case Z
+        Select Case ComboBox19.Text
             ' Each selection overwrites TextBox30 with a prompt, so any text already typed there
             ' is lost.
             Case "動物病院紹介"
@@ -470,10 +467,7 @@ Partial Public Class frmMAIN
 
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
 
-        Dim Z As String
-        Z = ComboBox2.Text
-
-        Select Case Z
+        Select Case ComboBox2.Text
             Case "病気"
                 TextBox12.Enabled = True
                 TextBox12.Text = "病名>>"
@@ -489,10 +483,7 @@ Partial Public Class frmMAIN
     End Sub
 
     Private Sub ComboBox5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox5.SelectedIndexChanged
-        Dim Z As String
-        Z = ComboBox5.Text
-
-        Select Case Z
+        Select Case ComboBox5.Text
             Case "その他"
                 TextBox32.Enabled = True
                 TextBox32.Text = ">>"
@@ -505,16 +496,10 @@ Partial Public Class frmMAIN
     End Sub
 
     Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim Z As String
-
-        Z = ComboBox3.Text
-
-        Select Case Z
+        Select Case ComboBox3.Text
             ' ComboBox4 is enabled only for 極小 and 小型. When it is disabled its text is kept and
             ' still saved.
-            Case "極小"
-                ComboBox4.Enabled = True
-            Case "小型"
+            Case "極小", "小型"
                 ComboBox4.Enabled = True
 
             Case Else
