@@ -30,7 +30,7 @@ Partial Public Class frmMAIN
         CC.BackColor = Color.PaleTurquoise
     End Sub
 
-    Private Sub ComboBox1_LostFocus(sender As Object, e As EventArgs) Handles ComboBox1.LostFocus, ComboBox2.LostFocus, ComboBox3.LostFocus, ComboBox4.LostFocus, ComboBox5.LostFocus, ComboBox6.LostFocus,
+    Private Sub ComboBox_LostFocus(sender As Object, e As EventArgs) Handles ComboBox1.LostFocus, ComboBox2.LostFocus, ComboBox3.LostFocus, ComboBox4.LostFocus, ComboBox5.LostFocus, ComboBox6.LostFocus,
             ComboBox7.LostFocus, ComboBox8.LostFocus, ComboBox9.LostFocus, ComboBox10.LostFocus, ComboBox11.LostFocus, ComboBox12.LostFocus,
             ComboBox13.LostFocus, ComboBox14.LostFocus, ComboBox15.LostFocus, ComboBox16.LostFocus, ComboBox17.LostFocus, ComboBox18.LostFocus,
             ComboBox19.LostFocus, ComboBox20.LostFocus, ComboBox21.LostFocus, ComboBox22.LostFocus, ComboBox23.LostFocus
@@ -44,7 +44,7 @@ Partial Public Class frmMAIN
         CC.BackColor = Color.PaleTurquoise
     End Sub
 
-    Private Sub NumericUpDown1_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown1.LostFocus, NumericUpDown2.LostFocus, NumericUpDown3.LostFocus, NumericUpDown4.LostFocus, NumericUpDown5.LostFocus, NumericUpDown6.LostFocus,
+    Private Sub NumericUpDown_LostFocus(sender As Object, e As EventArgs) Handles NumericUpDown1.LostFocus, NumericUpDown2.LostFocus, NumericUpDown3.LostFocus, NumericUpDown4.LostFocus, NumericUpDown5.LostFocus, NumericUpDown6.LostFocus,
             NumericUpDown7.LostFocus, NumericUpDown8.LostFocus, NumericUpDown9.LostFocus, NumericUpDown10.LostFocus
         Dim CC As NumericUpDown = sender
         CC.BackColor = Color.White
