@@ -20,15 +20,15 @@ Partial Public Class frmMAIN
         Dim Xx As Integer
         Dim Yy As Integer
 
-        Dim 年 As Integer
-        Dim 年月 As Integer
+        Dim イメージW As Integer
+        Dim イメージH As Integer
         ' Point sizes are the second argument: 15 for titles and amounts, and 6, 8, 10 and 12 for
         ' labels and fields.
         Dim iMSgFontOje As New Font("ＭＳ ゴシック", 15)
-        Dim iMSgFont8Oje As New Font("ＭＳ ゴシック", 6)
-        Dim iMSgFont10Oje As New Font("ＭＳ ゴシック", 8)
-        Dim iMSgFont12Oje As New Font("ＭＳ ゴシック", 10)
-        Dim iMSgFont14Oje As New Font("ＭＳ ゴシック", 12)
+        Dim iMSgFont6Oje As New Font("ＭＳ ゴシック", 6)
+        Dim iMSgFont8Oje As New Font("ＭＳ ゴシック", 8)
+        Dim iMSgFont10Oje As New Font("ＭＳ ゴシック", 10)
+        Dim iMSgFont12Oje As New Font("ＭＳ ゴシック", 12)
         Dim STR As New System.Drawing.StringFormat()
         STR.FormatFlags = System.Drawing.StringFormatFlags.DirectionVertical
         STR.LineAlignment = System.Drawing.StringAlignment.Center
@@ -88,75 +88,75 @@ Partial Public Class frmMAIN
         '-------------第１ページ印刷開始-------------------------------------------------------------------
 
         '会社名
-        e.Graphics.DrawString("ClientManager for ペット霊園", iMSgFont10Oje, Brushes.Black, 0 * iCel + iOffsx, 0 * iCel + iOffsy)
+        e.Graphics.DrawString("ClientManager for ペット霊園", iMSgFont8Oje, Brushes.Black, 0 * iCel + iOffsx, 0 * iCel + iOffsy)
 
 
         '予めイメージサイズを画面の40%に設定
-        年 = PictureBox1.Width * 0.4
-        年月 = PictureBox1.Height * 0.4
+        イメージW = PictureBox1.Width * 0.4
+        イメージH = PictureBox1.Height * 0.4
         ' The size follows PictureBox1's on-screen size, not the image's own size, and 0.4 times
-        ' the width is rounded into the Integer 年. For example, a 250 × 180 box prints 100 × 72 at
+        ' the width is rounded into the Integer イメージW. For example, a 250 × 180 box prints 100 × 72 at
         ' x = 95 * 10 + 15 + 5 + 2 = 972, y = 625.
-        e.Graphics.DrawImage(PictureBox1.Image, 95 * iCel + iOffsx + iBer + 2, 61 * iCel + iOffsy, 年, 年月)
+        e.Graphics.DrawImage(PictureBox1.Image, 95 * iCel + iOffsx + iBer + 2, 61 * iCel + iOffsy, イメージW, イメージH)
         'イメージの枠を描く
         Pen_Rectangle3.LineJoin = System.Drawing.Drawing2D.LineJoin.Round
         ' This uses the same rectangle as the image. The 5-unit pen is centred on the edge, so the
         ' frame covers about 2.5 units of the image border, and Round joins give rounded corners.
-        e.Graphics.DrawRectangle(Pen_Rectangle3, New Rectangle(95 * iCel + iOffsx + iBer + 2, 61 * iCel + iOffsy, 年, 年月))
+        e.Graphics.DrawRectangle(Pen_Rectangle3, New Rectangle(95 * iCel + iOffsx + iBer + 2, 61 * iCel + iOffsy, イメージW, イメージH))
 
 
         ' Right-aligned with STR_R, so the label ends at x = 111 * 10 + 15 = 1125, the same edge
         ' as 屋号. It prints only when 棚Z is non-empty; 棚Y and 棚X are not checked.
         If U.棚Z <> "" Then
-            e.Graphics.DrawString("納骨棚：【" & U.棚Z & "-" & U.棚Y & "-" & U.棚X & "】", iMSgFont14Oje, Brushes.Black, 111 * iCel + iOffsx, 4 * iCel + iOffsy, STR_R)
+            e.Graphics.DrawString("納骨棚：【" & U.棚Z & "-" & U.棚Y & "-" & U.棚X & "】", iMSgFont12Oje, Brushes.Black, 111 * iCel + iOffsx, 4 * iCel + iOffsy, STR_R)
         End If
 
         '---------ヘッダー---------------------------------------------------------------------
 
-        e.Graphics.DrawString(U.受付日時, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
-        e.Graphics.DrawString(U.受付人数, iMSgFont10Oje, Brushes.Black, 26 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
-        e.Graphics.DrawString(U.受付ID, iMSgFont10Oje, Brushes.Black, 31 * iCel + iOffsx, 7 * iCel + iOffsy)
+        e.Graphics.DrawString(U.受付日時, iMSgFont8Oje, Brushes.Black, 6 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
+        e.Graphics.DrawString(U.受付人数, iMSgFont8Oje, Brushes.Black, 26 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
+        e.Graphics.DrawString(U.受付ID, iMSgFont8Oje, Brushes.Black, 31 * iCel + iOffsx, 7 * iCel + iOffsy)
 
         '---------印刷しない部分２---------------------------------------------------------------------
-        e.Graphics.DrawString(U.フリガナ, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx, 9 * iCel + iOffsy + 2)
-        e.Graphics.DrawString(U.遺族名, iMSgFont12Oje, Brushes.Black, 6 * iCel + iOffsx - 4, 11 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString(U.フリガナ, iMSgFont8Oje, Brushes.Black, 6 * iCel + iOffsx, 9 * iCel + iOffsy + 2)
+        e.Graphics.DrawString(U.遺族名, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx - 4, 11 * iCel + iOffsy + iBer)
 
-        e.Graphics.DrawString(U.自宅電話, iMSgFont10Oje, Brushes.Black, 30 * iCel + iOffsx, 10 * iCel + iOffsy)
-        e.Graphics.DrawString(U.携帯, iMSgFont10Oje, Brushes.Black, 30 * iCel + iOffsx, 12 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString(U.自宅電話, iMSgFont8Oje, Brushes.Black, 30 * iCel + iOffsx, 10 * iCel + iOffsy)
+        e.Graphics.DrawString(U.携帯, iMSgFont8Oje, Brushes.Black, 30 * iCel + iOffsx, 12 * iCel + iOffsy + iBer)
 
         Msg = U.住所
         Msg = Replace(Msg, " ", ",")
         Msg = Replace(Msg, "　", ",")
         A = Split(Msg, ",")
-        e.Graphics.DrawString(U.郵便番号, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx + iBer, 14 * iCel + iOffsy + 2)
+        e.Graphics.DrawString(U.郵便番号, iMSgFont8Oje, Brushes.Black, 6 * iCel + iOffsx + iBer, 14 * iCel + iOffsy + 2)
 
         ' Half-width and full-width spaces both become commas before the split, as do any commas
         ' already in the address. With two or more pieces, A(0) is drawn and the rest of the
         ' address after it, indented and lower. For example, "A県 B市 C町" prints "A県" and
         ' "B市 C町". With no separator, or an empty address, the whole value prints on one line.
         If UBound(A) > 0 Then
-            e.Graphics.DrawString(A(0), iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx, 16 * iCel + iOffsy)
-            e.Graphics.DrawString(clsZEBRA.Mid(U.住所, Len(A(0)) + 2), iMSgFont10Oje, Brushes.Black, 10 * iCel + iOffsx, 17 * iCel + iOffsy + iBer)
+            e.Graphics.DrawString(A(0), iMSgFont8Oje, Brushes.Black, 6 * iCel + iOffsx, 16 * iCel + iOffsy)
+            e.Graphics.DrawString(clsZEBRA.Mid(U.住所, Len(A(0)) + 2), iMSgFont8Oje, Brushes.Black, 10 * iCel + iOffsx, 17 * iCel + iOffsy + iBer)
         Else
-            e.Graphics.DrawString(U.住所, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx, 16 * iCel + iOffsy)
+            e.Graphics.DrawString(U.住所, iMSgFont8Oje, Brushes.Black, 6 * iCel + iOffsx, 16 * iCel + iOffsy)
         End If
 
 
-        e.Graphics.DrawString("", iMSgFont10Oje, Brushes.Black, 10 * iCel + iOffsx, 17 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("", iMSgFont8Oje, Brushes.Black, 10 * iCel + iOffsx, 17 * iCel + iOffsy + iBer)
 
 
-        e.Graphics.DrawString(U.種類, iMSgFont10Oje, Brushes.Black, 2 * iCel + iOffsx, 22 * iCel + iOffsy)
-        e.Graphics.DrawString(U.名前, iMSgFont10Oje, Brushes.Black, 16 * iCel + iOffsx, 22 * iCel + iOffsy)
+        e.Graphics.DrawString(U.種類, iMSgFont8Oje, Brushes.Black, 2 * iCel + iOffsx, 22 * iCel + iOffsy)
+        e.Graphics.DrawString(U.名前, iMSgFont8Oje, Brushes.Black, 16 * iCel + iOffsx, 22 * iCel + iOffsy)
 
-        e.Graphics.DrawString(U.命日, iMSgFont10Oje, Brushes.Black, 31 * iCel + iOffsx + iBer, 20 * iCel + iOffsy)
-        e.Graphics.DrawString(U.命日時, iMSgFont10Oje, Brushes.Black, 32 * iCel + iOffsx, 22 * iCel + iOffsy + 3)
+        e.Graphics.DrawString(U.命日, iMSgFont8Oje, Brushes.Black, 31 * iCel + iOffsx + iBer, 20 * iCel + iOffsy)
+        e.Graphics.DrawString(U.命日時, iMSgFont8Oje, Brushes.Black, 32 * iCel + iOffsx, 22 * iCel + iOffsy + 3)
 
-        e.Graphics.DrawString(U.体重, iMSgFont12Oje, Brushes.Black, 6 * iCel + iOffsx, 27 * iCel + iOffsy)
-        e.Graphics.DrawString(U.享年, iMSgFont12Oje, Brushes.Black, 37 * iCel + iOffsx, 26 * iCel + iOffsy)
+        e.Graphics.DrawString(U.体重, iMSgFont10Oje, Brushes.Black, 6 * iCel + iOffsx, 27 * iCel + iOffsy)
+        e.Graphics.DrawString(U.享年, iMSgFont10Oje, Brushes.Black, 37 * iCel + iOffsx, 26 * iCel + iOffsy)
 
-        e.Graphics.DrawString(U.本四十九日, iMSgFont12Oje, Brushes.Black, 51 * iCel + iOffsx, 67 * iCel + iOffsy + iBer)
-        e.Graphics.DrawString(U.合同法要日時, iMSgFont12Oje, Brushes.Black, 45 * iCel + iOffsx, 72 * iCel + iOffsy + 3)
-        e.Graphics.DrawString(U.理由, iMSgFont10Oje, Brushes.Black, 58 * iCel + iOffsx, 75 * iCel + iOffsy)
+        e.Graphics.DrawString(U.本四十九日, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 67 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString(U.合同法要日時, iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 72 * iCel + iOffsy + 3)
+        e.Graphics.DrawString(U.理由, iMSgFont8Oje, Brushes.Black, 58 * iCel + iOffsx, 75 * iCel + iOffsy)
 
         ' From here to the end of the method, any statement that raises an error is skipped and
         ' execution goes on with the next one. A missing option index, an empty image or a failed
@@ -174,12 +174,12 @@ Partial Public Class frmMAIN
         e.Graphics.DrawString(Format(Val(U.オプション価格(4)), "#,###"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 54 * iCel + iOffsy - iBer, STR_R)
         e.Graphics.DrawString(Format(Val(U.オプション価格(5)), "#,###"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 57 * iCel + iOffsy - iBer, STR_R)
 
-        e.Graphics.DrawString(U.オプション(0), iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 42 * iCel + iOffsy)
-        e.Graphics.DrawString(U.オプション(1), iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 45 * iCel + iOffsy)
-        e.Graphics.DrawString(U.オプション(2), iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 48 * iCel + iOffsy)
-        e.Graphics.DrawString(U.オプション(3), iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 51 * iCel + iOffsy)
-        e.Graphics.DrawString(U.オプション(4), iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 54 * iCel + iOffsy)
-        e.Graphics.DrawString(U.オプション(5), iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 57 * iCel + iOffsy)
+        e.Graphics.DrawString(U.オプション(0), iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 42 * iCel + iOffsy)
+        e.Graphics.DrawString(U.オプション(1), iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 45 * iCel + iOffsy)
+        e.Graphics.DrawString(U.オプション(2), iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 48 * iCel + iOffsy)
+        e.Graphics.DrawString(U.オプション(3), iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 51 * iCel + iOffsy)
+        e.Graphics.DrawString(U.オプション(4), iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 54 * iCel + iOffsy)
+        e.Graphics.DrawString(U.オプション(5), iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 57 * iCel + iOffsy)
 
         e.Graphics.DrawString(Format(Val(U.小計), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 60 * iCel + iOffsy - iBer, STR_R)
         e.Graphics.DrawString(Format(Val(U.消費税), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 63 * iCel + iOffsy - iBer, STR_R)
@@ -228,11 +228,11 @@ Partial Public Class frmMAIN
                 e.Graphics.DrawEllipse(Pen_Ellipse, 9 * iCel + iOffsx, 30 * iCel + iOffsy + iBer - 1, iMIYESSAGEM, iHITSUGI)
             Case "病気"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 13 * iCel + iOffsx, 30 * iCel + iOffsy + iBer - 1, iMIYESSAGEM, iHITSUGI)
-                e.Graphics.DrawString(U.死因コメント, iMSgFont10Oje, Brushes.Black, 19 * iCel + iOffsx, 30 * iCel + iOffsy + iBer)
+                e.Graphics.DrawString(U.死因コメント, iMSgFont8Oje, Brushes.Black, 19 * iCel + iOffsx, 30 * iCel + iOffsy + iBer)
             Case "その他"
-                e.Graphics.DrawString(U.死因コメント, iMSgFont10Oje, Brushes.Black, 3 * iCel + iOffsx, 33 * iCel + iOffsy + iBer)
+                e.Graphics.DrawString(U.死因コメント, iMSgFont8Oje, Brushes.Black, 3 * iCel + iOffsx, 33 * iCel + iOffsy + iBer)
         End Select
-        e.Graphics.DrawString(U.備考, iMSgFont10Oje, Brushes.Black, 3 * iCel + iOffsx, 37 * iCel + iOffsy)
+        e.Graphics.DrawString(U.備考, iMSgFont8Oje, Brushes.Black, 3 * iCel + iOffsx, 37 * iCel + iOffsy)
 
         '----------------
         Select Case U.来館動機
@@ -249,25 +249,25 @@ Partial Public Class frmMAIN
                 e.Graphics.DrawImage(PictureBox2.Image, X, (60 + 写基準) * (iCel - 写ずれ) + iOffsy, 写真W, 写真H)
             Case "動物病院紹介"
                 e.Graphics.DrawImage(PictureBox2.Image, X, (62 + 写基準) * (iCel - 写ずれ) + iOffsy, 写真W, 写真H)
-                e.Graphics.DrawString(U.来館備考, iMSgFont10Oje, Brushes.Black, 18 * iCel + iOffsx, 59 * iCel + iOffsy + 3)
+                e.Graphics.DrawString(U.来館備考, iMSgFont8Oje, Brushes.Black, 18 * iCel + iOffsx, 59 * iCel + iOffsy + 3)
             Case "知人紹介"
                 e.Graphics.DrawImage(PictureBox2.Image, X, (64 + 写基準) * (iCel - 写ずれ) + iOffsy + 1, 写真W, 写真H)
-                e.Graphics.DrawString(U.来館備考, iMSgFont10Oje, Brushes.Black, 20 * iCel + iOffsx + 2, 60 * iCel + iOffsy + 5)
+                e.Graphics.DrawString(U.来館備考, iMSgFont8Oje, Brushes.Black, 20 * iCel + iOffsx + 2, 60 * iCel + iOffsy + 5)
             Case "看板"
                 e.Graphics.DrawImage(PictureBox2.Image, X, (66 + 写基準) * (iCel - 写ずれ) + iOffsy + 2, 写真W, 写真H)
             Case "各種情報誌"
                 e.Graphics.DrawImage(PictureBox2.Image, X, (68 + 写基準) * (iCel - 写ずれ) + iOffsy + 3, 写真W, 写真H)
-                e.Graphics.DrawString(U.来館備考, iMSgFont10Oje, Brushes.Black, 19 * iCel + iOffsx, 63 * iCel + iOffsy)
+                e.Graphics.DrawString(U.来館備考, iMSgFont8Oje, Brushes.Black, 19 * iCel + iOffsx, 63 * iCel + iOffsy)
             Case "アニコム動物健保パンフレット"
                 e.Graphics.DrawImage(PictureBox2.Image, X, (70 + 写基準) * (iCel - 写ずれ) + iOffsy + 4, 写真W, 写真H)
             Case "その他"
                 e.Graphics.DrawImage(PictureBox2.Image, X, (72 + 写基準) * (iCel - 写ずれ) + iOffsy + 5, 写真W, 写真H)
-                e.Graphics.DrawString(U.来館備考, iMSgFont10Oje, Brushes.Black, 7 * iCel + iOffsx + 5, 65 * iCel + iOffsy + 6)
+                e.Graphics.DrawString(U.来館備考, iMSgFont8Oje, Brushes.Black, 7 * iCel + iOffsx + 5, 65 * iCel + iOffsy + 6)
             Case Else
                 ' An unmatched 来館動機 is marked on the その他 line, and its own text is written where
                 ' 来館備考 goes for "その他".
                 e.Graphics.DrawImage(PictureBox2.Image, X, (72 + 写基準) * (iCel - 写ずれ) + iOffsy + 5, 写真W, 写真H)
-                e.Graphics.DrawString(U.来館動機, iMSgFont10Oje, Brushes.Black, 7 * iCel + iOffsx + 5, 65 * iCel + iOffsy + 6)
+                e.Graphics.DrawString(U.来館動機, iMSgFont8Oje, Brushes.Black, 7 * iCel + iOffsx + 5, 65 * iCel + iOffsy + 6)
                 bDatFLGT = True
         End Select
 
@@ -296,16 +296,16 @@ Partial Public Class frmMAIN
                 e.Graphics.DrawEllipse(Pen_Ellipse, 24 * iCel + iOffsx, 72 * iCel + iOffsy + iBer + 4, iMESSAGENO, iHITSUGI)
         End Select
 
-        e.Graphics.DrawString(U.セレモニー写真数, iMSgFont10Oje, Brushes.Black, 10 * iCel + iOffsx + 2, 73 * iCel + iOffsy)
-        e.Graphics.DrawString(U.メッセージ, iMSgFont10Oje, Brushes.Black, 7 * iCel + iOffsx + 2, 74 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString(U.セレモニー写真数, iMSgFont8Oje, Brushes.Black, 10 * iCel + iOffsx + 2, 73 * iCel + iOffsy)
+        e.Graphics.DrawString(U.メッセージ, iMSgFont8Oje, Brushes.Black, 7 * iCel + iOffsx + 2, 74 * iCel + iOffsy + iBer)
         '----------------
         Select Case U.葬儀組合
             Case "極小"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 51 * iCel + iOffsx, 7 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
-                e.Graphics.DrawString(U.葬儀組合２, iMSgFont10Oje, Brushes.Black, 55 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
+                e.Graphics.DrawString(U.葬儀組合２, iMSgFont8Oje, Brushes.Black, 55 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
             Case "小型"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 58 * iCel + iOffsx, 7 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
-                e.Graphics.DrawString(U.葬儀組合２, iMSgFont10Oje, Brushes.Black, 62 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
+                e.Graphics.DrawString(U.葬儀組合２, iMSgFont8Oje, Brushes.Black, 62 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
             Case "中型"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 66 * iCel + iOffsx, 7 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
             Case "大型"
@@ -313,7 +313,7 @@ Partial Public Class frmMAIN
             Case "特大"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 76 * iCel + iOffsx, 7 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.葬儀組合, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
+                e.Graphics.DrawString(U.葬儀組合, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
                 bDatFLGS1 = True
         End Select
         '----------------
@@ -333,7 +333,7 @@ Partial Public Class frmMAIN
             Case "その他"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 71 * iCel + iOffsx, 10 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.葬儀組合３, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 10 * iCel + iOffsy)
+                e.Graphics.DrawString(U.葬儀組合３, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 10 * iCel + iOffsy)
                 bDatFLGS2 = True
         End Select
 
@@ -341,11 +341,11 @@ Partial Public Class frmMAIN
         If CheckBox14.Checked = True Then
             ' This is gated by CheckBox14 on the form, not by a value of U, and the box is read
             ' again on every page.
-            e.Graphics.DrawString(U.火葬日時, iMSgFont10Oje, Brushes.Black, 91 * iCel + iOffsx + iBer, 7 * iCel + iOffsy)
+            e.Graphics.DrawString(U.火葬日時, iMSgFont8Oje, Brushes.Black, 91 * iCel + iOffsx + iBer, 7 * iCel + iOffsy)
         End If
         ' "済" and a ring are drawn at the same point, so the ring circles the text.
         If U.火葬報告 = True Then
-            e.Graphics.DrawString("済", iMSgFont10Oje, Brushes.Black, 106 * iCel + iOffsx + iBer, 7 * iCel + iOffsy)
+            e.Graphics.DrawString("済", iMSgFont8Oje, Brushes.Black, 106 * iCel + iOffsx + iBer, 7 * iCel + iOffsy)
             e.Graphics.DrawEllipse(Pen_Ellipse, 106 * iCel + iOffsx + iBer, 7 * iCel + iOffsy, iMESSAGENO, iHITSUGI)
         End If
 
@@ -363,7 +363,7 @@ Partial Public Class frmMAIN
                 e.Graphics.DrawEllipse(Pen_Ellipse, 107 * iCel + iOffsx, 10 * iCel + iOffsy, iMESSAGENO, iHITSUGI)
         End Select
 
-        If U.お通夜確認 = True Then e.Graphics.DrawString(U.お通夜日時, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 14 * iCel + iOffsy)
+        If U.お通夜確認 = True Then e.Graphics.DrawString(U.お通夜日時, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 14 * iCel + iOffsy)
         ' The お通夜 amount, choice mark and day count are drawn only when RadioButton3 or
         ' RadioButton4 is checked. The date on the line above depends on お通夜確認 alone.
         If RadioButton3.Checked = True Or RadioButton4.Checked = True Then
@@ -375,11 +375,11 @@ Partial Public Class frmMAIN
                 Case "有"
                     e.Graphics.DrawEllipse(Pen_Ellipse, 56 * iCel + iOffsx, 14 * iCel + iOffsy, iMESSAGENO, iHITSUGI)
             End Select
-            e.Graphics.DrawString(U.利用日数, iMSgFont10Oje, Brushes.Black, 64 * iCel + iOffsx, 14 * iCel + iOffsy)
+            e.Graphics.DrawString(U.利用日数, iMSgFont8Oje, Brushes.Black, 64 * iCel + iOffsx, 14 * iCel + iOffsy)
         End If
 
         ''------------------------------------------------------------------------------------------個体
-        If U.ご遺体確認 = True Then e.Graphics.DrawString(U.ご遺体日時, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 17 * iCel + iOffsy)
+        If U.ご遺体確認 = True Then e.Graphics.DrawString(U.ご遺体日時, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 17 * iCel + iOffsy)
         ' The date above prints only when ご遺体確認 is True, while this amount always prints. The same
         ' pattern holds for ご葬儀, ご火葬, お骨上 and ご返骨 below.
         e.Graphics.DrawString(Format(Val(U.ご遺体金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 17 * iCel + iOffsy - iBer, STR_R)
@@ -394,11 +394,11 @@ Partial Public Class frmMAIN
             Case "移動火葬車"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 65 * iCel + iOffsx - iBer, 17 * iCel + iOffsy, iMESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.ご遺体, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 17 * iCel + iOffsy)
+                e.Graphics.DrawString(U.ご遺体, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 17 * iCel + iOffsy)
                 bDatFLGS3 = True
         End Select
         ''------------------------------------------------------------------------------------------葬儀
-        If U.ご葬儀確認 = True Then e.Graphics.DrawString(U.ご葬儀日時, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 20 * iCel + iOffsy)
+        If U.ご葬儀確認 = True Then e.Graphics.DrawString(U.ご葬儀日時, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 20 * iCel + iOffsy)
         e.Graphics.DrawString(Format(Val(U.ご葬儀金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 20 * iCel + iOffsy - iBer, STR_R)
 
         Select Case U.ご葬儀
@@ -407,11 +407,11 @@ Partial Public Class frmMAIN
             Case "移動火葬車"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 63 * iCel + iOffsx - iBer, 20 * iCel + iOffsy, iMESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.ご葬儀, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 20 * iCel + iOffsy)
+                e.Graphics.DrawString(U.ご葬儀, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 20 * iCel + iOffsy)
                 bDatFLGS4 = True
         End Select
         ''------------------------------------------------------------------------------------------火葬
-        If U.ご火葬確認 = True Then e.Graphics.DrawString(U.ご火葬日時, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 23 * iCel + iOffsy)
+        If U.ご火葬確認 = True Then e.Graphics.DrawString(U.ご火葬日時, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 23 * iCel + iOffsy)
         e.Graphics.DrawString(Format(Val(U.ご火葬金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 23 * iCel + iOffsy - iBer, STR_R)
 
         Select Case U.ご火葬
@@ -423,7 +423,7 @@ Partial Public Class frmMAIN
             Case "立会個別"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 67 * iCel + iOffsx - iBer, 23 * iCel + iOffsy, iMESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.ご火葬, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 23 * iCel + iOffsy)
+                e.Graphics.DrawString(U.ご火葬, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 23 * iCel + iOffsy)
                 bDatFLGS5 = True
         End Select
 
@@ -446,30 +446,30 @@ Partial Public Class frmMAIN
             Case "１２０"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 72 * iCel + iOffsx + iBer, 26 * iCel + iOffsy, iMESSAGENO, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.お棺, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 26 * iCel + iOffsy)
+                e.Graphics.DrawString(U.お棺, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 26 * iCel + iOffsy)
                 bDatFLGT1 = True
         End Select
         e.Graphics.DrawString(Format(Val(U.お棺金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 26 * iCel + iOffsy - iBer, STR_R)
 
         ''------------------------------------------------------------------------------------------骨上
-        If U.お骨上確認 = True Then e.Graphics.DrawString(U.お骨上日時, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 29 * iCel + iOffsy)
+        If U.お骨上確認 = True Then e.Graphics.DrawString(U.お骨上日時, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 29 * iCel + iOffsy)
         e.Graphics.DrawString(Format(Val(U.お骨上金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 29 * iCel + iOffsy - iBer, STR_R)
 
         Select Case U.お骨上
             Case "全骨"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 51 * iCel + iOffsx, 29 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
-                e.Graphics.DrawString(U.お骨上２, iMSgFont10Oje, Brushes.Black, 56 * iCel + iOffsx, 29 * iCel + iOffsy)
+                e.Graphics.DrawString(U.お骨上２, iMSgFont8Oje, Brushes.Black, 56 * iCel + iOffsx, 29 * iCel + iOffsy)
             Case "分骨"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 63 * iCel + iOffsx - iBer, 29 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
-                e.Graphics.DrawString(U.お骨上２, iMSgFont10Oje, Brushes.Black, 67 * iCel + iOffsx, 29 * iCel + iOffsy)
-                e.Graphics.DrawString(U.お骨上３, iMSgFont10Oje, Brushes.Black, 72 * iCel + iOffsx, 29 * iCel + iOffsy)
+                e.Graphics.DrawString(U.お骨上２, iMSgFont8Oje, Brushes.Black, 67 * iCel + iOffsx, 29 * iCel + iOffsy)
+                e.Graphics.DrawString(U.お骨上３, iMSgFont8Oje, Brushes.Black, 72 * iCel + iOffsx, 29 * iCel + iOffsy)
             Case Else
-                e.Graphics.DrawString(U.お骨上, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 29 * iCel + iOffsy)
+                e.Graphics.DrawString(U.お骨上, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 29 * iCel + iOffsy)
                 bDatFLGS6 = True
         End Select
 
         '---------ご返骨-------------------------------------------------------------------
-        If U.ご返骨確認 = True Then e.Graphics.DrawString(U.ご返骨日時, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 32 * iCel + iOffsy)
+        If U.ご返骨確認 = True Then e.Graphics.DrawString(U.ご返骨日時, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 32 * iCel + iOffsy)
         e.Graphics.DrawString(Format(Val(U.ご返骨金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 32 * iCel + iOffsy - iBer, STR_R)
 
 
@@ -483,7 +483,7 @@ Partial Public Class frmMAIN
             Case "納骨"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 72 * iCel + iOffsx - iBer, 32 * iCel + iOffsy, iMIYESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.ご返骨, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 32 * iCel + iOffsy)
+                e.Graphics.DrawString(U.ご返骨, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx - iBer, 32 * iCel + iOffsy)
                 bDatFLGE = True
         End Select
 
@@ -495,7 +495,7 @@ Partial Public Class frmMAIN
             Case "永代供養"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 51 * iCel + iOffsx, 38 * iCel + iOffsy, iMESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.納骨棚, iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 38 * iCel + iOffsy)
+                e.Graphics.DrawString(U.納骨棚, iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 38 * iCel + iOffsy)
                 bDatFLGS = True
         End Select
 
@@ -503,8 +503,8 @@ Partial Public Class frmMAIN
         ' template further down is always drawn.
         If U.納骨確認 = True Then
 
-            e.Graphics.DrawString(U.納骨期間開始, iMSgFont10Oje, Brushes.Black, 95 * iCel + iOffsx, 35 * iCel + iOffsy)
-            e.Graphics.DrawString(U.納骨期間年数, iMSgFont10Oje, Brushes.Black, 106 * iCel + iOffsx, 35 * iCel + iOffsy)
+            e.Graphics.DrawString(U.納骨期間開始, iMSgFont8Oje, Brushes.Black, 95 * iCel + iOffsx, 35 * iCel + iOffsy)
+            e.Graphics.DrawString(U.納骨期間年数, iMSgFont8Oje, Brushes.Black, 106 * iCel + iOffsx, 35 * iCel + iOffsy)
             e.Graphics.DrawString(Format(Val(U.納骨金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 35 * iCel + iOffsy - iBer, STR_R)
             Select Case U.納骨OP
                 Case "半枠"
@@ -517,7 +517,7 @@ Partial Public Class frmMAIN
         ' after that select. The 永代供養 line prints only when 永代供養確認 is True and 納骨棚 is exactly
         ' "永代供養".
         If U.永代供養確認 = True And bDatFLGS = False And U.納骨棚 = "永代供養" Then
-            e.Graphics.DrawString(U.納骨日, iMSgFont10Oje, Brushes.Black, 99 * iCel + iOffsx, 38 * iCel + iOffsy)
+            e.Graphics.DrawString(U.納骨日, iMSgFont8Oje, Brushes.Black, 99 * iCel + iOffsx, 38 * iCel + iOffsy)
             e.Graphics.DrawString(Format(Val(U.永代供養金額), "#,##0"), iMSgFontOje, Brushes.Black, 95 * iCel + iOffsx, 38 * iCel + iOffsy - iBer, STR_R)
             Select Case U.永代供養OP
                 Case "即日"
@@ -535,55 +535,55 @@ Partial Public Class frmMAIN
             Case "銀行振込"
                 e.Graphics.DrawEllipse(Pen_Ellipse, 56 * iCel + iOffsx, 60 * iCel + iOffsy + iBer, iMESSAGEM, iHITSUGI)
             Case Else
-                e.Graphics.DrawString(U.支払い方法, iMSgFont10Oje, Brushes.Black, 46 * iCel + iOffsx, 60 * iCel + iOffsy + iBer)
+                e.Graphics.DrawString(U.支払い方法, iMSgFont8Oje, Brushes.Black, 46 * iCel + iOffsx, 60 * iCel + iOffsy + iBer)
                 bDatFLGN = True
         End Select
 
         ' 入金日時 prints only when 入金担当 is non-empty.
-        If U.入金担当 <> "" Then e.Graphics.DrawString(U.入金日時, iMSgFont10Oje, Brushes.Black, 102 * iCel + iOffsx, 72 * iCel + iOffsy + iBer)
+        If U.入金担当 <> "" Then e.Graphics.DrawString(U.入金日時, iMSgFont8Oje, Brushes.Black, 102 * iCel + iOffsx, 72 * iCel + iOffsy + iBer)
         ' Only the first two characters of 担当 are printed, inside the 担当 box.
-        e.Graphics.DrawString(clsZEBRA.Left(U.担当, 2), iMSgFont10Oje, Brushes.Black, 34 * iCel + iOffsx + 3, 73 * iCel + iOffsy)
+        e.Graphics.DrawString(clsZEBRA.Left(U.担当, 2), iMSgFont8Oje, Brushes.Black, 34 * iCel + iOffsx + 3, 73 * iCel + iOffsy)
 
 
         e.Graphics.DrawString("ご葬儀受付", iMSgFontOje, Brushes.Black, 15 * iCel + iOffsx, 3 * iCel + iOffsy)
         e.Graphics.DrawString("ご葬儀明細", iMSgFontOje, Brushes.Black, 46 * iCel + iOffsx, 3 * iCel + iOffsy)
 
         e.Graphics.DrawString(basZEBRA.PET.屋号, iMSgFontOje, Brushes.Black, 111 * iCel + iOffsx, 1 * iCel + iOffsy, STR_R)
-        e.Graphics.DrawString("受付日", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
-        e.Graphics.DrawString("No", iMSgFont10Oje, Brushes.Black, 29 * iCel + iOffsx, 6 * iCel + iOffsy)
-        e.Graphics.DrawString("名", iMSgFont10Oje, Brushes.Black, 27 * iCel + iOffsx, 7 * iCel + iOffsy)
+        e.Graphics.DrawString("受付日", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 7 * iCel + iOffsy)
+        e.Graphics.DrawString("No", iMSgFont8Oje, Brushes.Black, 29 * iCel + iOffsx, 6 * iCel + iOffsy)
+        e.Graphics.DrawString("名", iMSgFont8Oje, Brushes.Black, 27 * iCel + iOffsx, 7 * iCel + iOffsy)
 
-        e.Graphics.DrawString("フリガナ", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 9 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("ご遺族様", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx - iBer - 4, 11 * iCel + iOffsy)
-        e.Graphics.DrawString("お名前", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 12 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("フリガナ", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 9 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("ご遺族様", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx - iBer - 4, 11 * iCel + iOffsy)
+        e.Graphics.DrawString("お名前", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 12 * iCel + iOffsy + 2)
 
 
-        e.Graphics.DrawString("自宅", iMSgFont8Oje, Brushes.Black, 26 * iCel + iOffsx, 9 * iCel + iOffsy)
-        e.Graphics.DrawString("携帯", iMSgFont8Oje, Brushes.Black, 26 * iCel + iOffsx, 11 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("自宅", iMSgFont6Oje, Brushes.Black, 26 * iCel + iOffsx, 9 * iCel + iOffsy)
+        e.Graphics.DrawString("携帯", iMSgFont6Oje, Brushes.Black, 26 * iCel + iOffsx, 11 * iCel + iOffsy + iBer)
 
-        e.Graphics.DrawString("〒", iMSgFont10Oje, Brushes.Black, 5 * iCel + iOffsx, 14 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("ご住所", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 16 * iCel + iOffsy)
+        e.Graphics.DrawString("〒", iMSgFont8Oje, Brushes.Black, 5 * iCel + iOffsx, 14 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("ご住所", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 16 * iCel + iOffsy)
 
-        e.Graphics.DrawString("種類", iMSgFont10Oje, Brushes.Black, 7 * iCel + iOffsx, 19 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("お名前", iMSgFont10Oje, Brushes.Black, 20 * iCel + iOffsx, 19 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("種類", iMSgFont8Oje, Brushes.Black, 7 * iCel + iOffsx, 19 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("お名前", iMSgFont8Oje, Brushes.Black, 20 * iCel + iOffsx, 19 * iCel + iOffsy + 2)
 
-        e.Graphics.DrawString("命日", iMSgFont8Oje, Brushes.Black, 29 * iCel + iOffsx, 20 * iCel + iOffsy)
-        e.Graphics.DrawString("時間", iMSgFont8Oje, Brushes.Black, 29 * iCel + iOffsx, 22 * iCel + iOffsy + 3)
+        e.Graphics.DrawString("命日", iMSgFont6Oje, Brushes.Black, 29 * iCel + iOffsx, 20 * iCel + iOffsy)
+        e.Graphics.DrawString("時間", iMSgFont6Oje, Brushes.Black, 29 * iCel + iOffsx, 22 * iCel + iOffsy + 3)
 
-        e.Graphics.DrawString("体重", iMSgFont10Oje, Brushes.Black, 7 * iCel + iOffsx, 24 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("性  別", iMSgFont10Oje, Brushes.Black, 20 * iCel + iOffsx + 3, 24 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("享年", iMSgFont8Oje, Brushes.Black, 29 * iCel + iOffsx, 26 * iCel + iOffsy)
-        e.Graphics.DrawString("歳", iMSgFont12Oje, Brushes.Black, 40 * iCel + iOffsx, 26 * iCel + iOffsy)
-        e.Graphics.DrawString("Kg", iMSgFont12Oje, Brushes.Black, 13 * iCel + iOffsx, 27 * iCel + iOffsy)
-        e.Graphics.DrawString("男の子  ・  女の子", iMSgFont12Oje, Brushes.Black, 16 * iCel + iOffsx, 27 * iCel + iOffsy - 2)
+        e.Graphics.DrawString("体重", iMSgFont8Oje, Brushes.Black, 7 * iCel + iOffsx, 24 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("性  別", iMSgFont8Oje, Brushes.Black, 20 * iCel + iOffsx + 3, 24 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("享年", iMSgFont6Oje, Brushes.Black, 29 * iCel + iOffsx, 26 * iCel + iOffsy)
+        e.Graphics.DrawString("歳", iMSgFont10Oje, Brushes.Black, 40 * iCel + iOffsx, 26 * iCel + iOffsy)
+        e.Graphics.DrawString("Kg", iMSgFont10Oje, Brushes.Black, 13 * iCel + iOffsx, 27 * iCel + iOffsy)
+        e.Graphics.DrawString("男の子  ・  女の子", iMSgFont10Oje, Brushes.Black, 16 * iCel + iOffsx, 27 * iCel + iOffsy - 2)
 
-        e.Graphics.DrawString("死因", iMSgFont10Oje, Brushes.Black, 2 * iCel + iOffsx, 29 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("老衰     事故     病気（病名                                                                         ）", iMSgFont10Oje, Brushes.Black, 5 * iCel + iOffsx, 30 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("死因", iMSgFont8Oje, Brushes.Black, 2 * iCel + iOffsx, 29 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("老衰     事故     病気（病名                                                                         ）", iMSgFont8Oje, Brushes.Black, 5 * iCel + iOffsx, 30 * iCel + iOffsy + iBer)
 
-        e.Graphics.DrawString("その他", iMSgFont10Oje, Brushes.Black, 2 * iCel + iOffsx, 32 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("その他", iMSgFont8Oje, Brushes.Black, 2 * iCel + iOffsx, 32 * iCel + iOffsy + 2)
 
-        e.Graphics.DrawString("生前の好物 性格など", iMSgFont10Oje, Brushes.Black, 2 * iCel + iOffsx, 36 * iCel + iOffsy - 4)
-        e.Graphics.DrawString("ご火葬の同意", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx, 41 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("生前の好物 性格など", iMSgFont8Oje, Brushes.Black, 2 * iCel + iOffsx, 36 * iCel + iOffsy - 4)
+        e.Graphics.DrawString("ご火葬の同意", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx, 41 * iCel + iOffsy + iBer)
 
         ' 屋号 is embedded in the text, so its length shifts where all three printed lines break.
         Msg = "  貴" & basZEBRA.PET.屋号 & "の火葬の方法に従いお任せすることに同意致します。尚、この度の火葬の依頼について、以後家族などから意義申し立てがあった場合は、すべて私が対処致します。"
@@ -595,8 +595,8 @@ Partial Public Class frmMAIN
         If zure > 93 Then zure = 93
 
 
-        e.Graphics.DrawString(clsZEBRA.Left(Msg, 31) & vbCrLf & clsZEBRA.Mid(Msg, 32, 31) & vbCrLf & clsZEBRA.Mid(Msg, 63, zure - 62), iMSgFont12Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 43 * iCel + iOffsy)
-        e.Graphics.DrawString("ご署名", iMSgFont10Oje, Brushes.Black, 21 * iCel + iOffsx, 50 * iCel + iOffsy - iBer)
+        e.Graphics.DrawString(clsZEBRA.Left(Msg, 31) & vbCrLf & clsZEBRA.Mid(Msg, 32, 31) & vbCrLf & clsZEBRA.Mid(Msg, 63, zure - 62), iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx - iBer, 43 * iCel + iOffsy)
+        e.Graphics.DrawString("ご署名", iMSgFont8Oje, Brushes.Black, 21 * iCel + iOffsx, 50 * iCel + iOffsy - iBer)
         e.Graphics.DrawString("当館は何でお知りになりましたか？" & vbCrLf & _
         "    ①以前に利用した。" & vbCrLf & _
         "    ②タウンページで探して" & vbCrLf & _
@@ -607,66 +607,66 @@ Partial Public Class frmMAIN
         "    ⑦看板を見て" & vbCrLf & _
         "    ⑧各種情報誌・雑誌     雑誌名【                                                                           】" & vbCrLf & _
         "    ⑨アニコム動物保険パンフレットを見て" & vbCrLf & _
-        "    ⑩その他【                                                                                                       】" & vbCrLf, iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx, 53 * iCel + iOffsy)
+        "    ⑩その他【                                                                                                       】" & vbCrLf, iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx, 53 * iCel + iOffsy)
 
 
-        e.Graphics.DrawString("※お預かりのお骨について連絡なき場合は四十九日後自動的に永代供養させて頂きます。", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx, 68 * iCel + iOffsy)
-        e.Graphics.DrawString("写真原本の返却   ：   未        済" & vbCrLf & "アレンジ写真の郵送   ：   有        無" & vbCrLf & "セレモニー写真   （           枚）の郵送   ：   有        無" & vbCrLf & "メッセージ   ：", iMSgFont10Oje, Brushes.Black, 0 * iCel + iOffsx + 2, 70 * iCel + iOffsy + iBer)
-        e.Graphics.DrawString("担当", iMSgFont10Oje, Brushes.Black, 34 * iCel + iOffsx + 3, 70 * iCel + iOffsy + 2)
-        e.Graphics.DrawString("検印", iMSgFont10Oje, Brushes.Black, 40 * iCel + iOffsx, 70 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("※お預かりのお骨について連絡なき場合は四十九日後自動的に永代供養させて頂きます。", iMSgFont6Oje, Brushes.Black, 1 * iCel + iOffsx, 68 * iCel + iOffsy)
+        e.Graphics.DrawString("写真原本の返却   ：   未        済" & vbCrLf & "アレンジ写真の郵送   ：   有        無" & vbCrLf & "セレモニー写真   （           枚）の郵送   ：   有        無" & vbCrLf & "メッセージ   ：", iMSgFont8Oje, Brushes.Black, 0 * iCel + iOffsx + 2, 70 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("担当", iMSgFont8Oje, Brushes.Black, 34 * iCel + iOffsx + 3, 70 * iCel + iOffsy + 2)
+        e.Graphics.DrawString("検印", iMSgFont8Oje, Brushes.Black, 40 * iCel + iOffsx, 70 * iCel + iOffsy + 2)
 
-        e.Graphics.DrawString("ご葬儀" & vbCrLf & "組合せ", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 8 * iCel + iOffsy)
+        e.Graphics.DrawString("ご葬儀" & vbCrLf & "組合せ", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 8 * iCel + iOffsy)
         ' These templates are skipped when their flag was set above, because the raw value already
         ' sits at the same start point and the two would overlap. The flags are set in the Select
         ' blocks earlier, so these lines must stay after them.
-        If bDatFLGS1 = False Then e.Graphics.DrawString("極小（      ）     小型（      ）        中型        大型        特大", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 7 * iCel + iOffsy)
-        If bDatFLGS2 = False Then e.Graphics.DrawString("Ａ        Ｂ        Ｃ        Ｄ        Ｅ        Ｆ        その他", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 10 * iCel + iOffsy)
-        e.Graphics.DrawString("火葬報告", iMSgFont10Oje, Brushes.Black, 86 * iCel + iOffsx, 7 * iCel + iOffsy)
-        e.Graphics.DrawString("留", iMSgFont10Oje, Brushes.Black, 108 * iCel + iOffsx, 7 * iCel + iOffsy)
-        e.Graphics.DrawString("位牌     有   ・   無     ／     写真    有   ・   無", iMSgFont10Oje, Brushes.Black, 86 * iCel + iOffsx, 10 * iCel + iOffsy)
+        If bDatFLGS1 = False Then e.Graphics.DrawString("極小（      ）     小型（      ）        中型        大型        特大", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 7 * iCel + iOffsy)
+        If bDatFLGS2 = False Then e.Graphics.DrawString("Ａ        Ｂ        Ｃ        Ｄ        Ｅ        Ｆ        その他", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 10 * iCel + iOffsy)
+        e.Graphics.DrawString("火葬報告", iMSgFont8Oje, Brushes.Black, 86 * iCel + iOffsx, 7 * iCel + iOffsy)
+        e.Graphics.DrawString("留", iMSgFont8Oje, Brushes.Black, 108 * iCel + iOffsx, 7 * iCel + iOffsy)
+        e.Graphics.DrawString("位牌     有   ・   無     ／     写真    有   ・   無", iMSgFont8Oje, Brushes.Black, 86 * iCel + iOffsx, 10 * iCel + iOffsy)
 
-        e.Graphics.DrawString("お通夜", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 14 * iCel + iOffsy)
-        e.Graphics.DrawString("お届", iMSgFont10Oje, Brushes.Black, 95 * iCel + iOffsx, 14 * iCel + iOffsy)
-        e.Graphics.DrawString("ご遺体", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 17 * iCel + iOffsy)
-        e.Graphics.DrawString("ご葬儀", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 20 * iCel + iOffsy)
-        e.Graphics.DrawString("ご火葬", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 23 * iCel + iOffsy)
-        e.Graphics.DrawString("お棺", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 26 * iCel + iOffsy)
-        e.Graphics.DrawString("お骨上", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 29 * iCel + iOffsy)
-        e.Graphics.DrawString("ご返骨", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 32 * iCel + iOffsy)
-        e.Graphics.DrawString(" 納 骨" & vbCrLf & "ご供養", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 36 * iCel + iOffsy - 3)
-        e.Graphics.DrawString("無     ・     有   ：   利用（             ）日", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 14 * iCel + iOffsy)
+        e.Graphics.DrawString("お通夜", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 14 * iCel + iOffsy)
+        e.Graphics.DrawString("お届", iMSgFont8Oje, Brushes.Black, 95 * iCel + iOffsx, 14 * iCel + iOffsy)
+        e.Graphics.DrawString("ご遺体", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 17 * iCel + iOffsy)
+        e.Graphics.DrawString("ご葬儀", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 20 * iCel + iOffsy)
+        e.Graphics.DrawString("ご火葬", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 23 * iCel + iOffsy)
+        e.Graphics.DrawString("お棺", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 26 * iCel + iOffsy)
+        e.Graphics.DrawString("お骨上", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 29 * iCel + iOffsy)
+        e.Graphics.DrawString("ご返骨", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 32 * iCel + iOffsy)
+        e.Graphics.DrawString(" 納 骨" & vbCrLf & "ご供養", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 36 * iCel + iOffsy - 3)
+        e.Graphics.DrawString("無     ・     有   ：   利用（             ）日", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 14 * iCel + iOffsy)
 
-        If bDatFLGS3 = False Then e.Graphics.DrawString("お持込み          お迎え         移動火葬車", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 17 * iCel + iOffsy)
-        If bDatFLGS4 = False Then e.Graphics.DrawString("会館         自宅          移動火葬車", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 20 * iCel + iOffsy)
-        If bDatFLGS5 = False Then e.Graphics.DrawString("合同火葬         一任個別         立会個別", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 23 * iCel + iOffsy)
-        If bDatFLGT1 = False Then e.Graphics.DrawString("20      30      40      50      60      70      90      120", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 26 * iCel + iOffsy)
-        If bDatFLGS6 = False Then e.Graphics.DrawString("全骨（           ）寸           分骨（           ）（           ）寸", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 29 * iCel + iOffsy)
-        If bDatFLGE = False Then e.Graphics.DrawString("持帰り（    ）   お届け（    ）   お預かり（    ）   納骨（    ）", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 32 * iCel + iOffsy)
-        e.Graphics.DrawString("納骨棚     ：             半枠               全枠", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 35 * iCel + iOffsy)
-        If bDatFLGS = False Then e.Graphics.DrawString("永代供養 ：             即日               法要後", iMSgFont10Oje, Brushes.Black, 51 * iCel + iOffsx, 38 * iCel + iOffsy)
+        If bDatFLGS3 = False Then e.Graphics.DrawString("お持込み          お迎え         移動火葬車", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 17 * iCel + iOffsy)
+        If bDatFLGS4 = False Then e.Graphics.DrawString("会館         自宅          移動火葬車", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 20 * iCel + iOffsy)
+        If bDatFLGS5 = False Then e.Graphics.DrawString("合同火葬         一任個別         立会個別", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 23 * iCel + iOffsy)
+        If bDatFLGT1 = False Then e.Graphics.DrawString("20      30      40      50      60      70      90      120", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 26 * iCel + iOffsy)
+        If bDatFLGS6 = False Then e.Graphics.DrawString("全骨（           ）寸           分骨（           ）（           ）寸", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 29 * iCel + iOffsy)
+        If bDatFLGE = False Then e.Graphics.DrawString("持帰り（    ）   お届け（    ）   お預かり（    ）   納骨（    ）", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 32 * iCel + iOffsy)
+        e.Graphics.DrawString("納骨棚     ：             半枠               全枠", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 35 * iCel + iOffsy)
+        If bDatFLGS = False Then e.Graphics.DrawString("永代供養 ：             即日               法要後", iMSgFont8Oje, Brushes.Black, 51 * iCel + iOffsx, 38 * iCel + iOffsy)
 
-        e.Graphics.DrawString("～ (      )ヶ年", iMSgFont10Oje, Brushes.Black, 104 * iCel + iOffsx - iBer, 35 * iCel + iOffsy)
-        e.Graphics.DrawString("納骨", iMSgFont10Oje, Brushes.Black, 108 * iCel + iOffsx - iBer, 38 * iCel + iOffsy)
+        e.Graphics.DrawString("～ (      )ヶ年", iMSgFont8Oje, Brushes.Black, 104 * iCel + iOffsx - iBer, 35 * iCel + iOffsy)
+        e.Graphics.DrawString("納骨", iMSgFont8Oje, Brushes.Black, 108 * iCel + iOffsx - iBer, 38 * iCel + iOffsy)
 
-        e.Graphics.DrawString("【お支払い方法】", iMSgFont10Oje, Brushes.Black, 45 * iCel + iOffsx, 59 * iCel + iOffsy + 2)
-        If bDatFLGN = False Then e.Graphics.DrawString("現金        カード        銀行振込", iMSgFont10Oje, Brushes.Black, 46 * iCel + iOffsx, 60 * iCel + iOffsy + iBer)
-        e.Graphics.DrawString(basZEBRA.PET.銀行 & vbCrLf & basZEBRA.PET.口座 & "（        ／        ）迄", iMSgFont12Oje, Brushes.Black, 46 * iCel + iOffsx, 61 * iCel + iOffsy + iBer + iBer)
+        e.Graphics.DrawString("【お支払い方法】", iMSgFont8Oje, Brushes.Black, 45 * iCel + iOffsx, 59 * iCel + iOffsy + 2)
+        If bDatFLGN = False Then e.Graphics.DrawString("現金        カード        銀行振込", iMSgFont8Oje, Brushes.Black, 46 * iCel + iOffsx, 60 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString(basZEBRA.PET.銀行 & vbCrLf & basZEBRA.PET.口座 & "（        ／        ）迄", iMSgFont10Oje, Brushes.Black, 46 * iCel + iOffsx, 61 * iCel + iOffsy + iBer + iBer)
 
-        e.Graphics.DrawString("小計", iMSgFont12Oje, Brushes.Black, 79 * iCel + iOffsx, 60 * iCel + iOffsy)
-        e.Graphics.DrawString("消費税", iMSgFont12Oje, Brushes.Black, 77 * iCel + iOffsx + 3, 63 * iCel + iOffsy)
+        e.Graphics.DrawString("小計", iMSgFont10Oje, Brushes.Black, 79 * iCel + iOffsx, 60 * iCel + iOffsy)
+        e.Graphics.DrawString("消費税", iMSgFont10Oje, Brushes.Black, 77 * iCel + iOffsx + 3, 63 * iCel + iOffsy)
 
-        e.Graphics.DrawString("合計", iMSgFont12Oje, Brushes.Black, 79 * iCel + iOffsx, 66 * iCel + iOffsy)
-        e.Graphics.DrawString("領収金額", iMSgFont12Oje, Brushes.Black, 76 * iCel + iOffsx, 69 * iCel + iOffsy + iBer)
-        e.Graphics.DrawString("残金額", iMSgFont12Oje, Brushes.Black, 77 * iCel + iOffsx + 3, 72 * iCel + iOffsy + iBer)
-        e.Graphics.DrawString("入金日                     印", iMSgFont10Oje, Brushes.Black, 98 * iCel + iOffsx, 72 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("合計", iMSgFont10Oje, Brushes.Black, 79 * iCel + iOffsx, 66 * iCel + iOffsy)
+        e.Graphics.DrawString("領収金額", iMSgFont10Oje, Brushes.Black, 76 * iCel + iOffsx, 69 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("残金額", iMSgFont10Oje, Brushes.Black, 77 * iCel + iOffsx + 3, 72 * iCel + iOffsy + iBer)
+        e.Graphics.DrawString("入金日                     印", iMSgFont8Oje, Brushes.Black, 98 * iCel + iOffsx, 72 * iCel + iOffsy + iBer)
 
-        e.Graphics.DrawString("本四十九日", iMSgFont12Oje, Brushes.Black, 44 * iCel + iOffsx, 66 * iCel + iOffsy)
-        e.Graphics.DrawString("※法要案内   不要（理由：                                                                                                                                                                          ）", iMSgFont10Oje, Brushes.Black, 44 * iCel + iOffsx, 75 * iCel + iOffsy)
-        e.Graphics.DrawString("四十九日合同法要", iMSgFont12Oje, Brushes.Black, 44 * iCel + iOffsx, 70 * iCel + iOffsy - 2)
+        e.Graphics.DrawString("本四十九日", iMSgFont10Oje, Brushes.Black, 44 * iCel + iOffsx, 66 * iCel + iOffsy)
+        e.Graphics.DrawString("※法要案内   不要（理由：                                                                                                                                                                          ）", iMSgFont8Oje, Brushes.Black, 44 * iCel + iOffsx, 75 * iCel + iOffsy)
+        e.Graphics.DrawString("四十九日合同法要", iMSgFont10Oje, Brushes.Black, 44 * iCel + iOffsx, 70 * iCel + iOffsy - 2)
 
-        e.Graphics.DrawString("お電話", iMSgFont10Oje, Brushes.Black, 24 * iCel + iOffsx + 3, 11 * iCel + iOffsy + iBer, STR)
-        e.Graphics.DrawString("お 子 様", iMSgFont10Oje, Brushes.Black, 1 * iCel + iOffsx, 29 * iCel + iOffsy + iBer, STR)
-        e.Graphics.DrawString("オプション", iMSgFont10Oje, Brushes.Black, 47 * iCel + iOffsx, 49 * iCel + iOffsy + iBer, STR)
+        e.Graphics.DrawString("お電話", iMSgFont8Oje, Brushes.Black, 24 * iCel + iOffsx + 3, 11 * iCel + iOffsy + iBer, STR)
+        e.Graphics.DrawString("お 子 様", iMSgFont8Oje, Brushes.Black, 1 * iCel + iOffsx, 29 * iCel + iOffsy + iBer, STR)
+        e.Graphics.DrawString("オプション", iMSgFont8Oje, Brushes.Black, 47 * iCel + iOffsx, 49 * iCel + iOffsy + iBer, STR)
 
         ' zure is reused here as a frame coordinate, after the consent text is done with it.
         ' DrawRectangle takes a width and height, and each one adds an offset so the far edge
