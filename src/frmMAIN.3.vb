@@ -18,7 +18,7 @@ Partial Public Class frmMAIN
         Dim パターン(1) As Single
         Dim L As Integer
         Dim Xx As Integer
-        Dim Yy As Integer
+        Dim 外枠W As Integer
 
         Dim イメージW As Integer
         Dim イメージH As Integer
@@ -670,18 +670,18 @@ Partial Public Class frmMAIN
 
         ' zure is reused here as a frame coordinate, after the consent text is done with it.
         ' DrawRectangle takes a width and height, and each one adds an offset so the far edge
-        ' lands on a cell line. Yy = 435 from x = 15 ends at 450 = L, and a height of 335 from y =
-        ' 75 ends at 410, where the column-2 line stops. Yy, zure, zure2 and L use iOffsx, so
+        ' lands on a cell line. 外枠W = 435 from x = 15 ends at 450 = L, and a height of 335 from y =
+        ' 75 ends at 410, where the column-2 line stops. 外枠W, zure, zure2 and L use iOffsx, so
         ' changing only iOffsy would break that match.
         Xx = 0 * iCel + iOffsx
-        Yy = 42 * iCel + iOffsx
+        外枠W = 42 * iCel + iOffsx
         zure = 29 * iCel + iOffsx
         zure2 = 2 * iCel + iOffsx
         L = 43 * iCel + iOffsx + iBer
 
         '外枠
         Pen_Ellipse.LineJoin = System.Drawing.Drawing2D.LineJoin.Miter
-        e.Graphics.DrawRectangle(Pen_Rectangle1, Xx, 6 * iCel + iOffsy, Yy, 32 * iCel + iOffsy)
+        e.Graphics.DrawRectangle(Pen_Rectangle1, Xx, 6 * iCel + iOffsy, 外枠W, 32 * iCel + iOffsy)
         ' Spans x 305 to 450 and y 75 to 105, which is row 9, around the No label.
         e.Graphics.DrawRectangle(Pen_Rectangle2, zure, 6 * iCel + iOffsy, 13 * iCel + iOffsx, 2 * iCel + iOffsy - iBer)
 
@@ -733,13 +733,13 @@ Partial Public Class frmMAIN
         e.Graphics.DrawLine(Pen_Ellipse, 33 * iCel + iOffsx, 71 * iCel + iOffsy + iBer, 43 * iCel + iOffsx + iBer, 71 * iCel + iOffsy + iBer)
 
         Dim X2 As Integer = 44 * iCel + iOffsx
-        Dim X3 As Integer = 65 * iCel + iOffsx
+        Dim 右枠W As Integer = 65 * iCel + iOffsx
         Dim X4 As Integer = 72 * iCel + iOffsx
         Dim 組XX As Integer = 22 * iCel + iOffsx - iBer
         Dim 組YY As Integer = 2 * iCel + iOffsy - iBer
 
         Dim 組XXX As Integer = 50 * iCel + iOffsx
-        Dim 組YYY_L As Integer = 110 * iCel + iOffsx + iBer
+        Dim 右端X As Integer = 110 * iCel + iOffsx + iBer
 
         e.Graphics.DrawLine(Pen_Ellipse, 50 * iCel + iOffsx, 6 * iCel + iOffsy, 50 * iCel + iOffsx, 12 * iCel + iOffsy)
         e.Graphics.DrawLine(Pen_Ellipse, 85 * iCel + iOffsx, 6 * iCel + iOffsy, 85 * iCel + iOffsx, 12 * iCel + iOffsy)
@@ -757,28 +757,28 @@ Partial Public Class frmMAIN
 
         e.Graphics.DrawLine(Pen_Ellipse, 95 * iCel + iOffsx, 41 * iCel + iOffsy, 95 * iCel + iOffsx, 59 * iCel + iOffsy)
 
-        ' X3 is a width: from X2 = 455 it reaches 1120 = 組YYY_L, the right end of the row lines.
+        ' 右枠W is a width: from X2 = 455 it reaches 1120 = 右端X, the right end of the row lines.
         ' The height of 60 ends at row 12 (135), where the vertical dividers above stop.
-        e.Graphics.DrawRectangle(Pen_Rectangle1, X2, 6 * iCel + iOffsy, X3, 4 * iCel + iOffsy + iBer)
+        e.Graphics.DrawRectangle(Pen_Rectangle1, X2, 6 * iCel + iOffsy, 右枠W, 4 * iCel + iOffsy + iBer)
 
-        e.Graphics.DrawLine(Pen_Ellipse, 組XXX, 9 * iCel + iOffsy, 組YYY_L, 9 * iCel + iOffsy)
+        e.Graphics.DrawLine(Pen_Ellipse, 組XXX, 9 * iCel + iOffsy, 右端X, 9 * iCel + iOffsy)
 
         ' Spans y = 145 to 415, rows 13 to 40, which hold the service rows.
-        e.Graphics.DrawRectangle(Pen_Rectangle1, X2, 13 * iCel + iOffsy, X3, 25 * iCel + iOffsy + iBer)
+        e.Graphics.DrawRectangle(Pen_Rectangle1, X2, 13 * iCel + iOffsy, 右枠W, 25 * iCel + iOffsy + iBer)
 
         ' Seven lines at rows 16, 19 … 34 separate the 3-cell service rows from お通夜 at 14 to ご返骨
         ' at 32. The row-37 line below starts at 組XXX, leaving the merged 納骨/ご供養 label cell open.
         For LP = 16 To 34 Step 3
-            e.Graphics.DrawLine(Pen_Ellipse, X2, LP * iCel + iOffsy, 組YYY_L, LP * iCel + iOffsy)
+            e.Graphics.DrawLine(Pen_Ellipse, X2, LP * iCel + iOffsy, 右端X, LP * iCel + iOffsy)
         Next
-        e.Graphics.DrawLine(Pen_Ellipse, 組XXX, 37 * iCel + iOffsy, 組YYY_L, 37 * iCel + iOffsy)
+        e.Graphics.DrawLine(Pen_Ellipse, 組XXX, 37 * iCel + iOffsy, 右端X, 37 * iCel + iOffsy)
 
         'オプション
-        e.Graphics.DrawRectangle(Pen_Rectangle1, X2, 41 * iCel + iOffsy, X3, 17 * iCel + iOffsy - iBer)
+        e.Graphics.DrawRectangle(Pen_Rectangle1, X2, 41 * iCel + iOffsy, 右枠W, 17 * iCel + iOffsy - iBer)
         ' Five lines at rows 44 to 56 separate the six option rows at 42, 45 … 57, which hold
         ' オプション(0) to (5).
         For LP = 44 To 56 Step 3
-            e.Graphics.DrawLine(Pen_Ellipse, 組XXX, LP * iCel + iOffsy, 組YYY_L, LP * iCel + iOffsy)
+            e.Graphics.DrawLine(Pen_Ellipse, 組XXX, LP * iCel + iOffsy, 右端X, LP * iCel + iOffsy)
         Next
         ' 組XX = 230 makes each box end at x = 965, where the right-aligned amounts end, and 組YY =
         ' 30. The boxes at rows 59, 62 and 65 hold 小計, 消費税 and 合計.
