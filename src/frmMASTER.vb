@@ -154,18 +154,18 @@ Partial Public Class frmMASTER
         Cursor.Current = Cursors.WaitCursor
         Try
 
-            Dim worklist As Integer
-            Dim worklist2 As String
+            Dim 項目No As Integer
+            Dim 項目名 As String
 
             ' Exit Sub inside the Try still runs the Finally block, so the wait cursor is reset.
             If ComboBox1.Text = "" Then
                 Exit Sub
             Else
-                ' worklist is an Integer, so the leading part of the combo text must convert to a
+                ' 項目No is an Integer, so the leading part of the combo text must convert to a
                 ' number. If it does not, the conversion throws and the Catch below shows the
                 ' message.
-                worklist = clsZEBRA.Left(ComboBox1.Text, 2)
-                worklist2 = clsZEBRA.Right(ComboBox1.Text, Len(ComboBox1.Text) - 3)
+                項目No = clsZEBRA.Left(ComboBox1.Text, 2)
+                項目名 = clsZEBRA.Right(ComboBox1.Text, Len(ComboBox1.Text) - 3)
             End If
 
             ' Saving replaces the whole list: every tblINF row for this item is deleted, then one
@@ -176,7 +176,7 @@ Partial Public Class frmMASTER
             SScmd = SScmd & " WHERE"
             ' Single quotes are doubled so a name such as O'Neil stays inside the SQL string
             ' literal.
-            SScmd = SScmd & "  tblINF.項目='" & Replace(worklist2, "'", "''") & "'"
+            SScmd = SScmd & "  tblINF.項目='" & Replace(項目名, "'", "''") & "'"
 
             If Not ZDLL.getDataReaderSQLite(basZEBRA.CURRENTDB, SScmd, REC, EMSG, Ecode) Then
                 MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -198,8 +198,8 @@ Partial Public Class frmMASTER
                 SScmd = SScmd & "  金額,"
                 SScmd = SScmd & "  備考 )"
                 SScmd = SScmd & " SELECT "
-                SScmd = SScmd & worklist & ",'"
-                SScmd = SScmd & Replace(worklist2, "'", "''") & "',"
+                SScmd = SScmd & 項目No & ",'"
+                SScmd = SScmd & Replace(項目名, "'", "''") & "',"
                 ' 順番 is the grid position plus one, so the third grid row is stored as 3.
                 ' Reordering the grid reorders the stored list.
                 SScmd = SScmd & (i + 1) & ",'"
