@@ -11,7 +11,7 @@ Partial Public Class frmMASTER
 
     Private Sub sum_URIAGE()
         Dim L_STR As String = ""
-        Dim L_DB As Long = 0
+        Dim L_CODE As Long = 0
 
         Dim RS As SQLiteDataReader = Nothing
         Dim DS As DataTable = New DataTable
@@ -89,7 +89,7 @@ Partial Public Class frmMASTER
                     If CheckBox2.Checked Then
                         sql1 = sql1 & " AND tblUKETUKE." & sqlIdent(ss1) & " LIKE '%" & Replace(ss2, "'", "''") & "%'"
                     Else
-                        sql1 = sql1 & " AND tblUKETUKE." & sqlIdent(ss1) & " = " & sqlNumLiteral(ss2) & ""
+                        sql1 = sql1 & " AND tblUKETUKE." & sqlIdent(ss1) & " = " & sqlNumLiteral(ss2)
                     End If
                 Else
                     If IsDate(ss2) Then
@@ -115,8 +115,8 @@ Partial Public Class frmMASTER
             sql1 = sql1 & "  tblUKETUKE.受付日時 DESC ,"
             sql1 = sql1 & "  tblUKETUKE.遺族名;"
 
-            If ZDLL.getDataReaderSQLite(CURRENTDB, sql1, RS, L_STR, L_DB) = False Then
-                MessageBox.Show(L_DB & Chr(13) & L_STR, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If ZDLL.getDataReaderSQLite(CURRENTDB, sql1, RS, L_STR, L_CODE) = False Then
+                MessageBox.Show(L_CODE & vbCr & L_STR, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' If a reader came back, it is closed before leaving so the connection is not
                 ' held.
                 If Not RS Is Nothing Then
@@ -243,14 +243,14 @@ Partial Public Class frmMASTER
                 For jjj = 1 To table2.Columns.Count - 1
                     'グラフの系列を設定します
                     Dim SeriesName As String =
-                        table2.Columns(jjj).ColumnName.ToString()
+                        table2.Columns(jjj).ColumnName
                     .Series.Add(SeriesName)
                     If RadioButton1.Checked Then
                         .Series(SeriesName).ChartType = SeriesChartType.Column
                     Else
                         .Series(SeriesName).ChartType = SeriesChartType.Pie
                     End If
-                    .Series(SeriesName).XValueMember = table2.Columns(0).ColumnName.ToString()
+                    .Series(SeriesName).XValueMember = table2.Columns(0).ColumnName
                     .Series(SeriesName).YValueMembers = SeriesName
                     If RadioButton1.Checked Then
                         ' ラベル表示を設定します
@@ -419,12 +419,12 @@ Partial Public Class frmMASTER
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         Dim L_STR As String = ""
-        Dim L_DB As Long = 0
+        Dim L_CODE As Long = 0
         Dim RS As SQLiteDataReader = Nothing
         Dim DS As DataTable = New DataTable
 
         Dim jj As Integer
-        Dim hh As String = ""
+        Dim UKEID As String = ""
         Dim sql1 As String = ""
         Dim sum_URIAGE(12) As Long
 
@@ -434,7 +434,7 @@ Partial Public Class frmMASTER
         With DataGridView1
             Sel_Rows = .CurrentCell.RowIndex
             TextBox30.Text = .Item(0, .CurrentCell.RowIndex).Value
-            hh = .Item(0, .CurrentCell.RowIndex).Value
+            UKEID = .Item(0, .CurrentCell.RowIndex).Value
             TextBox31.Text = .Item(1, .CurrentCell.RowIndex).Value
             TextBox32.Text = .Item(2, .CurrentCell.RowIndex).Value
 
@@ -464,11 +464,11 @@ Partial Public Class frmMASTER
         sql1 = sql1 & " FROM"
         sql1 = sql1 & "  tblNYUKIN"
         sql1 = sql1 & " WHERE"
-        sql1 = sql1 & "  受付ID = '" & Replace(hh, "'", "''") & "'"
+        sql1 = sql1 & "  受付ID = '" & Replace(UKEID, "'", "''") & "'"
         sql1 = sql1 & "  ORDER BY 入金日時 DESC;"
 
-        If ZDLL.getDataReaderSQLite(CURRENTDB, sql1, RS, L_STR, L_DB) = False Then
-            MessageBox.Show(L_DB & Chr(13) & L_STR, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If ZDLL.getDataReaderSQLite(CURRENTDB, sql1, RS, L_STR, L_CODE) = False Then
+            MessageBox.Show(L_CODE & vbCr & L_STR, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not RS Is Nothing Then
                 RS.Close()
             End If
@@ -477,21 +477,21 @@ Partial Public Class frmMASTER
         DS.Load(RS, LoadOption.OverwriteChanges)
         DataGridView2.DataSource = DS
         Call gridINI(2)
-        TextBox39.Text = getNYUKIN_HISTORY2(hh, "現金")
-        TextBox38.Text = getNYUKIN_HISTORY2(hh, "カード")
-        TextBox37.Text = getNYUKIN_HISTORY2(hh, "銀行振込")
-        TextBox41.Text = getNYUKIN_HISTORY(hh)
+        TextBox39.Text = getNYUKIN_HISTORY2(UKEID, "現金")
+        TextBox38.Text = getNYUKIN_HISTORY2(UKEID, "カード")
+        TextBox37.Text = getNYUKIN_HISTORY2(UKEID, "銀行振込")
+        TextBox41.Text = getNYUKIN_HISTORY(UKEID)
 
         ' PET.消費税 and PET.税計算 are loaded from the INI in sum_URIAGE.
-        Dim sum_URIAGE2 As Decimal = Val(PET.消費税)
+        Dim 税率 As Decimal = Val(PET.消費税)
         Dim sum2 As Long = 0
         Select Case PET.税計算
             Case "切り捨て"
-                sum2 = Int(sum_URIAGE2 * sum_URIAGE(0)) + sum_URIAGE(0)
+                sum2 = Int(税率 * sum_URIAGE(0)) + sum_URIAGE(0)
             Case "切り上げ"
-                sum2 = Math.Ceiling(sum_URIAGE2 * sum_URIAGE(0)) + sum_URIAGE(0)
+                sum2 = Math.Ceiling(税率 * sum_URIAGE(0)) + sum_URIAGE(0)
             Case "四捨五入"
-                sum2 = Int((sum_URIAGE2 * sum_URIAGE(0)) + 0.5) + sum_URIAGE(0)
+                sum2 = Int((税率 * sum_URIAGE(0)) + 0.5) + sum_URIAGE(0)
         End Select
 
         TextBox42.Text = Format(sum2, "#,##0")
@@ -499,7 +499,7 @@ Partial Public Class frmMASTER
 
         ' Commas are stripped before Val, as in the totals; the balance is tax-inclusive sales
         ' minus payments plus 紹介料.
-        TextBox40.Text = Format(sum2 - Val(Replace(getNYUKIN_HISTORY(hh), ",", "")) + sum_URIAGE(12), "#,##0")
+        TextBox40.Text = Format(sum2 - Val(Replace(getNYUKIN_HISTORY(UKEID), ",", "")) + sum_URIAGE(12), "#,##0")
         RS.Close()
         DateTimePicker3.Value = Now
         ComboBox5.Text = ""
