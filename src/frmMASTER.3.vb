@@ -42,8 +42,7 @@ Partial Public Class frmMASTER
         Dim NYU As Double = 0
         Dim ZEI As Decimal
         Dim MEI As Double
-        Dim ZEI2 As Double
-        Dim KEIHI As String
+        Dim SHOKAI As Double
         Dim I As Integer
         Dim UKEID As String
 
@@ -141,7 +140,7 @@ Partial Public Class frmMASTER
 
         ZEI = Val(PET.消費税)
         MEI = 0.0
-        ZEI2 = 0.0
+        SHOKAI = 0.0
         ' Only numeric cells in columns 5 through 14 of the selected row count. Blank or text
         ' cells add nothing.
         For I = 5 To 14
@@ -151,14 +150,13 @@ Partial Public Class frmMASTER
         Next
 
         If IsNumeric(Me.DataGridView1(16, Sel_Rows).Value) Then
-            ZEI2 = Me.DataGridView1(16, Sel_Rows).Value
+            SHOKAI = Me.DataGridView1(16, Sel_Rows).Value
         End If
 
-        KEIHI = PET.税計算
         ' Tax is applied to the sum and added to it. With rate 0.1 and 12,345, truncation gives
         ' 1,234 tax and 13,579 due. Rounding (+0.5) and rounding up (Ceiling) both give 1,235 and
         ' 13,580. Any other setting leaves the amount due at 0.
-        Select Case KEIHI
+        Select Case PET.税計算
             Case "切り捨て"
                 NYU = Int(CDbl(ZEI) * MEI) + MEI
             Case "切り上げ"
@@ -169,10 +167,10 @@ Partial Public Class frmMASTER
         End Select
 
         TextBox42.Text = Format(NYU, "#,##0")
-        TextBox44.Text = Format(ZEI2, "#,##0")
+        TextBox44.Text = Format(SHOKAI, "#,##0")
         ' Balance is the amount due minus all receipts plus column 16. With 13,580 due, 10,000
         ' paid and 500 in column 16, the balance is 4,080.
-        TextBox40.Text = NYU - Val(Replace(getNYUKIN_HISTORY(UKEID), ",", "")) + ZEI2
+        TextBox40.Text = NYU - Val(Replace(getNYUKIN_HISTORY(UKEID), ",", "")) + SHOKAI
 
         myDR.Close()
 
@@ -239,7 +237,7 @@ Partial Public Class frmMASTER
                         ' and values have single quotes doubled.
                         strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ LIKE '%" & Replace(Sel1, "'", "''") & "%'"
                     Else
-                        strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ = " & If(IsNumeric(Sel1), Sel1, "'" & Replace(Sel1, "'", "''") & "'") & ""
+                        strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ = " & If(IsNumeric(Sel1), Sel1, "'" & Replace(Sel1, "'", "''") & "'")
                     End If
                 ElseIf IsDate(Sel1) Then
                     strSQL = strSQL & " AND tblUKETUKE.""" & Replace(Sel, """", """""") & """ = '" & Replace(Sel1, "'", "''") & "'"
