@@ -603,7 +603,7 @@ Partial Public Class frmMASTER
 
                 '小計部分
 
-                e.Graphics.DrawString(Format(NO, "頁小計"),
+                e.Graphics.DrawString("頁小計",
                                       fnt03,
                                       Brushes.Black,
                                       ORG_x,
@@ -773,12 +773,11 @@ Partial Public Class frmMASTER
         LIST_P = i
         ' Reaching the row count means this is the last page. It gets its subtotal on the
         ' description line right after the last record and the grand total on the amount line of
-        ' the same slot. Format with a pattern that has no digit placeholders returns the pattern
-        ' text, so NO does not change the 頁小計 and 総合計 labels.
+        ' the same slot.
         If LIST_P >= .RowCount Then
             '小計
 
-            e.Graphics.DrawString(Format(NO, "頁小計"),
+            e.Graphics.DrawString("頁小計",
                                   fnt03,
                                   Brushes.Black,
                                   ORG_x,
@@ -904,7 +903,7 @@ Partial Public Class frmMASTER
                                   sf02)
 
             '総合計部分
-            e.Graphics.DrawString(Format(NO, "総合計"),
+            e.Graphics.DrawString("総合計",
                                   fnt03,
                                   Brushes.Black,
                                   ORG_x,
