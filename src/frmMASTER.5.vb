@@ -166,12 +166,12 @@ Partial Public Class frmMASTER
         e.Graphics.DrawString("集計件数＞　" & TextBox26.Text & " 件", DakutenFont, Brushes.Black, 800, 170)
         ' The day count includes both ends: the same date in both pickers gives 1 day, and 1st to
         ' 31st gives 31.
-        e.Graphics.DrawString("集計日数＞　" & Format((DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value) + 1), "#,### 日"), DakutenFont, Brushes.Black, 800, 200)
+        e.Graphics.DrawString("集計日数＞　" & Format(DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value) + 1, "#,### 日"), DakutenFont, Brushes.Black, 800, 200)
 
         ' Commas are removed first because Val stops at the first non-numeric character.
         ' "1,234,567" becomes 1234567, and an empty box gives 0.
         Dim 集計売上 As Double = Val(Replace(TextBox25.Text, ",", ""))
-        Dim 集計日数 As Integer = (DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value) + 1)
+        Dim 集計日数 As Integer = DateDiff(DateInterval.Day, DateTimePicker1.Value, DateTimePicker2.Value) + 1
         ' Int drops the fraction. For example, 100,000 over 3 days gives 33,333.
         Dim 集計平均 As Double = Int(集計売上 / 集計日数)
 
@@ -218,7 +218,6 @@ Partial Public Class frmMASTER
         Next
 
         Dim Dialog As New PrintDialog
-        Call Object.Equals(15, 15)
         ' The layout reaches x = 1115 (hundredths of an inch), which fits only across the long
         ' side of A4.
         PrintDocument2.DefaultPageSettings.Landscape = True
@@ -294,7 +293,7 @@ Partial Public Class frmMASTER
         ' On failure the code and message are shown, any open reader is closed, and the grid is
         ' left unchanged.
         If ZDLL.getDataReaderSQLite(CURRENTDB, LFND, RSD, ZLCM, ZRCD) = False Then
-            MessageBox.Show(CType(ZRCD, String) & vbCr & ZLCM, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ZRCD & vbCr & ZLCM, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not RSD Is Nothing Then RSD.Close() : RSD = Nothing
             Exit Sub
         End If
