@@ -57,8 +57,8 @@ Partial Public Class frmSERCHE
     ''' replacing the grid source and dtIO.
     ''' </summary>
     Public Sub loadTANA()
-        Dim Sqlst As String = ""
-        Dim Mcnt As Long = 0
+        Dim msg As String = ""
+        Dim code As Long = 0
 
         Dim ST As String = ""
         Dim ObjDataReader As SQLiteDataReader = Nothing
@@ -114,8 +114,8 @@ Partial Public Class frmSERCHE
         ' Only one-year periods are listed here.
         ST += "  AND (tblUKETUKE.納骨期間年数)=1;"
 
-        If ZDLL.getDataReaderSQLite(CURRENTDB, ST, ObjDataReader, Sqlst, Mcnt) = False Then
-            MessageBox.Show(Mcnt & vbCr & Sqlst, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        If ZDLL.getDataReaderSQLite(CURRENTDB, ST, ObjDataReader, msg, code) = False Then
+            MessageBox.Show(code & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             If ObjDataReader IsNot Nothing Then ObjDataReader.Close()
             Exit Sub
         Else
@@ -138,8 +138,8 @@ Partial Public Class frmSERCHE
     ''' only decides whether the free-text filter applies; the text itself is read from TextBox1.
     ''' </summary>
     Public Sub loadDATA(ByRef z As String)
-        Dim Sqlst As String = ""
-        Dim Mcnt As Long = 0
+        Dim msg As String = ""
+        Dim code As Long = 0
         Dim ST As String = ""
         Dim sSt2 As String = ""
         Dim wST As String = ""
@@ -348,8 +348,8 @@ Partial Public Class frmSERCHE
                 ST &= "  tblUKETUKE.受付日時 DESC"
             End If
 
-            If ZDLL.getDataReaderSQLite(CURRENTDB, ST, ObjDataReader, Sqlst, Mcnt) = False Then
-                MessageBox.Show(Mcnt & vbCr & Sqlst, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            If ZDLL.getDataReaderSQLite(CURRENTDB, ST, ObjDataReader, msg, code) = False Then
+                MessageBox.Show(code & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 If ObjDataReader IsNot Nothing Then ObjDataReader.Close()
                 Exit Sub
             Else
@@ -411,22 +411,21 @@ Partial Public Class frmSERCHE
     End Sub
 
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
-        ' seliY holds the column index and seliX holds the row index.
-        Dim seliY As Integer = DataGridView1.CurrentCell.ColumnIndex
-        Dim seliX As Integer = DataGridView1.CurrentCell.RowIndex
+        Dim selCol As Integer = DataGridView1.CurrentCell.ColumnIndex
+        Dim selRow As Integer = DataGridView1.CurrentCell.RowIndex
 
         With DataGridView1
             ' Columns 25 to 28 are the four attendance flags (四十九日出席 through 三回忌出席) by their
             ' position in the SELECT list, and column 0 is 受付ID. Reordering the selected columns
             ' shifts these indexes. A click flips the flag and then passes the ID and all four
             ' flags to HOYO_Check.
-            If seliY > 24 And seliY < 29 Then
-                If .Item(seliY, seliX).Value = True Then
-                    .Item(seliY, seliX).Value = False
+            If selCol > 24 And selCol < 29 Then
+                If .Item(selCol, selRow).Value = True Then
+                    .Item(selCol, selRow).Value = False
                 Else
-                    .Item(seliY, seliX).Value = True
+                    .Item(selCol, selRow).Value = True
                 End If
-                Call HOYO_Check(.Item(0, seliX).Value, .Item(25, seliX).Value, .Item(26, seliX).Value, .Item(27, seliX).Value, .Item(28, seliX).Value)
+                Call HOYO_Check(.Item(0, selRow).Value, .Item(25, selRow).Value, .Item(26, selRow).Value, .Item(27, selRow).Value, .Item(28, selRow).Value)
             End If
 
         End With
