@@ -22,11 +22,11 @@ Partial Public Class frmSERCHE
 
     Function JpnFormat(ByVal tday As Date) As String
         ' 日本の暦（和暦）の書式設定のオブジェクト
-        Dim jpnCalendar As New System.Globalization.CultureInfo("ja-JP")
+        Dim jpnCulture As New System.Globalization.CultureInfo("ja-JP")
         ' カレンダーの設定
-        jpnCalendar.DateTimeFormat.Calendar = New System.Globalization.JapaneseCalendar()
+        jpnCulture.DateTimeFormat.Calendar = New System.Globalization.JapaneseCalendar()
         ' 和暦で表示
-        Return tday.ToString("ggyy年M月d日(ddd)", jpnCalendar)
+        Return tday.ToString("ggyy年M月d日(ddd)", jpnCulture)
 
     End Function
     Public Function KANSUJI(ByVal ADD As String) As String
@@ -99,12 +99,12 @@ Partial Public Class frmSERCHE
 
             Dim iLast As Integer = columnCount - 1
 
-            Dim iRecord As Integer
+            Dim iColumn As Integer
             ' The header row uses each column's Caption, quoted by the same rule as the data rows
             ' below.
-            For iRecord = 0 To columnCount - 1
+            For iColumn = 0 To columnCount - 1
 
-                Dim strColumn As String = dt.Columns(iRecord).Caption
+                Dim strColumn As String = dt.Columns(iColumn).Caption
 
                 ' A field is wrapped in quotes when it holds a quote, comma, CR or LF, or starts
                 ' or ends with a space or tab. Otherwise a reader would split or trim it.
@@ -133,7 +133,7 @@ Partial Public Class frmSERCHE
 
                 ' Commas go only between fields. With 3 columns, commas follow fields 0 and 1 and
                 ' none follows field 2.
-                If iLast > iRecord Then
+                If iLast > iColumn Then
 
                     sw.Write(","c)
 
@@ -147,10 +147,10 @@ Partial Public Class frmSERCHE
             For Each dr As DataRow In dt.Rows
 
                 '出力する
-                For iRecord = 0 To columnCount - 1
+                For iColumn = 0 To columnCount - 1
 
 
-                    Dim strRecord As String = dr.Item(iRecord).ToString()
+                    Dim strRecord As String = dr.Item(iColumn).ToString()
 
                     If strRecord.IndexOf(ControlChars.Quote) > -1 OrElse _
                        strRecord.IndexOf(",") > -1 OrElse _
@@ -173,7 +173,7 @@ Partial Public Class frmSERCHE
 
                     sw.Write(strRecord)
 
-                    If iLast > iRecord Then
+                    If iLast > iColumn Then
 
                         sw.Write(","c)
 
@@ -199,8 +199,7 @@ Partial Public Class frmSERCHE
         ' While KEN is True these handlers do nothing, so controls can be set without each change
         ' reloading the grid.
         If KEN = True Then Exit Sub
-        ' ChrW(13) is the Enter key.
-        If e.KeyChar = ChrW(13) Then loadDATA(TextBox1.Text)
+        If e.KeyChar = ControlChars.Cr Then loadDATA(TextBox1.Text)
     End Sub
     Private Sub CheckBox4_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox4.CheckedChanged
         If KEN = True Then Exit Sub
@@ -248,10 +247,7 @@ Partial Public Class frmSERCHE
         If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         Dim Rec As Integer = DataGridView1.CurrentCell.RowIndex + 1
         Select Case e.KeyCode
-            Case Keys.Up
-                TextBox3.Text = Rec
-
-            Case Keys.Down
+            Case Keys.Up, Keys.Down
                 TextBox3.Text = Rec
         End Select
     End Sub
@@ -259,9 +255,7 @@ Partial Public Class frmSERCHE
         If DataGridView1.CurrentCell Is Nothing Then Exit Sub
         Dim Rec As Integer = DataGridView1.CurrentCell.RowIndex + 1
         Select Case e.KeyCode
-            Case Keys.Up
-                TextBox3.Text = Rec
-            Case Keys.Down
+            Case Keys.Up, Keys.Down
                 TextBox3.Text = Rec
         End Select
     End Sub
@@ -324,8 +318,8 @@ Partial Public Class frmSERCHE
     End Sub
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
-        Dim D1 As Date = (DateTimePicker1.Value)
-        Dim D2 As Date = (DateTimePicker2.Value)
+        Dim D1 As Date = DateTimePicker1.Value
+        Dim D2 As Date = DateTimePicker2.Value
         ' Unlike the month buttons, these shift the exact days. A 29 February value becomes the
         ' 28th in a non-leap year.
         D1 = DateAdd(DateInterval.Year, -1, D1)
@@ -336,8 +330,8 @@ Partial Public Class frmSERCHE
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
-        Dim D1 As Date = (DateTimePicker1.Value)
-        Dim D2 As Date = (DateTimePicker2.Value)
+        Dim D1 As Date = DateTimePicker1.Value
+        Dim D2 As Date = DateTimePicker2.Value
         D1 = DateAdd(DateInterval.Year, 1, D1)
         D2 = DateAdd(DateInterval.Year, 1, D2)
 
