@@ -10,14 +10,12 @@ Public Class frmSERCmini
 
     Private Sub loadDATAmini(ByRef z As String)
 
-        Dim sReplyNull As String = ""
-        Dim lReplyNull As Long = 0
+        Dim sErrMsg As String = ""
+        Dim lErrCode As Long = 0
 
         Dim strSELECT As String = ""
         Dim mdrA As SQLiteDataReader = Nothing
         Dim dtbA As DataTable = New DataTable()
-
-        Cursor.Current = Cursors.WaitCursor
 
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -52,8 +50,8 @@ Public Class frmSERCmini
 
             ' On failure the grid stays empty because its DataSource was already cleared. The
             ' reader is closed if it was opened, and Finally still restores the cursor.
-            If ZDLL.getDataReaderSQLite(CURRENTDB, strSELECT, mdrA, sReplyNull, lReplyNull) = False Then
-                MessageBox.Show(lReplyNull & vbCr & sReplyNull, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If ZDLL.getDataReaderSQLite(CURRENTDB, strSELECT, mdrA, sErrMsg, lErrCode) = False Then
+                MessageBox.Show(lErrCode & vbCr & sErrMsg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 If mdrA IsNot Nothing Then
                     mdrA.Close()
                 End If
