@@ -50,8 +50,7 @@ Public Class frmLogin
     Public Function GetUserName() As String
         If TypeOf My.User.CurrentPrincipal Is WindowsPrincipal Then
             Dim parts() As String = Split(My.User.Name, "\")
-            Dim username As String = parts(1)
-            Return username
+            Return parts(1)
         Else
             Return My.User.Name
         End If
@@ -142,21 +141,16 @@ Public Class frmLogin
     End Sub
 
     Sub get_hash(ByVal name As String, ByRef pw As String, ByVal slt As String)
-        Dim Orig As String
         Dim Hash() As Byte
-        Dim pass, Username, Salt As String
-        Dim AsciiBytes() As Byte
+        Dim pass As String
+        Dim UnicodeBytes() As Byte
         Dim Sha1 As SHA1CryptoServiceProvider
-        Username = name
-        Salt = slt
 
-        pass = Salt & Trim(pw)
-        AsciiBytes = Encoding.Unicode.GetBytes(pass)
+        pass = slt & Trim(pw)
+        UnicodeBytes = Encoding.Unicode.GetBytes(pass)
         Sha1 = New SHA1CryptoServiceProvider
-        Hash = Sha1.ComputeHash(AsciiBytes)
-        Orig = Convert.ToBase64String(Hash)
-
-        pw = Orig
+        Hash = Sha1.ComputeHash(UnicodeBytes)
+        pw = Convert.ToBase64String(Hash)
     End Sub
 
     Private Function CreateSalt() As String
