@@ -83,7 +83,6 @@ Public Class SampleIIdentity
         Dim drRESULT As System.Data.SQLite.SQLiteDataReader = Nothing
         Dim RV As String = ""
 
-        Dim TRET As String
         Try
             strSQL = " SELECT"
             strSQL += "  tblUSER.ログインID,"
@@ -98,16 +97,15 @@ Public Class SampleIIdentity
             If ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, drRESULT, Error_Message, Error_Code) = False Then
                 '失敗
                 MessageBox.Show(Error_Code & vbCr & Error_Message, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                If drRESULT Is Nothing = False Then drRESULT.Close()
+                If drRESULT IsNot Nothing Then drRESULT.Close()
                 GoTo FIN
             End If
 
             drRESULT.Read()
-            TRET = CType(drRESULT(FLD), String)
+            RV = CType(drRESULT(FLD), String)
             drRESULT.Close()
-            RV = TRET
         Catch ex As Exception
-            If drRESULT Is Nothing = False Then drRESULT.Close()
+            If drRESULT IsNot Nothing Then drRESULT.Close()
             RV = ""
         End Try
 FIN:

@@ -12,7 +12,7 @@ Public Class frmMAINMENU
     End Sub
 
     Private Sub frmMAINMENU_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        If My.Application.OpenForms.Item("frmMAIN") Is Nothing = False Then
+        If My.Application.OpenForms.Item("frmMAIN") IsNot Nothing Then
             Me.Hide()
         End If
     End Sub
