@@ -30,11 +30,11 @@ Public Class frmMAP
         ' Each completed lookup in WebBrowser1 lands here, including re-lookups from Button4. The
         ' reply text is split on CRLF, and the code expects the latitude on the sixth line and the
         ' longitude on the seventh. A shorter reply (an address not found, an error) is left.
-        Dim tata As Object = Split(WebBrowser1.Document.Body.InnerText, vbCrLf)
-        If UBound(tata) < 6 Then Exit Sub
+        Dim lines As Object = Split(WebBrowser1.Document.Body.InnerText, vbCrLf)
+        If UBound(lines) < 6 Then Exit Sub
 
-        lat = Trim(Replace(Replace(tata(5), "<lat>", ""), "</lat>", ""))
-        lng = Trim(Replace(Replace(tata(6), "<lng>", ""), "</lng>", ""))
+        lat = Trim(Replace(Replace(lines(5), "<lat>", ""), "</lat>", ""))
+        lng = Trim(Replace(Replace(lines(6), "<lng>", ""), "</lng>", ""))
         ' The first lookup, and the first after Button4, sets the pan centre (AA, BB) and the
         ' marker (XX, YY). The arrow and zoom buttons use the stored values while the flag
         ' stays True.
@@ -54,7 +54,7 @@ Public Class frmMAP
 
     Private Sub map_open(ByVal z As String, ByVal z1 As String, ByVal z2 As String, ByVal m1 As String, ByVal m2 As String)
 
-        StartingAddress = "http://maps.google.com/maps/api/staticmap?center=" & z1 & "," & z2 & "&zoom=" & z & "&size=600x600&maptype=roadmap&markers=color:red|color:red|label:A|" & m1 & "," & m2 & "&sensor=false"
+        StartingAddress = "http://maps.google.com/maps/api/staticmap?center=" & z1 & "," & z2 & "&zoom=" & z & "&size=" & MSIZE & "&maptype=roadmap&markers=color:red|color:red|label:A|" & m1 & "," & m2 & "&sensor=false"
         brwWebBrowser.Navigate(StartingAddress)
     End Sub
 
