@@ -38,10 +38,10 @@ Namespace Global.IMEComp
         End Sub
 
         Private Sub box_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles box.TextChanged
-            Dim now As String = box.Text
+            Dim current As String = box.Text
             Dim added As String = ""
-            If now.StartsWith(last) Then added = now.Substring(last.Length)
-            last = now
+            If current.StartsWith(last) Then added = current.Substring(last.Length)
+            last = current
             Dim kana As String = toHAN(added)
             If kana <> "" Then RaiseEvent Converted(box, New ConvertedEventArgs(kana))
         End Sub
