@@ -96,7 +96,7 @@ Public Class SampleIIdentity
 
             If ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, drRESULT, Error_Message, Error_Code) = False Then
                 '失敗
-                MessageBox.Show(Error_Code & vbCr & Error_Message, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(Error_Code & vbCr & Error_Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 If drRESULT IsNot Nothing Then drRESULT.Close()
                 GoTo FIN
             End If

@@ -74,7 +74,7 @@ Public Class frmLogin
         sql = sql + "  tblUSER.ログインID='" & sqlName & "';"
 
         If ZDLL.getDataReaderSQLite(CURRENTDB, sql, rd, msg, RetSts) = False Then
-            MessageBox.Show(RetSts & vbCr & msg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(RetSts & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not rd Is Nothing Then
                 rd.Close()
             End If
@@ -104,7 +104,7 @@ Public Class frmLogin
         sql = sql + " WHERE"
         sql = sql + "  tblUSER.ログインID='" & sqlName & "';"
         If ZDLL.getDataReaderSQLite(CURRENTDB, sql, rd, msg, RetSts) = False Then
-            MessageBox.Show(RetSts & vbCr & msg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(RetSts & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not rd Is Nothing Then
                 rd.Close()
             End If
@@ -126,7 +126,7 @@ Public Class frmLogin
         sql = sql + "'" & R_PW_HASH & "' AS PWハッシュ,"
         sql = sql + "'" & R_SLT & "' AS ソルト;"
         If ZDLL.getDataReaderSQLite(CURRENTDB, sql, rd, msg, RetSts) = False Then
-            MessageBox.Show(RetSts & vbCr & msg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(RetSts & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not rd Is Nothing Then
                 rd.Close()
             End If
@@ -199,7 +199,7 @@ Public Class frmLogin
                 sql = sql + " WHERE"
                 sql = sql + "  tblUSER.ログインID='" & sqlName & "';"
                 If ZDLL.getDataReaderSQLite(CURRENTDB, sql, rd, msg, RetSts) = False Then
-                    MessageBox.Show(RetSts & vbCr & msg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(RetSts & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     If Not rd Is Nothing Then
                         rd.Close()
                     End If
@@ -223,7 +223,7 @@ Public Class frmLogin
                 sql = sql + "'" & R_SLT & "' AS ソルト,"
                 sql = sql + "1 AS 権限;"
                 If ZDLL.getDataReaderSQLite(CURRENTDB, sql, rd, msg, RetSts) = False Then
-                    MessageBox.Show(RetSts & vbCr & msg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(RetSts & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     If Not rd Is Nothing Then
                         rd.Close()
                     End If
@@ -262,7 +262,7 @@ Public Class frmLogin
                 sql = sql + " WHERE"
                 sql = sql + "  tblUSER.ログインID='" & sqlName & "';"
                 If ZDLL.getDataReaderSQLite(CURRENTDB, sql, rd, msg, RetSts) = False Then
-                    MessageBox.Show(RetSts & vbCr & msg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(RetSts & vbCr & msg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     If Not rd Is Nothing Then
                         rd.Close()
                     End If

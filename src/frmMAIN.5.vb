@@ -123,7 +123,7 @@ Partial Public Class frmMAIN
         SQL = SQL & "  AND tblUKETUKE.命日時='" & Format(DateTimePicker2.Value.Date, "yyyy-MM-dd") & "';"
 
         If ZDLL.getDataReaderSQLite(CURRENTDB, SQL, RS, errMessage, errNumber) = False Then
-            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' The reader may exist even when the call fails, so it is closed before leaving.
             If RS IsNot Nothing Then RS.Close()
             Exit Sub
@@ -179,7 +179,7 @@ Partial Public Class frmMAIN
         SQL = SQL & "  ORDER BY 入金日時 DESC;"
 
         If ZDLL.getDataReaderSQLite(CURRENTDB, SQL, RS, errMessage, errNumber) = False Then
-            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If RS IsNot Nothing Then RS.Close()
             Exit Sub
         End If

@@ -101,7 +101,7 @@ Partial Public Class frmMAIN
         Dim errMessage As String = ""
         Dim errNumber As Long = 0
         If ZDLL.getDataReaderSQLite(CURRENTDB, SQL, RS, errMessage, errNumber, PRM) = False Then
-            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         End If
         RS.Close()
@@ -178,7 +178,7 @@ Partial Public Class frmMAIN
 
         CLSFRM()
         If ZDLL.getDataReaderSQLite(CURRENTDB, "SELECT * FROM tblUKETUKE WHERE 受付ID = @受付ID;", RS, errMessage, errNumber, New SQLiteParameter("@受付ID", 受付ID)) = False Then
-            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(CStr(errNumber) & vbCr & errMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
         If Not RS.Read() Then

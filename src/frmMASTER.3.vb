@@ -62,7 +62,7 @@ Partial Public Class frmMASTER
         strSQL = strSQL & "  and 支払い方法='" & Replace(ComboBox5.Text, "'", "''") & "'"
         If Not ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, myDR, eMsg, lRes) Then
             'エラー時の処理
-            MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not myDR Is Nothing Then
                 myDR.Close()
             End If
@@ -96,7 +96,7 @@ Partial Public Class frmMASTER
 
             If Not ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, myDR, eMsg, lRes) Then
                 'エラー時の処理
-                MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 If Not myDR Is Nothing Then
                     myDR.Close()
                 End If
@@ -120,7 +120,7 @@ Partial Public Class frmMASTER
 
         If Not ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, myDR, eMsg, lRes) Then
             'エラー時の処理
-            MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not myDR Is Nothing Then
                 myDR.Close()
             End If
@@ -176,7 +176,7 @@ Partial Public Class frmMASTER
 
         Call sum_URIAGE()
 
-        MsgBox("入金登録しました。", MsgBoxStyle.Information, Application.ProductName.ToString)
+        MsgBox("入金登録しました。", MsgBoxStyle.Information, Application.ProductName)
 
 
     End Sub
@@ -260,7 +260,7 @@ Partial Public Class frmMASTER
 
             If Not ZDLL.getDataReaderSQLite(CURRENTDB, strSQL, myDR, eMsg, lRes) Then
                 'エラー時の処理
-                MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(lRes & vbCr & eMsg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 If Not myDR Is Nothing Then
                     myDR.Close()
                 End If

@@ -293,7 +293,7 @@ Partial Public Class frmMASTER
         ' On failure the code and message are shown, any open reader is closed, and the grid is
         ' left unchanged.
         If ZDLL.getDataReaderSQLite(CURRENTDB, LFND, RSD, ZLCM, ZRCD) = False Then
-            MessageBox.Show(ZRCD & vbCr & ZLCM, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ZRCD & vbCr & ZLCM, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not RSD Is Nothing Then RSD.Close() : RSD = Nothing
             Exit Sub
         End If

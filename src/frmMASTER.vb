@@ -179,7 +179,7 @@ Partial Public Class frmMASTER
             SScmd = SScmd & "  tblINF.項目='" & Replace(項目名, "'", "''") & "'"
 
             If Not ZDLL.getDataReaderSQLite(basZEBRA.CURRENTDB, SScmd, REC, EMSG, Ecode) Then
-                MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
             ' Closes the reader from the delete before the inserts reuse REC.
             REC.Close()
@@ -216,7 +216,7 @@ Partial Public Class frmMASTER
                 ' Each insert runs on its own and its reader is closed. A failing row shows its code
                 ' and message, and the loop goes on with the next row.
                 If Not ZDLL.getDataReaderSQLite(basZEBRA.CURRENTDB, SScmd, REC, EMSG, Ecode) Then
-                    MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     REC.Close()
                 End If
@@ -449,7 +449,7 @@ Partial Public Class frmMASTER
         Dim i As Integer
 
         If Not ZDLL.getDataReaderSQLite(CURRENTDB, "SELECT No, 項目, 内容, 金額, 備考 FROM tblINF WHERE No = @No ORDER BY 順番;", REC, EMSG, Ecode, New SQLite.SQLiteParameter("@No", No)) Then
-            MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(Ecode & vbCr & EMSG, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 

@@ -116,7 +116,7 @@ Partial Public Class frmMASTER
             sql1 = sql1 & "  tblUKETUKE.遺族名;"
 
             If ZDLL.getDataReaderSQLite(CURRENTDB, sql1, RS, L_STR, L_CODE) = False Then
-                MessageBox.Show(L_CODE & vbCr & L_STR, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(L_CODE & vbCr & L_STR, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' If a reader came back, it is closed before leaving so the connection is not
                 ' held.
                 If Not RS Is Nothing Then
@@ -468,7 +468,7 @@ Partial Public Class frmMASTER
         sql1 = sql1 & "  ORDER BY 入金日時 DESC;"
 
         If ZDLL.getDataReaderSQLite(CURRENTDB, sql1, RS, L_STR, L_CODE) = False Then
-            MessageBox.Show(L_CODE & vbCr & L_STR, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(L_CODE & vbCr & L_STR, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             If Not RS Is Nothing Then
                 RS.Close()
             End If

@@ -51,7 +51,7 @@ Public Class frmSERCmini
             ' On failure the grid stays empty because its DataSource was already cleared. The
             ' reader is closed if it was opened, and Finally still restores the cursor.
             If ZDLL.getDataReaderSQLite(CURRENTDB, strSELECT, mdrA, sErrMsg, lErrCode) = False Then
-                MessageBox.Show(lErrCode & vbCr & sErrMsg, Application.ProductName.ToString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(lErrCode & vbCr & sErrMsg, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 If mdrA IsNot Nothing Then
                     mdrA.Close()
                 End If
