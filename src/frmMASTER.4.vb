@@ -61,14 +61,14 @@ Partial Public Class frmMASTER
         Const ORG_y As Integer = 30
         Dim y_offset As Integer = 2
         Dim x_offset As Integer = 2
-        ' y_range is also the horizontal column pitch. Column n is right-aligned at x_start_body +
+        ' x_range is the horizontal column pitch. Column n is right-aligned at x_start_body +
         ' n * 60, so column 1 ends at x 120 and column 14 ends at x 900.
-        Dim y_range As Integer = 60 'ブロックは60ピッチ
+        Dim x_range As Integer = 60 'ブロックは60ピッチ
         Dim y_range2 As Integer = 30 '内容は30ピッチ
-        ' y_start_body is used as the x of the header labels. A label starts at 30 + 60n, which is
+        ' x_start_head is the x of the header labels. A label starts at 30 + 60n, which is
         ' 30 to the left of where its column's amounts end. For n = 1 the label starts at 90 and
         ' the amounts end at 120.
-        Dim y_start_body As Integer = 30
+        Dim x_start_head As Integer = 30
         Dim x_start_body As Integer = 60
         Dim y_start_std As Integer = 45 '見出し部をここからスタート
         Dim y_start_comm As Integer = 60 '明細
@@ -164,98 +164,98 @@ Partial Public Class frmMASTER
         e.Graphics.DrawString("物販",
                       fnt03,
                       Brushes.Black,
-                      y_start_body + 1 * y_range,
+                      x_start_head + 1 * x_range,
                       y_start_std + y_offset)
 
         e.Graphics.DrawString("遺体",
                       fnt03,
                       Brushes.Black,
-                      y_start_body + 2 * y_range,
+                      x_start_head + 2 * x_range,
                       y_start_std + y_offset)
 
         e.Graphics.DrawString("葬儀",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 3 * y_range,
+                              x_start_head + 3 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("火葬",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 4 * y_range,
+                              x_start_head + 4 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("棺",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 5 * y_range,
+                              x_start_head + 5 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("骨上",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 6 * y_range,
+                              x_start_head + 6 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("返骨",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 7 * y_range,
+                              x_start_head + 7 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("永代",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 8 * y_range,
+                              x_start_head + 8 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("納骨",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 9 * y_range,
+                              x_start_head + 9 * x_range,
                               y_start_std + y_offset)
 
         e.Graphics.DrawString("通夜",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 10 * y_range,
+                              x_start_head + 10 * x_range,
                               y_start_std + y_offset)
         e.Graphics.DrawString("合計",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 11 * y_range,
+                              x_start_head + 11 * x_range,
                               y_start_std + y_offset)
         e.Graphics.DrawString("消費税",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 12 * y_range,
+                              x_start_head + 12 * x_range,
                               y_start_std + y_offset)
         e.Graphics.DrawString("入金額",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 13 * y_range,
+                              x_start_head + 13 * x_range,
                               y_start_std + y_offset)
         e.Graphics.DrawString("過不足",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 14 * y_range,
+                              x_start_head + 14 * x_range,
                               y_start_std + y_offset)
         ' Payment columns are shifted 5 to the right. Their amounts and totals use the same + 5,
         ' and both have to change together.
         e.Graphics.DrawString("現金",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 15 * y_range + 5,
+                              x_start_head + 15 * x_range + 5,
                               y_start_std + y_offset)
         e.Graphics.DrawString("カード",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 16 * y_range + 5,
+                              x_start_head + 16 * x_range + 5,
                               y_start_std + y_offset)
         e.Graphics.DrawString("振込",
                               fnt03,
                               Brushes.Black,
-                              y_start_body + 17 * y_range + 5,
+                              x_start_head + 17 * x_range + 5,
                               y_start_std + y_offset)
 
         ' The dashed line runs across the top of the labels, and the 2-wide line at y 60 runs
@@ -408,98 +408,98 @@ Partial Public Class frmMASTER
             e.Graphics.DrawString(Format(kin_dai, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 1 * y_range,
+                                  x_start_body + 1 * x_range,
                                   y_start_tei + y_counter * y_range2 + y_offset,
                                   sf02)
             '遺体
             e.Graphics.DrawString(Format(kin_tai, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 2 * y_range,
+                                  x_start_body + 2 * x_range,
                                   y_start_tei + y_counter * y_range2 + y_offset,
                                   sf02)
             '葬儀
             e.Graphics.DrawString(Format(kin_dou, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 3 * y_range,
+                                 x_start_body + 3 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '火葬
             e.Graphics.DrawString(Format(kin_gen, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 4 * y_range,
+                                 x_start_body + 4 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '棺
             e.Graphics.DrawString(Format(kin_hi, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 5 * y_range,
+                                 x_start_body + 5 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '骨上
             e.Graphics.DrawString(Format(kin_kot, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 6 * y_range,
+                                 x_start_body + 6 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '返骨
             e.Graphics.DrawString(Format(kin_hen, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 7 * y_range,
+                                 x_start_body + 7 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '永代
             e.Graphics.DrawString(Format(kin_eit, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 8 * y_range,
+                                 x_start_body + 8 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '納骨
             e.Graphics.DrawString(Format(kin_nou, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 9 * y_range,
+                                 x_start_body + 9 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '通夜
             e.Graphics.DrawString(Format(kin_tsu, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 10 * y_range,
+                                 x_start_body + 10 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '合計
             e.Graphics.DrawString(Format(kin_kei, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 11 * y_range,
+                                 x_start_body + 11 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '消費税
             e.Graphics.DrawString(Format(kin_zei, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 12 * y_range,
+                                 x_start_body + 12 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '入金額
             e.Graphics.DrawString(Format(kin_uke, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 13 * y_range,
+                                 x_start_body + 13 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '過不足
             e.Graphics.DrawString(Format(kin_tot, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 14 * y_range,
+                                 x_start_body + 14 * x_range,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             ' Payments per method are looked up by the reception ID in column 0. The returned
@@ -523,21 +523,21 @@ Partial Public Class frmMASTER
             e.Graphics.DrawString(Format(kin_genkin, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 15 * y_range + 5,
+                                 x_start_body + 15 * x_range + 5,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             'カード
             e.Graphics.DrawString(Format(kin_card, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 16 * y_range + 5,
+                                 x_start_body + 16 * x_range + 5,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
             '銀行振込
             e.Graphics.DrawString(Format(kin_bank, "#,##0"),
                                  fnt03,
                                  Brushes.Black,
-                                 x_start_body + 17 * y_range + 5,
+                                 x_start_body + 17 * x_range + 5,
                                  y_start_tei + y_counter * y_range2 + y_offset,
                                  sf02)
 
@@ -612,119 +612,119 @@ Partial Public Class frmMASTER
                 e.Graphics.DrawString(Format(kin_dai_tmp, "#,##0"),
                               fnt03,
                               Brushes.Black,
-                              x_start_body + 1 * y_range,
+                              x_start_body + 1 * x_range,
                               y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                               sf02)
                 '遺体
                 e.Graphics.DrawString(Format(kin_tai_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 2 * y_range,
+                                      x_start_body + 2 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '葬儀
                 e.Graphics.DrawString(Format(kin_dou_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 3 * y_range,
+                                      x_start_body + 3 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '火葬
                 e.Graphics.DrawString(Format(kin_gen_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 4 * y_range,
+                                      x_start_body + 4 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '棺
                 e.Graphics.DrawString(Format(kin_hi_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 5 * y_range,
+                                      x_start_body + 5 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '骨上
                 e.Graphics.DrawString(Format(kin_kot_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 6 * y_range,
+                                      x_start_body + 6 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '返骨
                 e.Graphics.DrawString(Format(kin_hen_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 7 * y_range,
+                                      x_start_body + 7 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '永代
                 e.Graphics.DrawString(Format(kin_eit_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 8 * y_range,
+                                      x_start_body + 8 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '納骨
                 e.Graphics.DrawString(Format(kin_nou_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 9 * y_range,
+                                      x_start_body + 9 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '通夜
                 e.Graphics.DrawString(Format(kin_tsu_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 10 * y_range,
+                                      x_start_body + 10 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '合計
                 e.Graphics.DrawString(Format(kin_kei_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 11 * y_range,
+                                      x_start_body + 11 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '消費税
                 e.Graphics.DrawString(Format(kin_zei_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 12 * y_range,
+                                      x_start_body + 12 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '入金額
                 e.Graphics.DrawString(Format(kin_uke_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 13 * y_range,
+                                      x_start_body + 13 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '過不足
                 e.Graphics.DrawString(Format(kin_tot_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 14 * y_range,
+                                      x_start_body + 14 * x_range,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '現金
                 e.Graphics.DrawString(Format(kin_genkin_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 15 * y_range + 5,
+                                      x_start_body + 15 * x_range + 5,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 'カード
                 e.Graphics.DrawString(Format(kin_card_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 16 * y_range + 5,
+                                      x_start_body + 16 * x_range + 5,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
                 '銀行振込
                 e.Graphics.DrawString(Format(kin_bank_tmp, "#,##0"),
                                       fnt03,
                                       Brushes.Black,
-                                      x_start_body + 17 * y_range + 5,
+                                      x_start_body + 17 * x_range + 5,
                                       y_start_comm + (y_counter + 1) * y_range2 + y_offset,
                                       sf02)
 
@@ -786,119 +786,119 @@ Partial Public Class frmMASTER
             e.Graphics.DrawString(Format(kin_dai_tmp, "#,##0"),
                               fnt03,
                               Brushes.Black,
-                              x_start_body + 1 * y_range,
+                              x_start_body + 1 * x_range,
                               y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                               sf02)
             '遺体
             e.Graphics.DrawString(Format(kin_tai_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 2 * y_range,
+                                  x_start_body + 2 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '葬儀
             e.Graphics.DrawString(Format(kin_dou_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 3 * y_range,
+                                  x_start_body + 3 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '火葬
             e.Graphics.DrawString(Format(kin_gen_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 4 * y_range,
+                                  x_start_body + 4 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '棺
             e.Graphics.DrawString(Format(kin_hi_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 5 * y_range,
+                                  x_start_body + 5 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '骨上
             e.Graphics.DrawString(Format(kin_kot_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 6 * y_range,
+                                  x_start_body + 6 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '返骨
             e.Graphics.DrawString(Format(kin_hen_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 7 * y_range,
+                                  x_start_body + 7 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '永代
             e.Graphics.DrawString(Format(kin_eit_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 8 * y_range,
+                                  x_start_body + 8 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '納骨
             e.Graphics.DrawString(Format(kin_nou_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 9 * y_range,
+                                  x_start_body + 9 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '通夜
             e.Graphics.DrawString(Format(kin_tsu_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 10 * y_range,
+                                  x_start_body + 10 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '合計
             e.Graphics.DrawString(Format(kin_kei_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 11 * y_range,
+                                  x_start_body + 11 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '消費税
             e.Graphics.DrawString(Format(kin_zei_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 12 * y_range,
+                                  x_start_body + 12 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '入金額
             e.Graphics.DrawString(Format(kin_uke_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 13 * y_range,
+                                  x_start_body + 13 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '過不足
             e.Graphics.DrawString(Format(kin_tot_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 14 * y_range,
+                                  x_start_body + 14 * x_range,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '現金
             e.Graphics.DrawString(Format(kin_genkin_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 15 * y_range + 5,
+                                  x_start_body + 15 * x_range + 5,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             'カード
             e.Graphics.DrawString(Format(kin_card_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 16 * y_range + 5,
+                                  x_start_body + 16 * x_range + 5,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '銀行振込
             e.Graphics.DrawString(Format(kin_bank_tmp, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 17 * y_range + 5,
+                                  x_start_body + 17 * x_range + 5,
                                   y_start_comm + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
 
@@ -912,119 +912,119 @@ Partial Public Class frmMASTER
             e.Graphics.DrawString(Format(kingaku001, "#,##0"),
                               fnt03,
                               Brushes.Black,
-                              x_start_body + 1 * y_range,
+                              x_start_body + 1 * x_range,
                               y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                               sf02)
             '遺体
             e.Graphics.DrawString(Format(kingaku002, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 2 * y_range,
+                                  x_start_body + 2 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '葬儀
             e.Graphics.DrawString(Format(kingaku003, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 3 * y_range,
+                                  x_start_body + 3 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '火葬
             e.Graphics.DrawString(Format(kingaku004, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 4 * y_range,
+                                  x_start_body + 4 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '棺
             e.Graphics.DrawString(Format(kingaku005, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 5 * y_range,
+                                  x_start_body + 5 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '骨上
             e.Graphics.DrawString(Format(kingaku006, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 6 * y_range,
+                                  x_start_body + 6 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '返骨
             e.Graphics.DrawString(Format(kingaku007, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 7 * y_range,
+                                  x_start_body + 7 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '永代
             e.Graphics.DrawString(Format(kingaku008, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 8 * y_range,
+                                  x_start_body + 8 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '納骨
             e.Graphics.DrawString(Format(kingaku009, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 9 * y_range,
+                                  x_start_body + 9 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '通夜
             e.Graphics.DrawString(Format(kingaku0010, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 10 * y_range,
+                                  x_start_body + 10 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '合計
             e.Graphics.DrawString(Format(kingaku_kei00, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 11 * y_range,
+                                  x_start_body + 11 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '消費税
             e.Graphics.DrawString(Format(kingaku_tax00, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 12 * y_range,
+                                  x_start_body + 12 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '入金額 
             e.Graphics.DrawString(Format(kingaku0011, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 13 * y_range,
+                                  x_start_body + 13 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '不足      
             e.Graphics.DrawString(Format(kingaku_calc00, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 14 * y_range,
+                                  x_start_body + 14 * x_range,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '現金
             e.Graphics.DrawString(Format(genkin00, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 15 * y_range + 5,
+                                  x_start_body + 15 * x_range + 5,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             'カード
             e.Graphics.DrawString(Format(card00, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 16 * y_range + 5,
+                                  x_start_body + 16 * x_range + 5,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
             '銀行振込
             e.Graphics.DrawString(Format(bank00, "#,##0"),
                                   fnt03,
                                   Brushes.Black,
-                                  x_start_body + 17 * y_range + 5,
+                                  x_start_body + 17 * x_range + 5,
                                   y_start_tei + (y_counter + 0) * y_range2 + y_offset,
                                   sf02)
 
