@@ -120,24 +120,36 @@ Public Class FormsTests
            End Sub)
     End Sub
 
-    ''' <summary>墓管理から施主検索を開き、一覧のダブルクリックで施主が入る</summary>
+    ''' <summary>墓管理から施主検索を開き、一覧のダブルクリックで施主が入る。選んだ後に開き直した墓管理でも検索できる</summary>
     <Fact>
     Public Sub MiniSearchFillsTheGraveRegister()
         UI(Sub()
-               SQL("INSERT INTO tblUKETUKE (受付ID, 受付日時, フリガナ, 遺族名, 性別, 郵便番号, 住所, 自宅電話, 携帯, 検索用) VALUES ('A000001', '2024-01-01 10:00', 'ｻﾄｳﾊﾅｺ', '佐藤花子', '女', '064-0805', '札幌市中央区南5条', '011-333-4444', '080-3333-4444', '佐藤花子')")
+               SQL("INSERT INTO tblUKETUKE (受付ID, 受付日時, フリガナ, 遺族名, 性別, 郵便番号, 住所, 自宅電話, 携帯, 検索用) VALUES ('A000001', '2024-01-01 10:00', 'ｻﾄｳﾊﾅｺ', '佐藤花子', '女', '064-0805', '札幌市中央区南5条', '011-333-4444', '080-3333-4444', '佐藤花子'), ('A000002', '2024-01-02 10:00', 'ﾔﾏﾀﾞﾀﾛｳ', '山田太郎', '男', '', '', '', '', '山田太郎')")
                Dim menu As frmMAINMENU = LoggedInMenu()
+               Dim pick As Func(Of frmHAKA, String, frmSERCmini) = Function(h, name)
+                                                                       h.Button1.PerformClick()
+                                                                       Dim m As frmSERCmini = Forms().frmSERCmini
+                                                                       m.TextBox1.Text = name
+                                                                       m.Button1.PerformClick()
+                                                                       m.DataGridView1.CurrentCell = m.DataGridView1(2, 0)
+                                                                       GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m.DataGridView1, {New DataGridViewCellEventArgs(2, 0)})
+                                                                       Return m
+                                                                   End Function
                WhenShown("frmHAKA", Sub(f)
                                         Dim h As frmHAKA = DirectCast(f, frmHAKA)
-                                        h.Button1.PerformClick()
-                                        Dim m As frmSERCmini = Forms().frmSERCmini
-                                        m.TextBox1.Text = "佐藤"
-                                        m.Button1.PerformClick()
-                                        m.DataGridView1.CurrentCell = m.DataGridView1(2, 0)
-                                        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m.DataGridView1, {New DataGridViewCellEventArgs(2, 0)})
-                                        Assert.False(m.Visible)
+                                        Assert.False(pick(h, "佐藤").Visible)
                                         Assert.Equal({"ｻﾄｳﾊﾅｺ", "佐藤花子", "札幌市中央区南5条", "080-3333-4444", "064-0805", "011-333-4444"},
                                                      {h.TextBox3.Text, h.TextBox4.Text, h.TextBox5.Text, h.TextBox6.Text, h.TextBox7.Text, h.TextBox8.Text})
                                         Assert.True(h.RadioButton17.Checked)
+                                        h.Close()
+                                    End Sub)
+               menu.Button14.PerformClick()
+               WaitPending()
+               WhenShown("frmHAKA", Sub(f)
+                                        Dim h As frmHAKA = DirectCast(f, frmHAKA)
+                                        pick(h, "山田")
+                                        Assert.Equal("山田太郎", h.TextBox4.Text)
+                                        Assert.True(h.RadioButton18.Checked)
                                         h.Close()
                                     End Sub)
                menu.Button14.PerformClick()
